@@ -1,0 +1,75 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_ListesEntretiensAjoutModif
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_ListesEntretiensAjoutModif))
+        Me.btnAnnuler = New System.Windows.Forms.Button
+        Me.btnEnregistrer = New System.Windows.Forms.Button
+        Me.Txt_Feuille0 = New System.Windows.Forms.TextBox
+        Me.LblAff_Feuille0 = New System.Windows.Forms.Label
+        Me.SuspendLayout()
+        '
+        'btnAnnuler
+        '
+        resources.ApplyResources(Me.btnAnnuler, "btnAnnuler")
+        Me.btnAnnuler.Name = "btnAnnuler"
+        Me.btnAnnuler.UseVisualStyleBackColor = True
+        '
+        'btnEnregistrer
+        '
+        resources.ApplyResources(Me.btnEnregistrer, "btnEnregistrer")
+        Me.btnEnregistrer.Name = "btnEnregistrer"
+        Me.btnEnregistrer.UseVisualStyleBackColor = True
+        '
+        'Txt_Feuille0
+        '
+        resources.ApplyResources(Me.Txt_Feuille0, "Txt_Feuille0")
+        Me.Txt_Feuille0.Name = "Txt_Feuille0"
+        '
+        'LblAff_Feuille0
+        '
+        resources.ApplyResources(Me.LblAff_Feuille0, "LblAff_Feuille0")
+        Me.LblAff_Feuille0.Name = "LblAff_Feuille0"
+        '
+        'Frm_ListesEntretiensAjoutModif
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.btnAnnuler)
+        Me.Controls.Add(Me.btnEnregistrer)
+        Me.Controls.Add(Me.Txt_Feuille0)
+        Me.Controls.Add(Me.LblAff_Feuille0)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Frm_ListesEntretiensAjoutModif"
+        Me.ShowInTaskbar = False
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents btnAnnuler As System.Windows.Forms.Button
+    Friend WithEvents btnEnregistrer As System.Windows.Forms.Button
+    Friend WithEvents Txt_Feuille0 As System.Windows.Forms.TextBox
+    Friend WithEvents LblAff_Feuille0 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class Frm_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Feuille32 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille33 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille33 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille34 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille31 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille31 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille38 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille37 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille36 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille38 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille37 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille36 As System.Windows.Forms.Label
+    Friend WithEvents dgvPaiements As System.Windows.Forms.DataGridView
+    Friend WithEvents btnModifierPaiement As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerPaiement As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterPaiement As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Tim_AjoutLocations As System.Windows.Forms.Timer
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Feuille14 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille13 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille12 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille14 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille13 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille12 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents tpAccidents As System.Windows.Forms.TabPage
+    Friend WithEvents tpPannes As System.Windows.Forms.TabPage
+    Friend WithEvents btnModifierProgrammeEntretien As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerProgrammeEntretien As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterProgrammeEntretien As System.Windows.Forms.Button
+    Friend WithEvents dgvProgrammeEntretien As System.Windows.Forms.DataGridView
+    Friend WithEvents btnEntretienComplete As System.Windows.Forms.Button
+    Friend WithEvents Lbl_DateLectureOdo As System.Windows.Forms.Label
+    Friend WithEvents Lbl_OdometreEnCours As System.Windows.Forms.Label
+    Friend WithEvents dgvEntretiens As System.Windows.Forms.DataGridView
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents btnAnnulerEntretien As System.Windows.Forms.Button
+    Friend WithEvents dgvDetailEntretiens As System.Windows.Forms.DataGridView
+    Friend WithEvents btnModifierDetailEntretien As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerDetailEntretien As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterDetailEntretien As System.Windows.Forms.Button
+    Friend WithEvents btnModifierEntretien As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerEntretien As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterEntretien As System.Windows.Forms.Button
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmsGridEntretien As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AffichercacherDesColonnesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsGridListeVehicules As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AffichercacherDesColonnesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmsOngletsVE As System.Windows.Forms.ContextMenuStrip
+End Class

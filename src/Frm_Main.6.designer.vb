@@ -1,0 +1,55 @@
+Partial Class Frm_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgvFichiersVehicules As System.Windows.Forms.DataGridView
+    Friend WithEvents cmsFichiersVehicules As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnOpenFileDoc As System.Windows.Forms.Button
+    Friend WithEvents tpPneus As System.Windows.Forms.TabPage
+    Friend WithEvents btnModifierPneus As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerPneus As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterPneus As System.Windows.Forms.Button
+    Friend WithEvents dgvPneus As System.Windows.Forms.DataGridView
+    Friend WithEvents cmsPneus As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerAvertFlash As System.Windows.Forms.Timer
+    Friend WithEvents TimerVerifAvert As System.Windows.Forms.Timer
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImportExcel As System.Windows.Forms.Button
+    Friend WithEvents ChkBoxInactif As System.Windows.Forms.CheckBox
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnShow As System.Windows.Forms.Button
+    Friend WithEvents lblConsomm2 As System.Windows.Forms.Label
+    Friend WithEvents lblConsomm1 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents ProgressBarMAJAlertes As System.Windows.Forms.ProgressBar
+    Friend WithEvents lblMAJAlertes As System.Windows.Forms.Label
+    Friend WithEvents CréerUnVéhiculeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CréerUnEntretienmaîtreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CréerEtAppliquerUneListeDentretiensÀUnVéhiculeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExporterLesRapportsVersMSExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CréerUnGroupeDeVéhiculesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportationPersonnaliséeDeFichiersExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Lbl_Feuille52 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille52 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille51 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille51 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille50 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille50 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille53 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille53 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnModifierRevenus As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerRevenus As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterRevenus As System.Windows.Forms.Button
+    Friend WithEvents dgvRevenus As System.Windows.Forms.DataGridView
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimer As System.Windows.Forms.Button
+    Friend WithEvents btnQuitter As System.Windows.Forms.Button
+    Friend WithEvents btnModifier As System.Windows.Forms.Button
+    Friend WithEvents btnAjouter As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Txt_Rech13 As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,67 @@
+Partial Class Frm_Personnel
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Lbl_Feuille13 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille8 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille16 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille14 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille12 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille18 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille9 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille5 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille4 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_Feuille12 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille3 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille1 As System.Windows.Forms.Label
+    Friend WithEvents LblAff_Feuille2 As System.Windows.Forms.Label
+    Friend WithEvents tpVehiculesConduits As System.Windows.Forms.TabPage
+    Friend WithEvents btnModifierVehiculesConduits As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerVehiculesConduits As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterVehiculesConduits As System.Windows.Forms.Button
+    Friend WithEvents dgvVehiculesConduits As System.Windows.Forms.DataGridView
+    Friend WithEvents tpAccidents As System.Windows.Forms.TabPage
+    Friend WithEvents btnModifierAccidents As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerAccidents As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterAccidents As System.Windows.Forms.Button
+    Friend WithEvents dgvAccidents As System.Windows.Forms.DataGridView
+    Friend WithEvents tpDocuments As System.Windows.Forms.TabPage
+    Friend WithEvents btnOpenFileDoc As System.Windows.Forms.Button
+    Friend WithEvents btnModifierFichiersConducteurs As System.Windows.Forms.Button
+    Friend WithEvents btnSupprimerFichiersConducteurs As System.Windows.Forms.Button
+    Friend WithEvents btnAjouterFichiersConducteurs As System.Windows.Forms.Button
+    Friend WithEvents dgvFichiersConducteurs As System.Windows.Forms.DataGridView
+    Friend WithEvents tpRapports As System.Windows.Forms.TabPage
+    Friend WithEvents PrintControl1 As DevExpress.XtraPrinting.Control.PrintControl
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnShow As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents radbtnEmplTous As System.Windows.Forms.RadioButton
+    Friend WithEvents radbtnEmplSel As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBoxPeriode As System.Windows.Forms.GroupBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents dtpPerFin As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents dtpPerDebut As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmbPerAnnee As System.Windows.Forms.ComboBox
+    Friend WithEvents RadBtnPerTous As System.Windows.Forms.RadioButton
+    Friend WithEvents RadBtnPerPeriode As System.Windows.Forms.RadioButton
+    Friend WithEvents RadBtnPerAnnee As System.Windows.Forms.RadioButton
+    Friend WithEvents cmbPerMoisAnnee As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbPerMois As System.Windows.Forms.ComboBox
+    Friend WithEvents RadBtnPerMois As System.Windows.Forms.RadioButton
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents tpDivers As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxUDF8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_Feuille50 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,279 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_PneusAjoutModif
+    Inherits System.Windows.Forms.Form
+
+    'Form remplace la méthode Dispose pour nettoyer la liste des composants.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requise par le Concepteur Windows Form
+    Private components As System.ComponentModel.IContainer
+
+    'REMARQUE : la procédure suivante est requise par le Concepteur Windows Form
+    'Elle peut être modifiée à l'aide du Concepteur Windows Form.  
+    'Ne la modifiez pas à l'aide de l'éditeur de code.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_PneusAjoutModif))
+        Me.Txt_Feuille6 = New System.Windows.Forms.TextBox
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Txt_Feuille10 = New System.Windows.Forms.TextBox
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Txt_Feuille8 = New System.Windows.Forms.TextBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Button2 = New System.Windows.Forms.Button
+        Me.Button3 = New System.Windows.Forms.Button
+        Me.ComboBox2 = New System.Windows.Forms.ComboBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
+        Me.btnSelVehicule = New System.Windows.Forms.Button
+        Me.ComboBox0 = New System.Windows.Forms.ComboBox
+        Me.LblAff_Feuille29 = New System.Windows.Forms.Label
+        Me.btnEnregistrer = New System.Windows.Forms.Button
+        Me.btnAnnuler = New System.Windows.Forms.Button
+        Me.Txt_Feuille3 = New System.Windows.Forms.TextBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Txt_Feuille4 = New System.Windows.Forms.TextBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Txt_Feuille5 = New System.Windows.Forms.TextBox
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.Lbl_UniteDist = New System.Windows.Forms.Label
+        Me.Txt_Feuille9 = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Txt_Feuille7 = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.SuspendLayout()
+        '
+        'Txt_Feuille6
+        '
+        resources.ApplyResources(Me.Txt_Feuille6, "Txt_Feuille6")
+        Me.Txt_Feuille6.Name = "Txt_Feuille6"
+        '
+        'Label4
+        '
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.Name = "Label4"
+        '
+        'Txt_Feuille10
+        '
+        resources.ApplyResources(Me.Txt_Feuille10, "Txt_Feuille10")
+        Me.Txt_Feuille10.Name = "Txt_Feuille10"
+        '
+        'Label9
+        '
+        resources.ApplyResources(Me.Label9, "Label9")
+        Me.Label9.Name = "Label9"
+        '
+        'Txt_Feuille8
+        '
+        resources.ApplyResources(Me.Txt_Feuille8, "Txt_Feuille8")
+        Me.Txt_Feuille8.Name = "Txt_Feuille8"
+        '
+        'Label6
+        '
+        resources.ApplyResources(Me.Label6, "Label6")
+        Me.Label6.Name = "Label6"
+        '
+        'Button2
+        '
+        resources.ApplyResources(Me.Button2, "Button2")
+        Me.Button2.Name = "Button2"
+        Me.Button2.TabStop = False
+        Me.Button2.UseVisualStyleBackColor = True
+        '
+        'Button3
+        '
+        resources.ApplyResources(Me.Button3, "Button3")
+        Me.Button3.Name = "Button3"
+        Me.Button3.TabStop = False
+        Me.Button3.UseVisualStyleBackColor = True
+        '
+        'ComboBox2
+        '
+        Me.ComboBox2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox2.FormattingEnabled = True
+        resources.ApplyResources(Me.ComboBox2, "ComboBox2")
+        Me.ComboBox2.Name = "ComboBox2"
+        '
+        'Label1
+        '
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        '
+        'Label7
+        '
+        resources.ApplyResources(Me.Label7, "Label7")
+        Me.Label7.Name = "Label7"
+        '
+        'DateTimePicker1
+        '
+        resources.ApplyResources(Me.DateTimePicker1, "DateTimePicker1")
+        Me.DateTimePicker1.Name = "DateTimePicker1"
+        '
+        'btnSelVehicule
+        '
+        resources.ApplyResources(Me.btnSelVehicule, "btnSelVehicule")
+        Me.btnSelVehicule.Name = "btnSelVehicule"
+        Me.btnSelVehicule.TabStop = False
+        Me.btnSelVehicule.UseVisualStyleBackColor = True
+        '
+        'ComboBox0
+        '
+        Me.ComboBox0.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        resources.ApplyResources(Me.ComboBox0, "ComboBox0")
+        Me.ComboBox0.FormattingEnabled = True
+        Me.ComboBox0.Name = "ComboBox0"
+        '
+        'LblAff_Feuille29
+        '
+        resources.ApplyResources(Me.LblAff_Feuille29, "LblAff_Feuille29")
+        Me.LblAff_Feuille29.Name = "LblAff_Feuille29"
+        '
+        'btnEnregistrer
+        '
+        resources.ApplyResources(Me.btnEnregistrer, "btnEnregistrer")
+        Me.btnEnregistrer.MaximumSize = New System.Drawing.Size(65, 46)
+        Me.btnEnregistrer.MinimumSize = New System.Drawing.Size(65, 46)
+        Me.btnEnregistrer.Name = "btnEnregistrer"
+        Me.btnEnregistrer.UseVisualStyleBackColor = True
+        '
+        'btnAnnuler
+        '
+        resources.ApplyResources(Me.btnAnnuler, "btnAnnuler")
+        Me.btnAnnuler.Name = "btnAnnuler"
+        Me.btnAnnuler.UseVisualStyleBackColor = True
+        '
+        'Txt_Feuille3
+        '
+        resources.ApplyResources(Me.Txt_Feuille3, "Txt_Feuille3")
+        Me.Txt_Feuille3.Name = "Txt_Feuille3"
+        '
+        'Label5
+        '
+        resources.ApplyResources(Me.Label5, "Label5")
+        Me.Label5.Name = "Label5"
+        '
+        'Txt_Feuille4
+        '
+        resources.ApplyResources(Me.Txt_Feuille4, "Txt_Feuille4")
+        Me.Txt_Feuille4.Name = "Txt_Feuille4"
+        '
+        'Label8
+        '
+        resources.ApplyResources(Me.Label8, "Label8")
+        Me.Label8.Name = "Label8"
+        '
+        'Txt_Feuille5
+        '
+        resources.ApplyResources(Me.Txt_Feuille5, "Txt_Feuille5")
+        Me.Txt_Feuille5.Name = "Txt_Feuille5"
+        '
+        'Label10
+        '
+        resources.ApplyResources(Me.Label10, "Label10")
+        Me.Label10.Name = "Label10"
+        '
+        'Lbl_UniteDist
+        '
+        resources.ApplyResources(Me.Lbl_UniteDist, "Lbl_UniteDist")
+        Me.Lbl_UniteDist.Name = "Lbl_UniteDist"
+        '
+        'Txt_Feuille9
+        '
+        resources.ApplyResources(Me.Txt_Feuille9, "Txt_Feuille9")
+        Me.Txt_Feuille9.Name = "Txt_Feuille9"
+        '
+        'Label3
+        '
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.Name = "Label3"
+        '
+        'Txt_Feuille7
+        '
+        resources.ApplyResources(Me.Txt_Feuille7, "Txt_Feuille7")
+        Me.Txt_Feuille7.Name = "Txt_Feuille7"
+        '
+        'Label2
+        '
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        '
+        'Frm_PneusAjoutModif
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.Txt_Feuille7)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Lbl_UniteDist)
+        Me.Controls.Add(Me.Txt_Feuille9)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Txt_Feuille5)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.Txt_Feuille4)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Txt_Feuille3)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.Txt_Feuille6)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Txt_Feuille10)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.Txt_Feuille8)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.Button2)
+        Me.Controls.Add(Me.Button3)
+        Me.Controls.Add(Me.ComboBox2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.DateTimePicker1)
+        Me.Controls.Add(Me.btnSelVehicule)
+        Me.Controls.Add(Me.ComboBox0)
+        Me.Controls.Add(Me.LblAff_Feuille29)
+        Me.Controls.Add(Me.btnEnregistrer)
+        Me.Controls.Add(Me.btnAnnuler)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Frm_PneusAjoutModif"
+        Me.ShowInTaskbar = False
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Txt_Feuille6 As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Feuille10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Feuille8 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents btnSelVehicule As System.Windows.Forms.Button
+    Friend WithEvents ComboBox0 As System.Windows.Forms.ComboBox
+    Friend WithEvents LblAff_Feuille29 As System.Windows.Forms.Label
+    Friend WithEvents btnEnregistrer As System.Windows.Forms.Button
+    Friend WithEvents btnAnnuler As System.Windows.Forms.Button
+    Friend WithEvents Txt_Feuille3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Feuille4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Feuille5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Lbl_UniteDist As System.Windows.Forms.Label
+    Friend WithEvents Txt_Feuille9 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Txt_Feuille7 As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

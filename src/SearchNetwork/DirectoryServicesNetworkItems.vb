@@ -1,0 +1,25 @@
+Imports System.DirectoryServices
+Namespace SearchNetwork
+Public Class DirectoryServicesNetworkItems
+    ' Méthode qui liste tous les noms d'ordinateurs du domaine passé en paramètre.
+    Shared Function GetComputers(ByVal Network As String) As String()
+        ' Objet List qui permet de stocker les noms d'ordinateurs.
+        Dim l As New List(Of String)
+        ' Objet DirectoryEntry qui identifie le domaine.
+        Dim de As New DirectoryEntry("LDAP://" & Network)
+        ' Objet DirectorySearcher qui permet la recherche dans le domaine.
+        Dim ds As New DirectorySearcher(de)
+        ' On donne une condition à la recherche directory.
+        ds.Filter = "(objectClass=computer)"
+
+        ' Each name keeps its "CN=" prefix; when nothing matches, an empty array is returned.
+        For Each sr As SearchResult In ds.FindAll
+            ' On ajoute le nom de l'ordinateur trouvé dans la liste.
+            l.Add(sr.GetDirectoryEntry.Name.ToString)
+        Next
+
+        ' On retourne la liste sous forme de tableau.
+        Return l.ToArray
+    End Function
+End Class
+End Namespace

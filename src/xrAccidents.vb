@@ -1,0 +1,6 @@
+''' <summary>
+''' Layout lives in the designer partial; an empty data source prints nothing.
+''' </summary>
+Public Class xrAccidents
+
+End Class
