@@ -48,6 +48,7 @@ Partial Module Module1
     Public gCust_galrolio As Integer = 0
     Public gCust_garviren As Integer = 0
     Public gCust_misabex As Integer = 0
+    Public gCust_remperf As Integer = 0
     Public gCust_zalvefen As Integer = 0
     Public gCust_brimevan As Integer = 0
     Public gCust_evtevik As Integer = 0

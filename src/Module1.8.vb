@@ -6,7 +6,6 @@ Imports System.Net.Mail.SmtpClient
 Imports System.Security.Cryptography
 
 Partial Module Module1
-    Private Const DELETE As Integer = 65536
 
     ''' <summary>
     ''' A vehicle number above 0 refreshes that vehicle's alerts. A driver number above 0 refreshes

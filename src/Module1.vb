@@ -939,6 +939,23 @@ Partial Module Module1
 
     Public gActionEnCours As Integer
     ''' <summary>
+    ''' Values of the action codes: gModif/Action.Modifier = 1, gAjout/Action.Ajouter = 2.
+    ''' </summary>
+    Public Enum Action As Integer
+        Modifier = 1
+        Ajouter = 2
+    End Enum
+    Public Const gModif As Integer = Action.Modifier
+    Public Const gAjout As Integer = Action.Ajouter
+    Public Enum enum_CONFIG_ImportationDonnees As Integer
+        aucune = 1
+        modifier = 2
+        complet = 3
+    End Enum
+    Public Enum enum_kmmi As Integer
+        Kilometres = 1
+    End Enum
+    ''' <summary>
     ''' Each area keeps an Integer action code and a Long record number as a pair, down to
     ''' gNoSeqWorkOrdersEnCours. Nothing here resets them, so values from the previous action stay
     ''' until overwritten.
@@ -1132,6 +1149,13 @@ Partial Module Module1
     ''' </summary>
     Private Const CONTAINER_INHERIT_ACE As Integer = &H2
     Private Const OBJECT_INHERIT_ACE As Integer = &H1
+    ''' <summary>
+    ''' The same values under the enum names that SetPermissions uses.
+    ''' </summary>
+    Private Enum SE_OBJECT_TYPE : SE_FILE_OBJECT = Module1.SE_FILE_OBJECT : End Enum
+    Private Enum SECURITY_INFORMATION : DACL_SECURITY_INFORMATION = Module1.DACL_SECURITY_INFORMATION : End Enum
+    Private Enum ACCESS_MODE : SET_ACCESS = Module1.SET_ACCESS : End Enum
+    Private Enum ACEINHERITANCE : CONTAINER_INHERIT_ACE = Module1.CONTAINER_INHERIT_ACE : OBJECT_INHERIT_ACE = Module1.OBJECT_INHERIT_ACE : End Enum
 
     ''' <summary>
     ''' Fills one entry pairing a trustee name with an access mask, an ACCESS_MODE such as
