@@ -543,11 +543,11 @@ Partial Public Class Frm_Main
 
         'cette section est pour le positionn de la souris
 
-        If g_MemPositionSouris <> Control.MousePosition Then
+        If g_MemPositionSouris <> System.Windows.Forms.Control.MousePosition Then
             ' Any mouse movement since the previous tick restarts the lock countdown.
             g_TempsVerrouil = 0
         End If
-        g_MemPositionSouris = Control.MousePosition
+        g_MemPositionSouris = System.Windows.Forms.Control.MousePosition
 
         'cette section est pour vérifier les clavier
         For i = 1 To 256

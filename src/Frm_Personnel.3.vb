@@ -191,7 +191,7 @@ Partial Public Class Frm_Personnel
     ''' </summary>
     Sub LoadControles()
 
-        Dim ctl As Control
+        Dim ctl As System.Windows.Forms.Control
         For Each ctl In Me.Controls
             If TypeOf ctl Is Label And ctl.Name Like "Lbl_Feuille*" Then : labels.Add(ctl)
             ElseIf TypeOf ctl Is PictureBox And ctl.Name Like "PictureBox*" Then : pictures.Add(ctl)

@@ -36,7 +36,7 @@ Partial Public Class Frm_Personnel
     'SUB RefreshFeuille
     '---------------------
     Public Sub RefreshFeuille()
-        Dim TblControls As Control
+        Dim TblControls As System.Windows.Forms.Control
         Dim i As Integer
         Dim j As Integer
 

@@ -73,7 +73,7 @@ Partial Public Class Frm_Rapports
     ''' </summary>
     Public sTableComboBox(,) As String
     Public sChampsComboBox(,) As String
-    Private Ctl As Control
+    Private Ctl As System.Windows.Forms.Control
     Private ComboBox As ComboBox
 #End Region
 

@@ -401,7 +401,7 @@ Public Class Frm_SelVehicule
     Sub RefreshFeuille()
 
         Dim bidon As Integer, Boucle As Integer
-        Dim collectionControl As Control
+        Dim collectionControl As System.Windows.Forms.Control
         Dim collectionLabel As New List(Of Label)
         Dim collectionPictureBox As New List(Of PictureBox)
         Dim lab As Label

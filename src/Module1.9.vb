@@ -18,6 +18,116 @@ Partial Module Module1
 #Region "Creation, connexion, fermeture et élimination de la base de donnée"
 
     'Constante
+    Public Const sNomFichierDBase As String = "GESTIONFLOTTE.FDB"
+    Public Const sNomFichierSchemaDBase As String = "GESTIONFLOTTE.sql" 'Schéma livré avec le programme, dans son dossier
+
+    'Construit ConnStr selon le serveur (gTablFichier(2), "(local)" par défaut) et le dossier de données (gTablFichier(3))
+    'lus de config.cfg, crée les connexions, crée la base de données à partir du schéma si GESTIONFLOTTE.FDB n'existe pas
+    'dans le dossier de données (serveur local seulement), puis ouvre les connexions.
+    'Retourne gConnexionOK; en cas d'échec, le message est gardé dans gsErreurConnexion.
+    Public Function ConnexionDBase() As Boolean
+        Dim sFichierDBase As String
+
+        gConnexionOK = False
+        gsErreurConnexion = ""
+
+        gs2ServeurDBase = "(local)"
+        If gTablFichier IsNot Nothing AndAlso UBound(gTablFichier) >= 2 AndAlso gTablFichier(2) <> "" Then gs2ServeurDBase = gTablFichier(2)
+        If gTablFichier IsNot Nothing AndAlso UBound(gTablFichier) >= 3 AndAlso gTablFichier(3) <> "" Then sCheminData = gTablFichier(3)
+        If sCheminData = "" Then sCheminData = sCheminApplicationDataFolder & "\VehicleFleetManager"
+        gs3CheminData = sCheminData
+
+        If gs2ServeurDBase = "(local)" Or gs2ServeurDBase = ComputerName Then
+            'Serveur local : moteur Firebird embarqué, sans serveur (le chemin est passé au moteur tel que le système l'écrit)
+            sFichierDBase = Path.Combine(sCheminData, sNomFichierDBase).Replace("\", Path.DirectorySeparatorChar)
+            ConnStr = "User=SYSDBA;Password=" & gMotPDBase & ";Database=" & sFichierDBase & ";ServerType=1;ClientLibrary=libfbclient.so.2;Dialect=3;Charset=UTF8"
+        Else
+            sFichierDBase = ""
+            ConnStr = "User=SYSDBA;Password=" & gMotPDBase & ";DataSource=" & gs2ServeurDBase & ";Database=" & sCheminData & "\" & sNomFichierDBase & ";ServerType=0;Dialect=3;Charset=UTF8"
+        End If
+
+        FermetureDBase()
+
+        FbConn = New OleDbConnection(ConnStr)
+        FbConn2 = New OleDbConnection(ConnStr)
+        FbConn3 = New OleDbConnection(ConnStr)
+        FbConn4 = New OleDbConnection(ConnStr)
+        FbConn5 = New OleDbConnection(ConnStr)
+        FbConn6 = New OleDbConnection(ConnStr)
+        FbConnResTransacLoc = New OleDbConnection(ConnStr)
+        FbConnResUpdateAlertes = New OleDbConnection(ConnStr)
+        FbConnResLastOdoReading = New OleDbConnection(ConnStr)
+        FbConnResLastDateOdoReading = New OleDbConnection(ConnStr)
+        FbConnResRetrieveEtatEntretien = New OleDbConnection(ConnStr)
+        FbConnResRetrieveEtatAlertesVehicule = New OleDbConnection(ConnStr)
+        FbConnResRetrieveEtatVehicule = New OleDbConnection(ConnStr)
+        FbConnResRetUneValDBase = New OleDbConnection(ConnStr)
+        SQLConnResRetUneValDBase = New OleDbConnection(ConnStr)
+
+        Try
+            If sFichierDBase <> "" AndAlso Not File.Exists(sFichierDBase) Then
+                CreationDBase(sFichierDBase)
+            End If
+
+            For Each Connexion As OleDbConnection In ListeConnexionsDBase()
+                Connexion.Open()
+            Next
+            gConnexionOK = True
+        Catch ex As Exception
+            gsErreurConnexion = ex.Message
+        End Try
+
+        Return gConnexionOK
+    End Function
+
+    'Crée le fichier de base de données, puis ses tables selon le schéma (une instruction par ";")
+    Private Sub CreationDBase(ByVal sFichierDBase As String)
+        Dim sInstruction As String
+        Dim sSchema As String = ""
+
+        For Each sLigne As String In File.ReadAllLines(Path.Combine(My.Application.Info.DirectoryPath, sNomFichierSchemaDBase))
+            If Not sLigne.Trim.StartsWith("--") Then sSchema = sSchema & sLigne & vbLf
+        Next
+
+        Directory.CreateDirectory(Path.GetDirectoryName(sFichierDBase))
+        Global.FirebirdSql.Data.FirebirdClient.FbConnection.CreateDatabase(ConnStr, 8192, True, False)
+
+        Try
+            For Each sInstruction In sSchema.Split(";"c)
+                If sInstruction.Trim <> "" Then ExecuteQuery(sInstruction)
+            Next
+        Catch
+            'Une base à moitié créée ne doit pas rester : elle serait prise pour bonne au prochain démarrage
+            Global.FirebirdSql.Data.FirebirdClient.FbConnection.ClearAllPools()
+            File.Delete(sFichierDBase)
+            Throw
+        End Try
+    End Sub
+
+    Private Function ListeConnexionsDBase() As OleDbConnection()
+        Return New OleDbConnection() {FbConn, FbConn2, FbConn3, FbConn4, FbConn5, FbConn6, _
+                                      FbConnResTransacLoc, FbConnResUpdateAlertes, FbConnResLastOdoReading, FbConnResLastDateOdoReading, _
+                                      FbConnResRetrieveEtatEntretien, FbConnResRetrieveEtatAlertesVehicule, FbConnResRetrieveEtatVehicule, _
+                                      FbConnResRetUneValDBase, SQLConnResRetUneValDBase}
+    End Function
+
+    'Ferme et élimine les connexions à la base de données (à la fermeture du programme, ou avant de se reconnecter)
+    Public Sub FermetureDBase()
+        For Each Connexion As OleDbConnection In ListeConnexionsDBase()
+            If Connexion IsNot Nothing Then Connexion.Dispose()
+        Next
+        For Each Connexion As OleDbConnection In New OleDbConnection() {mConn, mConn2, mConn3, mConn4, mConn5, mConn6, mConnResTransacLoc, mConnResTransacLoc2, _
+                                                                         mConnResUpdateAlerte, mConnResUpdateAlerte2, mConnResUpdateAlerte3}
+            Connexion.Close()
+        Next
+
+        FbConn = Nothing : FbConn2 = Nothing : FbConn3 = Nothing : FbConn4 = Nothing : FbConn5 = Nothing : FbConn6 = Nothing
+        FbConnResTransacLoc = Nothing : FbConnResUpdateAlertes = Nothing : FbConnResLastOdoReading = Nothing : FbConnResLastDateOdoReading = Nothing
+        FbConnResRetrieveEtatEntretien = Nothing : FbConnResRetrieveEtatAlertesVehicule = Nothing : FbConnResRetrieveEtatVehicule = Nothing
+        FbConnResRetUneValDBase = Nothing : SQLConnResRetUneValDBase = Nothing
+
+        Global.FirebirdSql.Data.FirebirdClient.FbConnection.ClearAllPools()
+    End Sub
 
 #End Region
 
