@@ -626,7 +626,6 @@ Partial Public Class Frm_Main
             ' Each selected delivery is deleted by its own statement, using the liNoSeq stored in
             ' slot 1 of the selection array.
             ExecuteQuery("DELETE FROM Livraisons WHERE liNoSeq = " & sTablSelectedRowsLivraisons(1, j))
-            UpdateAjoutReleveOdo(3, "RV", sTablSelectedRowsLivraisons(1, j), Date.MinValue, 0, NoSeqEnCours)
         Next
         ' The deleted rows no longer exist, so the refresh points at the first row.
         RefreshDatagridLivraisons(NoSeqEnCours, False, False, True, False, 0, 0)

@@ -550,14 +550,19 @@ Partial Public Class Frm_Main
         g_MemPositionSouris = System.Windows.Forms.Control.MousePosition
 
         'cette section est pour vérifier les clavier
-        For i = 1 To 256
-            Result = GetAsyncKeyState(i)
-            ' GetAsyncKeyState sets the high bit (32768) while a key is down, so any key held
-            ' during a tick restarts the lock countdown.
-            If (Result And 32768) <> 0 Then
-                g_TempsVerrouil = 0
-            End If
-        Next
+        ' Where user32 doesn't exist, the keys of the main window restart the countdown in its
+        ' KeyDown (KeyPreview) instead.
+        Try
+            For i = 1 To 256
+                Result = GetAsyncKeyState(i)
+                ' GetAsyncKeyState sets the high bit (32768) while a key is down, so any key held
+                ' during a tick restarts the lock countdown.
+                If (Result And 32768) <> 0 Then
+                    g_TempsVerrouil = 0
+                End If
+            Next
+        Catch ex As TypeLoadException 'DllNotFoundException, ou EntryPointNotFoundException sous Mono
+        End Try
 
     End Sub
 

@@ -56,6 +56,7 @@ Partial Public Class Frm_Main
 
     Private Sub FrmLst_Gabarit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim ctlForm As Control
+        g_TempsVerrouil = 0 'Une touche est une activité : le compte avant le verrouillage repart à zéro
         For Each ctlForm In Me.Controls
             If ctlForm.Name = "GroupBox1" Then
                 Dim ctl2 As Control
@@ -90,7 +91,7 @@ Partial Public Class Frm_Main
                         For i = 0 To 15
                             Try
                                 If ctl2.Name = "Txt_Rech" & i.ToString And ctl2.Focused = True And sMemChampsRecherche(i) <> ctl2.Text Then
-                                    RefreshGrid()
+                                    RefreshGrid(True)
                                     bCriteresSaisis = True
                                     Exit For
                                 End If

@@ -449,7 +449,7 @@ Partial Public Class Frm_Main
         ' bFormLoadFini keeps the grid from refreshing while the form is still loading, when
         ' setting the saved check state already raises this event.
         If bFormLoadFini Then
-            RefreshGrid(False, False, False, False, 0, 0)
+            RefreshGrid(True, False, False, False, 0, 0)
         End If
 
     End Sub
@@ -487,6 +487,12 @@ Partial Public Class Frm_Main
     Private Sub btnShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShow.Click
 
         LanceImpression(True, False)
+
+    End Sub
+
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+
+        LanceImpression(False, False)
 
     End Sub
 
@@ -792,9 +798,9 @@ Partial Public Class Frm_Main
         If DataGridView1.RowCount > 1 Then
             'SELECT DERNIER DE LA GRILLE DES VEHICULES
             'SI L'ENREGISTREMENT SUPPRIMÉ EST LE DERNIER,ALORS GridRowSelected SELECTIONNE LE NOUVEAU DERNIER
-            RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index, 0)
+            RefreshGrid(True, False, False, False, DataGridView1.SelectedRows(0).Index, 0)
         Else
-            RefreshGrid(False, False, False, False, 0, 0)
+            RefreshGrid(True, False, False, False, 0, 0)
         End If
 
     End Sub
@@ -816,7 +822,7 @@ Partial Public Class Frm_Main
         ' bFormLoadFini keeps the grid from refreshing during form load, when filling these combos
         ' raises SelectedIndexChanged.
         If bFormLoadFini Then
-            RefreshGrid(False, False, False, False, 0, 0)
+            RefreshGrid(True, False, False, False, 0, 0)
         End If
 
     End Sub

@@ -159,6 +159,7 @@ Partial Public Class Frm_Main
                   ' There is no Exit For here, so every picture box with this number gets the
                   ' image.
                   If Mid(PictureBox_Tmp.Name, 11, 2) = cpt.ToString Then
+                     PictureBox_Tmp.Visible = True 'Cachée quand la liste était vide
                      Try
                         ' A null or missing path throws and clears the picture instead.
                         PictureBox_Tmp.Image = Image.FromFile(FBReader.GetString(cpt))

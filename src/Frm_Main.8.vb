@@ -223,6 +223,9 @@ Partial Public Class Frm_Main
     Private Sub btnAjouterPieces_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjouterPieces.Click
         AjouterPieces()
     End Sub
+    Private Sub btnModifierPieces_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifierPieces.Click
+        ModifierPieces()
+    End Sub
     Public Sub ModifierPieces()
 
         ' Checking the button state first makes a double-click obey the same rules as the button.

@@ -85,7 +85,7 @@ Partial Module Module1
         Dim sInstruction As String
         Dim sSchema As String = ""
 
-        For Each sLigne As String In File.ReadAllLines(Path.Combine(My.Application.Info.DirectoryPath, sNomFichierSchemaDBase))
+        For Each sLigne As String In File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sNomFichierSchemaDBase))
             If Not sLigne.Trim.StartsWith("--") Then sSchema = sSchema & sLigne & vbLf
         Next
 
@@ -119,6 +119,7 @@ Partial Module Module1
         For Each Connexion As OleDbConnection In New OleDbConnection() {mConn, mConn2, mConn3, mConn4, mConn5, mConn6, mConnResTransacLoc, mConnResTransacLoc2, _
                                                                          mConnResUpdateAlerte, mConnResUpdateAlerte2, mConnResUpdateAlerte3}
             Connexion.Close()
+            Connexion.ConnectionString = "" 'LectureFBReader la reprendra de ConnStr
         Next
 
         FbConn = Nothing : FbConn2 = Nothing : FbConn3 = Nothing : FbConn4 = Nothing : FbConn5 = Nothing : FbConn6 = Nothing

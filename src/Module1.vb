@@ -1048,8 +1048,8 @@ Partial Module Module1
     Public gModeInsertionTempsFT As Integer
 
     ''' <summary>
-    ''' Each connection is Nothing until assigned. Nothing in this module opens, closes or disposes
-    ''' any of them, including the FbConnRes* fields below.
+    ''' Each connection is Nothing until ConnexionDBase (Module1.9.vb) creates and opens it, with
+    ''' the FbConnRes* fields below; FermetureDBase closes and disposes them.
     ''' </summary>
     Public FbConn As OleDbConnection
     Public FbConn2 As OleDbConnection
