@@ -477,6 +477,7 @@ Public Class Frm_Alertes
 
         With dgvAlertes
             .DataSource = dtb8
+            MAJVisuelleDGV()
             If Not odc Is Nothing Then
                 For intradg2 = 0 To .ColumnCount - 1
                     If .Columns(intradg2).Name = odc.Name Then
@@ -491,7 +492,6 @@ Public Class Frm_Alertes
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Then MAJVisuelleDGV()
             .RefreshEdit()
 
             If bPointeSurEnregModifie Then

@@ -134,6 +134,7 @@ Public Class Frm_EntretienEffectue
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
         bCancelEntretien = True
+        gbOKPressed = False
         Me.Close()
     End Sub
 

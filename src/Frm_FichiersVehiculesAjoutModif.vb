@@ -111,8 +111,9 @@ Public Class Frm_FichiersVehiculesAjoutModif
             End If
         End If
 
-        Me.Dispose()
+        ' Closed before disposed: under Mono a dialog disposed first leaves its owner disabled.
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Frm_FichiersVehiculesAjoutModif_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
@@ -148,8 +149,9 @@ Public Class Frm_FichiersVehiculesAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
+        ' Closed before disposed: under Mono a dialog disposed first leaves its owner disabled.
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnSelImage2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelImage2.Click

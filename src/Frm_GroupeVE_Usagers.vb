@@ -137,8 +137,9 @@ Public Class Frm_GroupeVE_Usagers
     End Sub
 
     Private Sub btnFermer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFermer.Click
-        Me.Dispose()
+        ' Closed before disposed: under Mono a dialog disposed first leaves its owner disabled.
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridView1.MouseDown

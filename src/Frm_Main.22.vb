@@ -134,6 +134,7 @@ Partial Public Class Frm_Main
         sCheminApplicationDataFolder = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
         System.IO.Directory.CreateDirectory(sCheminApplicationDataFolder & "\VehicleFleetManager")
         ReadFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", NB_ElementConfigPoste)
+        If UBound(gTablFichier) < NB_ElementConfigPoste Then ReDim Preserve gTablFichier(NB_ElementConfigPoste) 'fichier d'une version qui avait moins de cases
         For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
             Dim sNoCase As String = System.Text.RegularExpressions.Regex.Match(Champ.Name, "^g(\d+)").Groups(1).Value
             If sNoCase = "" Or Not Champ.FieldType Is GetType(Integer) Then Continue For
@@ -163,8 +164,8 @@ Partial Public Class Frm_Main
         gsUniteVolNom = FBReader.GetValue(4).ToString
         gsLabelUserFieldVE1 = FBReader.GetValue(5).ToString
         gsLabelUserFieldVE2 = FBReader.GetValue(6).ToString
-        gTaxe1 = Val(FBReader.GetValue(7).ToString)
-        gTaxe2 = Val(FBReader.GetValue(8).ToString)
+        gTaxe1 = CDbl(FBReader.GetValue(7))
+        gTaxe2 = CDbl(FBReader.GetValue(8))
         gLabelTaxe1 = FBReader.GetValue(9).ToString
         gLabelTaxe2 = FBReader.GetValue(10).ToString
         gModeCalculTaxe = CInt(Val(FBReader.GetValue(11).ToString))
@@ -182,6 +183,7 @@ Partial Public Class Frm_Main
         If bSecuriteActive Then
             If LoginForm1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then End
         End If
+        Me.Enabled = True 'Sous Mono, la fenêtre en chargement reste désactivée après ces dialogues modaux
 
         'Paiements de location et relevés d'odomètre automatiques du jour; Tim_AjoutLocations les reprend ensuite
         UpdateTransactionsLocation()

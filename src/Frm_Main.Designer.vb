@@ -906,8 +906,8 @@ Partial Class Frm_Main
         Onglet = Me.tpProgrammeEntretien
         Placer(Onglet, Me.Lbl_OdometreEnCours, "Lbl_OdometreEnCours", 6, 6, 400, 18, "Odomètre en cours :")
         Placer(Onglet, Me.Lbl_DateLectureOdo, "Lbl_DateLectureOdo", 6, 24, 400, 18, "Dernière lecture effectuée le :")
-        Placer(Onglet, Me.LinkLabel1, "LinkLabel1", 410, 6, 237, 18, "Appliquer une liste d'entretiens", HautDroite)
-        Me.LinkLabel1.TextAlign = ContentAlignment.TopRight
+        Placer(Onglet, Me.LinkLabel1, "LinkLabel1", 407, 6, 240, 18, "Appliquer une liste d'entretiens", HautDroite)
+        Me.LinkLabel1.AutoSize = True
         Placer(Onglet, Me.dgvProgrammeEntretien, "dgvProgrammeEntretien", 6, 46, 641, 600, "", Tout)
         Placer(Onglet, Me.btnAjouterProgrammeEntretien, "btnAjouterProgrammeEntretien", 6, 652, 90, 28, "Ajouter", Bas)
         Placer(Onglet, Me.btnModifierProgrammeEntretien, "btnModifierProgrammeEntretien", 100, 652, 90, 28, "Modifier", Bas)

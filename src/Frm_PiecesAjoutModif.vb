@@ -436,17 +436,17 @@ Public Class Frm_PiecesAjoutModif
         Me.Dispose()
         Me.Close()
     End Sub
-    Private Sub Txt_Feuille0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille2.KeyPress
+    Private Sub Txt_Feuille0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille0.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
             Call Enregistrer()
         End If
     End Sub
-    Private Sub Txt_Feuille2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Txt_Feuille2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille2.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
             Call Enregistrer()
         End If
     End Sub
-    Private Sub Txt_Feuille4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Txt_Feuille4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille4.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
             Call Enregistrer()
         End If

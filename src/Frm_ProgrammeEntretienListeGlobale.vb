@@ -46,9 +46,9 @@ Public Class Frm_ProgrammeEntretienListeGlobale
     Public Function RetQueryGrid(ByVal lstValeurs As List(Of Object)) As String
         RetQueryGrid = ml_string(9210, "SELECT (veNumero2 || ' - ' || veFabricant || '/' || veModele || '/' || veAnneeFabrication || '/' || veImmatriculation) AS Vehicule, stvDescription, sdeDescription, gvCode, svDescrService, " & _
             "(CASE WHEN svFreqRappelActif = 0 THEN 'Lorsque nécessaire' " & _
-            "WHEN svFreqRappelActif = 1 THEN (CASE WHEN svFreqType = 1 THEN svFreqNB || ' jours' WHEN svFreqType = 2 THEN svFreqNB || ' semaines' WHEN svFreqType = 3 THEN svFreqNB || ' mois' WHEN svFreqType = 4 THEN svFreqNB || ' ans' end) || ' ou ' || svFreqOdo || ' ' || " & _
+            "WHEN svFreqRappelActif = 1 THEN (CASE WHEN svFreqType = 1 THEN svFreqNB || ' jours' WHEN svFreqType = 2 THEN svFreqNB || ' semaines' WHEN svFreqType = 3 THEN svFreqNB || ' mois' WHEN svFreqType = 4 THEN svFreqNB || ' ans' end) || ' ou ' || CAST(svFreqOdo AS INTEGER) || ' ' || " & _
             "(CASE WHEN veLectureOdometreEn = 1 THEN 'Km' WHEN veLectureOdometreEn = 2 THEN 'Miles' WHEN veLectureOdometreEn = 3 THEN 'Hres' end) END) AS TimeFrequency, " & _
-            "svLastPerformed, svNextDueDate, (svNextDueOdo || ' ' || (CASE WHEN veLectureOdometreEn = 1 THEN 'Km' WHEN veLectureOdometreEn = 2 THEN 'Miles' WHEN veLectureOdometreEn = 3 THEN 'Hres' end)) AS NextDueOdo, ") & _
+            "svLastPerformed, svNextDueDate, (CAST(svNextDueOdo AS INTEGER) || ' ' || (CASE WHEN veLectureOdometreEn = 1 THEN 'Km' WHEN veLectureOdometreEn = 2 THEN 'Miles' WHEN veLectureOdometreEn = 3 THEN 'Hres' end)) AS NextDueOdo, ") & _
             "COALESCE(svEtatEntretien, 0) AS svEtatEntretien, svNoVehicule, svNoSeq " & _
             "FROM ServicesVehicules JOIN Vehicules ON veNoSeq = svNoVehicule LEFT JOIN SF_TypeVehicule ON stvNoSeq = VENOSF_TYPEVEHICULE LEFT JOIN SF_Departement ON sdeNoSeq = VENOSF_Departement LEFT JOIN GroupeVehicules ON gvNoSeq = VENOGROUPEVEHICULES "
         RetQueryGrid += RetClauseWHERE(lstValeurs) & " ORDER BY svNextDueDate"
@@ -496,8 +496,9 @@ Public Class Frm_ProgrammeEntretienListeGlobale
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Dispose()
+        ' Closed before disposed: under Mono a dialog disposed first leaves its owner disabled.
         Close()
+        Dispose()
     End Sub
 
     Private Sub btnAjouterProgrammeEntretien_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjouterProgrammeEntretien.Click

@@ -15,10 +15,19 @@ Namespace Global.System.Data.OleDb
         Friend Excel As OleDbExcelWorkbook
 
         ' The embedded engine keeps its lock files in /tmp/firebird, which the first user to run it
-        ' owns (mode 0770): each user gets a lock folder of its own unless FIREBIRD_LOCK says one.
+        ' owns (mode 0770), and a process that hangs there holds up every other process sharing the
+        ' folder: each process gets a lock folder of its own unless FIREBIRD_LOCK says one (the
+        ' engine still refuses a database that another process has open).
         Shared Sub New()
             If Environment.GetEnvironmentVariable("FIREBIRD_LOCK") = "" Then
-                Environment.SetEnvironmentVariable("FIREBIRD_LOCK", Global.System.IO.Path.Combine(Global.System.IO.Path.GetTempPath(), "firebird-" & Environment.UserName))
+                Dim sDossier As String = Global.System.IO.Path.Combine(Global.System.IO.Path.GetTempPath(), "firebird-" & Environment.UserName & "-" & Global.System.Diagnostics.Process.GetCurrentProcess().Id.ToString())
+                Environment.SetEnvironmentVariable("FIREBIRD_LOCK", sDossier)
+                AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                    Try
+                                                                        Global.System.IO.Directory.Delete(sDossier, True)
+                                                                    Catch
+                                                                    End Try
+                                                                End Sub
             End If
         End Sub
 

@@ -1,0 +1,80 @@
+Public Class AlertsTests
+
+    ' A vehicle whose insurance expires in five days (30-day reminder) and whose service was due
+    ' two days ago, as the vehicle and maintenance windows save them. Returns its veNoSeq.
+    Private Shared Function VehiculeAvecEcheances() As Integer
+        ExecuteQuery("INSERT INTO Vehicules (veNumero2, veNbreJourRappelAssurance, veNbreJourRappelInspection, veNbreJourRappelPermis, veDateExpireAssurance) " & _
+                     "VALUES ('V-1', 30, 30, 30, " & FormatDateDBase(Today.AddDays(5), "d") & ")")
+        Dim iNoVehicule As Integer = CInt(RetUneValeurDBase("MAX(veNoSeq)", "Vehicules", "", "Int", False))
+        ExecuteQuery("INSERT INTO ServicesVehicules (svNoVehicule, svDescrService, svFreqNB, svFreqType, svFreqODO, svNextDueDate, svNextDueOdo, svRappAvantDuFreqType, svRappAvantDuFreqNB, svRappAvantDuFreqOdo) " & _
+                     "VALUES (" & iNoVehicule & ", 'Vidange', 6, 3, 0, " & FormatDateDBase(Today.AddDays(-2), "d") & ", 0, 1, 7, 0)")
+        Return iNoVehicule
+    End Function
+
+    ' After a save, UpdateAlertes gives the vehicle an insurance alert (dated by the expiry) and
+    ' an overdue-service alert, and marks the service overdue.
+    <Fact>
+    Public Sub UpdateAlertesCreeLesAlertesDuVehicule()
+        NouvelleBase()
+        Dim iNoVehicule As Integer = VehiculeAvecEcheances()
+
+        UpdateAlertes(iNoVehicule)
+
+        Assert.Equal(2, CInt(RetUneValeurDBase("COUNT(*)", "Alertes", "WHERE alNoVehicule = " & iNoVehicule, "Int", False)))
+        Assert.Equal(Today.AddDays(5), CDate(RetUneValeurDBase("alDateRef", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Date", False)))
+        Assert.Equal("1", RetUneValeurDBase("COUNT(*)", "Alertes", "WHERE alTypeAlerte = 'ENTRET' AND alLu = 0", "Int", False))
+        Assert.Equal("2", RetUneValeurDBase("svEtatEntretien", "ServicesVehicules", "", "Int", False))
+    End Sub
+
+    ' Reminders list: both alerts are listed; without "other alerts" only the service one is;
+    ' the context menu marks it as acknowledged.
+    <Fact>
+    Public Sub ListeDesRappelsFiltreEtReconnait()
+        NouvelleBase()
+        UpdateAlertes(VehiculeAvecEcheances())
+        ' The workstation settings at their defaults and their folder, as Frm_Main's Load leaves them:
+        ' every filter ticked.
+        g120ColonneAlertes2_0 = 100 : g121ColonneAlertes2_1 = 100 : g122ColonneAlertes2_2 = 100
+        g123ColonneAlertes2_3 = 100 : g124ColonneAlertes2_4 = 100 : g125ColonneAlertes2_5 = 100
+        g126FenetreAlertesChkBox_AlertesENTRET = 1 : g127FenetreAlertesChkBox_AlertesRELODO = 1
+        g128FenetreAlertesChkBox_AutresAlertes = 1 : g129FenetreAlertesChkBox_Reconnues = 1
+        g130FenetreAlertesChkBox_NonReconnues = 1
+        g131LargFenetreAlertes = 900 : g132HautFenetreAlertes = 650
+        Directory.CreateDirectory(Path.Combine(sCheminApplicationDataFolder, "VehicleFleetManager"))
+
+        Using frm As New Frm_Alertes
+            frm.Show()
+            Assert.Equal(2, frm.dgvAlertes.Rows.Count)
+
+            ' A click goes through CheckState, which raises CheckStateChanged.
+            frm.ChkBox_AutresAlertes.CheckState = CheckState.Unchecked
+            Assert.Equal(1, frm.dgvAlertes.Rows.Count)
+            Assert.Equal("ENTRET", frm.dgvAlertes.Rows(0).Cells("alTypeAlerte").Value.ToString)
+
+            frm.dgvAlertes.Rows(0).Selected = True
+            frm.MarquéCommeÉtantVérifiéToolStripMenuItem.PerformClick()
+            Assert.Equal("Reconnue", frm.dgvAlertes.Rows(0).Cells("Etat").Value.ToString.Trim)
+            frm.Close()
+        End Using
+
+        Assert.Equal("1", RetUneValeurDBase("alLu", "Alertes", "WHERE alTypeAlerte = 'ENTRET'", "Int", False))
+        Assert.Equal("0", RetUneValeurDBase("alLu", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Int", False))
+    End Sub
+
+    ' Daily update: when the last update is older than today, every active vehicle's alerts are
+    ' computed (behind Frm_PrgBar), the date is stamped and unread alerts are reported; a second
+    ' call the same day does nothing.
+    <Fact>
+    Public Sub MiseAJourQuotidienne()
+        NouvelleBase()
+        VehiculeAvecEcheances()
+        ExecuteQuery("UPDATE ReglesCompil SET rcDateDerniereMAJAlertes = " & FormatDateDBase(Today.AddDays(-1), "d"))
+
+        Assert.Equal(1, MAJQuotidienneAlertes(True))
+
+        Assert.Equal(2, CInt(RetUneValeurDBase("COUNT(*)", "Alertes", "", "Int", False)))
+        Assert.Equal(Today, CDate(RetUneValeurDBase("rcDateDerniereMAJAlertes", "ReglesCompil", "", "Date", False)))
+        Assert.Equal(0, MAJQuotidienneAlertes(True))
+    End Sub
+
+End Class
