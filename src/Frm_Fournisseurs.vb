@@ -539,7 +539,7 @@ Public Class Frm_Fournisseurs
         ModifierEnreg()
     End Sub
 
-    Private Sub Lbl_Feuille7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Lbl_Feuille7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Lbl_Feuille7.DoubleClick
         gChampsAModifier = sChampsFeuille((Mid(Lbl_Feuille7.Name, 12, 2)))
         ModifierEnreg()
     End Sub

@@ -75,7 +75,8 @@ Public Class Frm_FournisseursAjoutModif
     '*** FIN VARIABLES DE CONTROLES ***
 
     Private Sub Frm_KeyPressAjoutModif_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(13) Then Enregistrer()
+        ' Handled: with KeyPreview the text box's own KeyPress would otherwise save a second time.
+        If e.KeyChar = Chr(13) Then Enregistrer() : e.Handled = True
     End Sub
 
     Private Sub Frm_ME_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -401,7 +402,7 @@ Public Class Frm_FournisseursAjoutModif
     Private Sub Txt_Feuille4_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille4.KeyPress
         If e.KeyChar = Chr(13) Then Enregistrer()
     End Sub
-    Private Sub Txt_Feuille5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Txt_Feuille5_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille5.KeyPress
         If e.KeyChar = Chr(13) Then Enregistrer()
     End Sub
     Private Sub Txt_Feuille6_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille6.KeyPress

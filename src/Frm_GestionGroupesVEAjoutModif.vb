@@ -71,6 +71,7 @@ Public Class Frm_GestionGroupesVEAjoutModif
         If e.KeyChar = Chr(Keys.Enter) Then
 
             Call Enregistrer()
+            e.Handled = True ' With KeyPreview the text box's own KeyPress would otherwise save a second time.
 
         End If
     End Sub

@@ -7,7 +7,7 @@ Public Class Frm_NiveauxAccesAjoutModif
     Private Sub Frm_KeyPressAjoutModif_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then
             Enregistrer()
-
+            e.Handled = True ' With KeyPreview the text box's own KeyPress would otherwise save a second time.
         End If
     End Sub
 

@@ -117,6 +117,7 @@ Public Class Frm_Parametres
     Private Sub Frm_KeyPressAjoutModif_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Chr(13) Then
             Enregistrer()
+            e.Handled = True ' With KeyPreview the text box's own KeyPress would otherwise save a second time.
         End If
 
     End Sub
@@ -200,7 +201,12 @@ Public Class Frm_Parametres
         End If
     End Sub
 
-    Private Sub Txt_Feuille_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Txt_Feuille_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _
+            txtSender.KeyPress, txtMailServer.KeyPress, txtLabelTaxe1.KeyPress, txtLabelTaxe2.KeyPress, txtCIEName.KeyPress, _
+            txtCIEPhone.KeyPress, txtCIEFax.KeyPress, txtCIEAddress.KeyPress, txtCIECity.KeyPress, _
+            txtCIECountry.KeyPress, txtCIEState.KeyPress, txtCIEZipCode.KeyPress, txtCIEWebsite.KeyPress, _
+            txtCIEEmail.KeyPress, txtLabelUserFieldVE1.KeyPress, txtLabelUserFieldVE2.KeyPress, _
+            txtNbreJourAvantRappel.KeyPress, txtNomUMVol.KeyPress, txtAbrUMVol.KeyPress
         If e.KeyChar = Chr(13) Then
             Enregistrer()
         End If

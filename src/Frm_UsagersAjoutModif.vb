@@ -69,6 +69,7 @@ Public Class Frm_UsagersAjoutModif
     Private Sub Frm_KeyPressAjoutModif_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = ControlChars.Cr Then
             Call Enregistrer()
+            e.Handled = True ' With KeyPreview the text box's own KeyPress would otherwise save a second time.
         End If
     End Sub
 

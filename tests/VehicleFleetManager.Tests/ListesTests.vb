@@ -5,26 +5,30 @@ Public Class ListesTests
 
     Private ReadOnly Formes As VehicleFleetManager.My.MyProject.MyForms = VehicleFleetManager.My.MyProject.Forms
 
-    ' Runs action once, ms after the message loop (of a dialog about to open) starts.
-    Private Sub Apres(ByVal ms As Integer, ByVal action As System.Action)
-        Dim t As New Timer With {.Interval = ms}
-        AddHandler t.Tick, Sub()
-                               t.Stop()
-                               action()
-                           End Sub
-        t.Start()
+    ' Runs action once, at the first idle moment of the message loop (of a dialog about to open)
+    ' when pret() holds. Timers do not tick inside the test host; Application.Idle is raised.
+    Private Sub Quand(ByVal pret As Func(Of Boolean), ByVal action As System.Action)
+        Dim h As EventHandler = Nothing
+        h = Sub()
+                If Not pret() Then Exit Sub
+                RemoveHandler Application.Idle, h
+                action()
+            End Sub
+        AddHandler Application.Idle, h
     End Sub
 
-    ' Answers Yes to the confirmation box that is open.
-    Private Sub RepondreOui()
+    ' The Yes button of the confirmation box that is open, if any.
+    Private Function BoutonOui() As Button
         For Each f As Form In Application.OpenForms
             For Each c As Control In f.Controls
-                If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "Yes" Then
-                    CType(c, Button).PerformClick()
-                    Exit Sub
-                End If
+                If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "Yes" Then Return CType(c, Button)
             Next
         Next
+        Return Nothing
+    End Function
+
+    Private Sub RepondreOui()
+        Quand(Function() BoutonOui() IsNot Nothing, Sub() BoutonOui().PerformClick())
     End Sub
 
     Private Function Valeur(ByVal sRequete As String) As String
@@ -45,7 +49,7 @@ Public Class ListesTests
             ExecuteQuery("INSERT INTO ServicesTemplates (stNom) VALUES ('B - Hiver')")
             Dim sHiver As String = Valeur("SELECT stNoSeq FROM ServicesTemplates WHERE stNom = 'B - Hiver'")
 
-            Apres(300, Sub()
+            Quand(Function() Formes.Frm_SelListeEntretien.Visible, Sub()
                            Formes.Frm_SelListeEntretien.DataGridView1.ClearSelection()
                            Formes.Frm_SelListeEntretien.DataGridView1.Rows(1).Selected = True
                            Formes.Frm_SelListeEntretien.OK()
@@ -53,7 +57,7 @@ Public Class ListesTests
             Formes.Frm_SelListeEntretien.ShowDialog()
             Assert.Equal(CInt(sHiver), Formes.Frm_SelListeEntretien.NoTemplateSelEnCours)
 
-            Apres(300, Sub() Formes.Frm_SelListeEntretien.btnAnnuler.PerformClick())
+            Quand(Function() Formes.Frm_SelListeEntretien.Visible, Sub() Formes.Frm_SelListeEntretien.btnAnnuler.PerformClick())
             Formes.Frm_SelListeEntretien.ShowDialog()
             Assert.Equal(0, Formes.Frm_SelListeEntretien.NoTemplateSelEnCours)
         Finally
@@ -66,7 +70,8 @@ Public Class ListesTests
     ' search boxes narrow it, and a deleted service goes with its ENTRET alert.
     <Fact>
     Public Sub LeProgrammeGlobalListeFiltreEtSupprime()
-        NouvelleBase()
+        ' The due-state boxes are saved in config.cfg, in the program's folder.
+        Directory.CreateDirectory(Path.Combine(NouvelleBase(), "VehicleFleetManager"))
         Dim frm As Frm_ProgrammeEntretienListeGlobale = Formes.Frm_ProgrammeEntretienListeGlobale
         Try
             ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele) VALUES ('101', 'Ford', 'F150')")
@@ -94,7 +99,7 @@ Public Class ListesTests
             Assert.Equal(1, frm.dgvProgrammeEntretien.Rows.Count)
             Assert.Equal(CInt(sFreins), frm.NoSeqEnCoursProgrammeEntretien)
 
-            Apres(300, AddressOf RepondreOui)
+            RepondreOui()
             frm.btnSupprimerProgrammeEntretien.PerformClick()
             Assert.Equal(0, frm.dgvProgrammeEntretien.Rows.Count)
             Assert.Equal("0", Valeur("SELECT COUNT(*) FROM ServicesVehicules WHERE svNoSeq = " & sFreins))
@@ -154,7 +159,7 @@ Public Class ListesTests
             Formes.Frm_GestionGroupesVE.NoSeqEnCours = CInt(Valeur("SELECT MAX(gvNoSeq) FROM GroupeVehicules"))
 
             frm.Show()
-            Apres(300, Sub()
+            Quand(Function() Formes.Frm_SelUsager.Visible, Sub()
                            Formes.Frm_SelUsager.DataGridView1.SelectAll()
                            Formes.Frm_SelUsager.OK()
                        End Sub)
@@ -163,7 +168,7 @@ Public Class ListesTests
             Assert.Equal("SUD", Valeur("SELECT gvCode FROM GroupeVehicules JOIN UsagersGroupes ON ugNoGroupe = gvNoSeq WHERE ugNoUsager = " & sUsager))
 
             frm.DataGridView1.Rows(0).Selected = True
-            Apres(300, AddressOf RepondreOui)
+            RepondreOui()
             frm.RetirerUsagers()
             Assert.Equal(0, frm.DataGridView1.Rows.Count)
             Assert.Equal("0", Valeur("SELECT COUNT(*) FROM UsagersGroupes WHERE ugNoUsager = " & sUsager))
