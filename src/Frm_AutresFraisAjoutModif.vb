@@ -342,8 +342,8 @@ Public Class Frm_AutresFraisAjoutModif
             UpdateAjoutReleveOdo(gActionAutresFraisEnCours, "AF", gNoSeqAutresFraisEnCours, DateTimePicker1.Value, CLng(ConvertNombreValide(Txt_Feuille7.Text)), NoVehiculeEnCours)
         End If
         UpdateAlertes(NoVehiculeEnCours, 0, True, False, False)
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
     Private Sub btnSelVehicule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -629,8 +629,8 @@ Public Class Frm_AutresFraisAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
 

@@ -31,7 +31,7 @@ Public Class Frm_Clients
     Public Const NB_ChampsFeuille As Integer = 19
     Public sChampsFeuille() As String, sTitreChampsFeuille() As String, sTypeChampsFeuille() As String
 
-    Const NB_ChampsRecherche As Integer = 4
+    Public Const NB_ChampsRecherche As Integer = 4
     Dim sChampsRecherche() As String, sTitreChampsRecherche() As String, sTypeChampsRecherche() As String
     Dim sMemChampsRecherche() As String
 
@@ -751,8 +751,8 @@ Public Class Frm_Clients
             sChampsRecherche(3) = "CLNOCOMPTE"
 
             For iCnt = 0 To NB_ChampsRecherche - 1
-                ' Each search field name is wrapped in parentheses: "clNom" becomes "(clNom)".
-                sChampsRecherche(iCnt) = "(" & sChampsRecherche(iCnt) & ")"
+                ' Each search field becomes UPPER(clNom) and the like, as the search text is upper-cased.
+                sChampsRecherche(iCnt) = "UPPER(" & sChampsRecherche(iCnt) & ")"
             Next
 
             sTypeChampsRecherche(0) = "texte"

@@ -26,12 +26,11 @@ Public Class Frm_GestionColonnesFichiersVehicules
         Else
             g229ColonneFichiersVehicules3 = 0
         End If
-        ' These values go into table slots 194 to 197, while the globals carry 226 to 229 in their
-        ' names.
-        gTablFichier(194) = g226ColonneFichiersVehicules0.ToString
-        gTablFichier(195) = g227ColonneFichiersVehicules1.ToString
-        gTablFichier(196) = g228ColonneFichiersVehicules2.ToString
-        gTablFichier(197) = g229ColonneFichiersVehicules3.ToString
+        ' Each global goes to the slot of its number (194 to 197 belong to the accidents' columns).
+        gTablFichier(226) = g226ColonneFichiersVehicules0.ToString
+        gTablFichier(227) = g227ColonneFichiersVehicules1.ToString
+        gTablFichier(228) = g228ColonneFichiersVehicules2.ToString
+        gTablFichier(229) = g229ColonneFichiersVehicules3.ToString
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
         Me.Dispose()
         Me.Close()

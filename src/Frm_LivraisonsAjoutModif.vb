@@ -505,13 +505,13 @@ SuiteCasesTextePourcentage:
                 Frm_Main.RefreshDatagridLivraisons(NoVehiculeEnCours, False, False, False, False, 0, CInt(gNoSeqLivraisonsEnCours))
             End If
         End If
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub btnAnnuler_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub Frm_LivraisonsAjoutModif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     End Sub

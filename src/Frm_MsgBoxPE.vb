@@ -71,8 +71,8 @@ Public Class Frm_MsgBoxPE
         End If
 
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 

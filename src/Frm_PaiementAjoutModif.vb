@@ -481,8 +481,8 @@ Public Class Frm_PaiementAjoutModif
 
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Public Function RetQueryINSERTINTO() As String
@@ -559,9 +559,9 @@ Public Class Frm_PaiementAjoutModif
         End If
 
         'quand on a finalement enregistrer, on ferme la feuille de saisie
-        Me.Dispose()
-
         Me.Close()
+
+        Me.Dispose()
 
     End Sub
 

@@ -473,13 +473,13 @@ Public Class Frm_PleinsEssenceAjoutModif
 
         ' Both branches end here, so alerts for the vehicle are refreshed after every save.
         UpdateAlertes(NoVehiculeEnCours, 0, True, False, False)
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
     Private Sub btnAnnuler_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
     ''' <summary>

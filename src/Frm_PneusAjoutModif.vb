@@ -368,8 +368,8 @@ Public Class Frm_PneusAjoutModif
         End If
         ' Alerts are recomputed only after the purchase and odometer reading are stored.
         UpdateAlertes(NoVehiculeEnCours, 0L, True, False, False)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     ''' <summary>
@@ -603,8 +603,8 @@ Public Class Frm_PneusAjoutModif
 
 
     Private Sub btnAnnuler_Click(sender As System.Object, e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Txt_Feuille0_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille9.Enter, Txt_Feuille8.Enter, Txt_Feuille7.Enter, Txt_Feuille6.Enter, Txt_Feuille5.Enter, Txt_Feuille3.Enter, Txt_Feuille4.Enter, Txt_Feuille10.Enter, DateTimePicker1.Enter

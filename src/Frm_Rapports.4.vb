@@ -1067,14 +1067,13 @@ Partial Public Class Frm_Rapports
                 Dim oCRE As New xrEntretiensDetailles()
                 Dim grFieldENT As New DevExpress.XtraReports.UI.GroupField("entNoSeq")
                 Dim sTypesFrais As String = "0"
+                Dim sChampEntreprise As String = "Entreprise", sChampTechnicien As String = "Technicien"
 
                 If chkIE_PI.Checked Then sTypesFrais &= ",1"
                 If chkIE_MDO.Checked Then sTypesFrais &= ",2"
                 If chkIE_AUTRES.Checked Then sTypesFrais &= ",3"
                 If chkIE_MAT.Checked Then sTypesFrais &= ",4"
 
-                LierChamp(oCRE.lblEntrepriseENT, "Entreprise")
-                LierChamp(oCRE.lblTechnicienENT, "Technicien")
                 oCRE.lblAffEntreprise.Text = MLString.ml_string(1584, "Entreprise en charge :")
                 oCRE.lblAffTechnicien.Text = MLString.ml_string(1583, "Technicien en charge :")
 
@@ -1083,17 +1082,19 @@ Partial Public Class Frm_Rapports
                 If ListBox1.SelectedIndex = iRappENTEff_DetailEtGroupeEntreprise Then
                     xrGpField.FieldName = "Entreprise"
                     oCRE.lblAffNomGroupe.Text = MLString.ml_string(1584, "Entreprise en charge :")
-                    oCRE.lblEntrepriseENT.DataBindings(0).DataMember = "Vehicule"
+                    sChampEntreprise = "Vehicule"
                     oCRE.lblAffEntreprise.Text = ml_string(1691, "Véhicule :")
                 ElseIf ListBox1.SelectedIndex = iRappENTEff_DetailEtGroupeTechnicien Then
                     xrGpField.FieldName = "Technicien"
                     oCRE.lblAffNomGroupe.Text = MLString.ml_string(1583, "Technicien en charge :")
-                    oCRE.lblTechnicienENT.DataBindings(0).DataMember = "Vehicule"
+                    sChampTechnicien = "Vehicule"
                     oCRE.lblAffTechnicien.Text = ml_string(1691, "Véhicule :")
                 Else
                     xrGpField.FieldName = "Vehicule"
                     oCRE.lblAffNomGroupe.Text = ml_string(1691, "Véhicule :")
                 End If
+                LierChamp(oCRE.lblEntrepriseENT, sChampEntreprise)
+                LierChamp(oCRE.lblTechnicienENT, sChampTechnicien)
                 LierChamp(oCRE.lblGroupe, xrGpField.FieldName)
                 oCRE.GroupHeaderVE.GroupFields.Add(xrGpField)
                 oCRE.GroupHeaderENT.GroupFields.Add(grFieldENT)

@@ -407,8 +407,8 @@ Public Class Frm_ReleveOdometreAjoutModif
             UpdateOdoReleveSelonModifRO(gNoSeqReleveOdometreEnCours, False)
         End If
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
 
@@ -432,8 +432,8 @@ Public Class Frm_ReleveOdometreAjoutModif
 
     '-------------------------------------------------------------------------------------
     Private Sub btnAnnuler_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     '-------------------------------------------------------------------------------------

@@ -509,14 +509,14 @@ Public Class Frm_RevenusAjoutModif
 
         UpdateAlertes(NoVehiculeEnCours, 0, True, False, False)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
     Private Sub btnAnnuler_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Frm_RevenusAjoutModif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -609,8 +609,8 @@ Public Class Frm_SelVehicule
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
         ' The selection globals are left untouched, so the caller keeps whatever values they
         ' already held.
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
 #End Region
@@ -663,8 +663,8 @@ Public Class Frm_SelVehicule
                 'Sauvegarde du seul no du véhicule sélectionné.
                 gNoVehiculeSelEnCours = NoSeqEnCours
             End If
-            Me.Dispose()
             Me.Close()
+            Me.Dispose()
 
         Else
             MsgBox(MLString.ml_string(2224, "Vous devez sélectionner un véhicule!"), MsgBoxStyle.Exclamation, MLString.ml_string(571, "Attention"))

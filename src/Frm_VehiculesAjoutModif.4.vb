@@ -256,8 +256,8 @@ Partial Public Class Frm_VehiculesAjoutModif
     End Sub
 	
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 	
     ''' <summary>
@@ -443,8 +443,8 @@ Partial Public Class Frm_VehiculesAjoutModif
             '------------------FIN ------------------------------------------
         End If
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 

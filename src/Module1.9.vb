@@ -98,7 +98,6 @@ Partial Module Module1
             Next
         Catch
             'Une base à moitié créée ne doit pas rester : elle serait prise pour bonne au prochain démarrage
-            Global.FirebirdSql.Data.FirebirdClient.FbConnection.ClearAllPools()
             File.Delete(sFichierDBase)
             Throw
         End Try
@@ -126,8 +125,6 @@ Partial Module Module1
         FbConnResTransacLoc = Nothing : FbConnResUpdateAlertes = Nothing : FbConnResLastOdoReading = Nothing : FbConnResLastDateOdoReading = Nothing
         FbConnResRetrieveEtatEntretien = Nothing : FbConnResRetrieveEtatAlertesVehicule = Nothing : FbConnResRetrieveEtatVehicule = Nothing
         FbConnResRetUneValDBase = Nothing : SQLConnResRetUneValDBase = Nothing
-
-        Global.FirebirdSql.Data.FirebirdClient.FbConnection.ClearAllPools()
     End Sub
 
 #End Region
@@ -439,9 +436,8 @@ Partial Module Module1
                     If ctrl.Name Like "Txt_Rech*" Then
                         For i = 0 To NB_ChampsRecherche - 1
                             If ctrl.Name = "Txt_Rech" & i.ToString Then
-                                ' Values are stored in column 0 of a two-dimensional array indexed
-                                ' by the number in the Txt_Rech name.
-                                sMemChampsRecherche(i, 0) = ctrl.Text
+                                ' Values are stored by the number in the Txt_Rech name.
+                                sMemChampsRecherche(i) = ctrl.Text
                                 Exit For
                             End If
                         Next

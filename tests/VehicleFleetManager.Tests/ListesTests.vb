@@ -31,6 +31,12 @@ Public Class ListesTests
         Quand(Function() BoutonOui() IsNot Nothing, Sub() BoutonOui().PerformClick())
     End Sub
 
+    ' A dialog leaves a WindowsFormsSynchronizationContext on the test thread, under which
+    ' FbConnection.ClearAllPools (in FermetureDBase) never returns.
+    Private Sub SansContexteFenetres()
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+    End Sub
+
     Private Function Valeur(ByVal sRequete As String) As String
         Dim Reader As Object = Nothing
         LectureFBReader(Reader, sRequete)
@@ -62,6 +68,7 @@ Public Class ListesTests
             Assert.Equal(0, Formes.Frm_SelListeEntretien.NoTemplateSelEnCours)
         Finally
             Formes.Frm_SelListeEntretien.Dispose()
+            SansContexteFenetres()
             FermetureDBase()
         End Try
     End Sub
@@ -107,6 +114,7 @@ Public Class ListesTests
         Finally
             frm.Close()
             frm.Dispose()
+            SansContexteFenetres()
             FermetureDBase()
         End Try
     End Sub
@@ -175,6 +183,7 @@ Public Class ListesTests
         Finally
             frm.Close()
             frm.Dispose()
+            SansContexteFenetres()
             FermetureDBase()
         End Try
     End Sub
