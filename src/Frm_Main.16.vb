@@ -318,8 +318,9 @@ Partial Public Class Frm_Main
                 .ClearSelection()
 
                 For i = 0 To .Rows.Count - 1
-                    ' The column name "NoSeq" is assigned only in the formatting branch above.
-                    If CInt(.Rows(i).Cells("NoSeq").Value) = NoSeqAPointer Then
+                    ' Column 5 is loNoSeq, as in RefreshNoSeqPaiements; the name "NoSeq" is given
+                    ' only in the formatting branch above and is lost when the grid is bound again.
+                    If CInt(.Rows(i).Cells(5).Value) = NoSeqAPointer Then
                         .Rows(i).Selected = True
                         Exit For
                     End If

@@ -60,7 +60,7 @@ Partial Public Class Frm_Personnel
             sTitreChampsGrid(2) = ml_string(1467, "Département")
             sTitreChampsGrid(3) = ml_string(1730, "Fonction")
             sTitreChampsGrid(4) = ml_string(1729, "# Permis")
-            ' Columns 5 and 6 get no title and a width of 0 below. They only carry coInactif and
+            ' Columns 5 and 6 get no title and the narrowest width below. They only carry coInactif and
             ' coIsConducteur for code that reads cells by name, as at 526.
             sTitreChampsGrid(5) = ""
             sTitreChampsGrid(6) = ""
@@ -110,8 +110,10 @@ Partial Public Class Frm_Personnel
             LargeurColGrid(2) = g40LargColonnePersonnel2
             LargeurColGrid(3) = g41LargColonnePersonnel3
             LargeurColGrid(4) = g42LargColonnePersonnel4
-            LargeurColGrid(5) = 0
-            LargeurColGrid(6) = 0
+            ' Columns 5 and 6 are hidden: 5 is the narrowest width a grid column accepts (under Mono,
+            ' less throws).
+            LargeurColGrid(5) = 5
+            LargeurColGrid(6) = 5
 
             Me.Width = g43LargFenetrePersonnel
             Me.Height = g44HautFenetrePersonnel

@@ -1,15 +1,28 @@
 Public Class AlertsTests
 
     ' A vehicle whose insurance expires in five days (30-day reminder) and whose service was due
-    ' two days ago, as the vehicle and maintenance windows save them. Returns its veNoSeq.
+    ' two days ago (a service every 6 months or 10000 km), as the vehicle and maintenance windows
+    ' save them. Returns its veNoSeq.
     Private Shared Function VehiculeAvecEcheances() As Integer
         ExecuteQuery("INSERT INTO Vehicules (veNumero2, veNbreJourRappelAssurance, veNbreJourRappelInspection, veNbreJourRappelPermis, veDateExpireAssurance) " & _
                      "VALUES ('V-1', 30, 30, 30, " & FormatDateDBase(Today.AddDays(5), "d") & ")")
         Dim iNoVehicule As Integer = CInt(RetUneValeurDBase("MAX(veNoSeq)", "Vehicules", "", "Int", False))
         ExecuteQuery("INSERT INTO ServicesVehicules (svNoVehicule, svDescrService, svFreqNB, svFreqType, svFreqODO, svNextDueDate, svNextDueOdo, svRappAvantDuFreqType, svRappAvantDuFreqNB, svRappAvantDuFreqOdo) " & _
-                     "VALUES (" & iNoVehicule & ", 'Vidange', 6, 3, 0, " & FormatDateDBase(Today.AddDays(-2), "d") & ", 0, 1, 7, 0)")
+                     "VALUES (" & iNoVehicule & ", 'Vidange', 6, 3, 10000, " & FormatDateDBase(Today.AddDays(-2), "d") & ", 0, 1, 7, 0)")
         Return iNoVehicule
     End Function
+
+    ' The workstation settings at their defaults, and their folder, as Frm_Main's Load leaves
+    ' them: every filter of the reminders list ticked.
+    Private Shared Sub ReglagesDuPoste()
+        g120ColonneAlertes2_0 = 100 : g121ColonneAlertes2_1 = 100 : g122ColonneAlertes2_2 = 100
+        g123ColonneAlertes2_3 = 100 : g124ColonneAlertes2_4 = 100 : g125ColonneAlertes2_5 = 100
+        g126FenetreAlertesChkBox_AlertesENTRET = 1 : g127FenetreAlertesChkBox_AlertesRELODO = 1
+        g128FenetreAlertesChkBox_AutresAlertes = 1 : g129FenetreAlertesChkBox_Reconnues = 1
+        g130FenetreAlertesChkBox_NonReconnues = 1
+        g131LargFenetreAlertes = 900 : g132HautFenetreAlertes = 650
+        Directory.CreateDirectory(Path.Combine(sCheminApplicationDataFolder, "VehicleFleetManager"))
+    End Sub
 
     ' After a save, UpdateAlertes gives the vehicle an insurance alert (dated by the expiry) and
     ' an overdue-service alert, and marks the service overdue.
@@ -27,22 +40,14 @@ Public Class AlertsTests
     End Sub
 
     ' Reminders list: both alerts are listed; without "other alerts" only the service one is;
-    ' the context menu marks it as acknowledged.
+    ' the "acknowledged" button, once confirmed, marks it so; the list prints through xrAlertes.
     <Fact>
     Public Sub ListeDesRappelsFiltreEtReconnait()
         NouvelleBase()
         UpdateAlertes(VehiculeAvecEcheances())
-        ' The workstation settings at their defaults and their folder, as Frm_Main's Load leaves them:
-        ' every filter ticked.
-        g120ColonneAlertes2_0 = 100 : g121ColonneAlertes2_1 = 100 : g122ColonneAlertes2_2 = 100
-        g123ColonneAlertes2_3 = 100 : g124ColonneAlertes2_4 = 100 : g125ColonneAlertes2_5 = 100
-        g126FenetreAlertesChkBox_AlertesENTRET = 1 : g127FenetreAlertesChkBox_AlertesRELODO = 1
-        g128FenetreAlertesChkBox_AutresAlertes = 1 : g129FenetreAlertesChkBox_Reconnues = 1
-        g130FenetreAlertesChkBox_NonReconnues = 1
-        g131LargFenetreAlertes = 900 : g132HautFenetreAlertes = 650
-        Directory.CreateDirectory(Path.Combine(sCheminApplicationDataFolder, "VehicleFleetManager"))
+        ReglagesDuPoste()
 
-        Using frm As New Frm_Alertes
+        Using frm As New Frm_Alertes, repondeur As New RepondeurMessages(DialogResult.Yes)
             frm.Show()
             Assert.Equal(2, frm.dgvAlertes.Rows.Count)
 
@@ -52,13 +57,42 @@ Public Class AlertsTests
             Assert.Equal("ENTRET", frm.dgvAlertes.Rows(0).Cells("alTypeAlerte").Value.ToString)
 
             frm.dgvAlertes.Rows(0).Selected = True
-            frm.MarquéCommeÉtantVérifiéToolStripMenuItem.PerformClick()
+            frm.btnMarquerVerifie.PerformClick()
+            Assert.Single(repondeur.Messages)
             Assert.Equal("Reconnue", frm.dgvAlertes.Rows(0).Cells("Etat").Value.ToString.Trim)
-            frm.Close()
+
+            frm.btnPrint.PerformClick()
+            Dim sImprime As String = File.ReadAllText(Global.DevExpress.XtraPrinting.PrintingSystem.LastPrintedFile)
+            Assert.Contains("Entretien en retard : Vidange", sImprime)
         End Using
 
         Assert.Equal("1", RetUneValeurDBase("alLu", "Alertes", "WHERE alTypeAlerte = 'ENTRET'", "Int", False))
         Assert.Equal("0", RetUneValeurDBase("alLu", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Int", False))
+    End Sub
+
+    ' Acting on the service alert from the list: the "maintenance done" dialog is confirmed, the
+    ' service is recorded, its next due date moves 6 months on and the alert goes.
+    <Fact>
+    Public Sub AgirSurUneAlerteEntretien()
+        NouvelleBase()
+        UpdateAlertes(VehiculeAvecEcheances())
+        ReglagesDuPoste()
+        Dim frmEntretien As Frm_EntretienEffectue = VehicleFleetManager.My.MyProject.Forms.Frm_EntretienEffectue
+        Dim hConfirme As EventHandler = Sub() frmEntretien.btnEnregistrer.PerformClick()
+        AddHandler frmEntretien.Shown, hConfirme
+
+        Using frm As New Frm_Alertes
+            frm.Show()
+            frm.ChkBox_AutresAlertes.CheckState = CheckState.Unchecked
+            frm.dgvAlertes.Rows(0).Selected = True
+            frm.btnShowProvAlerte.PerformClick()
+            Assert.Equal(0, frm.dgvAlertes.Rows.Count)
+        End Using
+        RemoveHandler frmEntretien.Shown, hConfirme
+
+        Assert.Equal("Vidange", RetUneValeurDBase("entDescription", "Entretiens", "", "String", False))
+        Assert.Equal(Today.AddMonths(6), CDate(RetUneValeurDBase("svNextDueDate", "ServicesVehicules", "", "Date", False)))
+        Assert.Equal("0", RetUneValeurDBase("COUNT(*)", "Alertes", "WHERE alTypeAlerte = 'ENTRET'", "Int", False))
     End Sub
 
     ' Daily update: when the last update is older than today, every active vehicle's alerts are

@@ -17,6 +17,21 @@ Public Class PersonnelTests
         AddHandler Application.Idle, h
     End Sub
 
+    ' The button of an open message box whose text is sTexte ("Yes", "OK"), if any.
+    Private Function Bouton(ByVal sTexte As String) As Button
+        For Each f As Form In Application.OpenForms
+            File.AppendAllText("/tmp/pers_threadex.txt", "FORM " & f.Name & " " & f.Text & " : " & String.Join(",", f.Controls.Cast(Of Control).Select(Function(c) c.GetType.Name & "=" & c.Text)) & vbLf) 'DEBUGTMP
+            For Each c As Control In f.Controls
+                If TypeOf c Is Button AndAlso c.Visible AndAlso c.Text.Replace("&", "") = sTexte Then Return CType(c, Button)
+            Next
+        Next
+        Return Nothing
+    End Function
+
+    Private Sub Repondre(ByVal sTexte As String)
+        Quand(Function() Bouton(sTexte) IsNot Nothing, Sub() Bouton(sTexte).PerformClick())
+    End Sub
+
     Private Function Valeur(ByVal sRequete As String) As String
         Dim Reader As Object = Nothing
         LectureFBReader(Reader, sRequete)
@@ -25,10 +40,19 @@ Public Class PersonnelTests
         Reader.Close()
     End Function
 
+    ' Picks the entry of a key in one of the add/edit windows' lists.
+    Private Sub Choisir(ByVal Liste As ComboBox, ByVal iCle As Integer)
+        For i As Integer = 0 To Liste.Items.Count - 1
+            If CInt(CType(Liste.Items(i), ValueDescriptionPair).Value) = iCle Then Liste.SelectedIndex = i
+        Next
+    End Sub
+
     ' A fresh database, the workstation settings at the defaults Frm_Main's Load gives an empty
     ' config.cfg (widths 100, columns and boxes ticked), and the settings folder.
-    Private Sub NouvelleBaseEtConfig()
-        Directory.CreateDirectory(Path.Combine(NouvelleBase(), "VehicleFleetManager"))
+    Private Function NouvelleBaseEtConfig() As String
+        NouvelleBaseEtConfig = NouvelleBase()
+        AddHandler Application.ThreadException, Sub(o, ev) File.AppendAllText("/tmp/pers_threadex.txt", "THREADEX:" & ev.Exception.ToString & vbLf) 'DEBUGTMP
+        Directory.CreateDirectory(Path.Combine(NouvelleBaseEtConfig, "VehicleFleetManager"))
         For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
             If Not Champ.FieldType Is GetType(Integer) OrElse Not Champ.Name Like "g#*" Then Continue For
             If Champ.Name Like "g*LargColonne*" Then
@@ -39,10 +63,10 @@ Public Class PersonnelTests
                 Champ.SetValue(Nothing, 1)
             End If
         Next
-    End Sub
+    End Function
 
-    ' The employee list is shown and closed around each test; closing a dialog leaves a
-    ' WindowsFormsSynchronizationContext under which FermetureDBase never returns.
+    ' Closes the windows left open; a dialog leaves a WindowsFormsSynchronizationContext under
+    ' which FermetureDBase never returns.
     Private Sub Fermer()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
@@ -51,53 +75,165 @@ Public Class PersonnelTests
         FermetureDBase()
     End Sub
 
-    ' Adds an employee through Frm_Personnel's Ajouter and the edit window; returns its coNoSeq.
-    Public sTrace As String = ""
-    Private Function AjouterEmploye(ByVal sNom As String, ByVal bConducteur As Boolean) As Integer
+    Private Function AjouterVehicule(ByVal sNumero As String) As Integer
+        ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele, veAnneeFabrication) VALUES ('" & sNumero & "', 'Ford', 'F150', '2020')")
+        Return CInt(Valeur("SELECT MAX(veNoSeq) FROM Vehicules"))
+    End Function
+
+    ' Adds an employee through Frm_Personnel's Ajouter and the edit window; the list then points
+    ' at him. Returns his coNoSeq.
+    Private Function AjouterEmploye(ByVal sNom As String) As Integer
         Quand(Function() Formes.Frm_PersonnelAjoutModif.Visible, Sub()
-                                                                     With Formes.Frm_PersonnelAjoutModif
-                                                                         .Txt_Feuille4.Text = "Luc"
-                                                                         .Txt_Feuille5.Text = sNom
-                                                                         .ChkBox1.Checked = bConducteur
-                                                                         sTrace &= "avant;"
-                                                                         Try
-                                                                         .Enregistrer()
-                                                                         Catch ex As Exception
-                                                                         sTrace &= ex.ToString
-                                                                         End Try
-                                                                         sTrace &= "apres;"
-                                                                     End With
+                                                                     Formes.Frm_PersonnelAjoutModif.Txt_Feuille4.Text = "Luc"
+                                                                     Formes.Frm_PersonnelAjoutModif.Txt_Feuille5.Text = sNom
+                                                                     Formes.Frm_PersonnelAjoutModif.Enregistrer()
                                                                  End Sub)
-        sTrace &= "show;"
         Formes.Frm_Personnel.AjouterEnreg()
         Return Formes.Frm_Personnel.NoSeqEnCours
     End Function
 
-    ' An employee is added (the list points at him), then given an expired licence: the save
-    ' updates the row and UpdateAlertes raises his PERMCO alert.
+    ' An employee is added and shown in the list, then given an expired licence: the save
+    ' updates his row and UpdateAlertes raises his PERMCO alert.
     <Fact>
     Public Sub UnEmployeEstAjoutePuisModifie()
         NouvelleBaseEtConfig()
         Try
             Formes.Frm_Personnel.Show()
-            Dim iNoSeq As Integer = AjouterEmploye("Tremblay", True)
-            File.WriteAllText("/tmp/pers_trace.txt", iNoSeq & "/" & Valeur("SELECT COUNT(*) FROM Conducteurs") & "/" & Formes.Frm_Personnel.DataGridView1.Rows.Count & "/" & Formes.Frm_PersonnelAjoutModif.Visible & "/" & gsQueryEnCours & sTrace)
-            Assert.Equal("Luc|Tremblay|1|0", Valeur("SELECT coPrenom || '|' || coNom || '|' || coIsConducteur || '|' || coInactif FROM Conducteurs WHERE coNoSeq = " & iNoSeq))
+            Dim iEmploye As Integer = AjouterEmploye("Tremblay")
+            Assert.Equal("Luc|Tremblay|1|0", Valeur("SELECT coPrenom || '|' || coNom || '|' || coIsConducteur || '|' || coInactif FROM Conducteurs WHERE coNoSeq = " & iEmploye))
             Assert.Equal("TREMBLAY, Luc", Formes.Frm_Personnel.DataGridView1.SelectedRows(0).Cells(1).Value.ToString)
 
             Quand(Function() Formes.Frm_PersonnelAjoutModif.Visible, Sub()
-                                                                         With Formes.Frm_PersonnelAjoutModif
-                                                                             .Txt_Feuille23.Text = "T1234"
-                                                                             .DateTimePicker24.Checked = True
-                                                                             .DateTimePicker24.Value = Today.AddDays(-3)
-                                                                             .Enregistrer()
-                                                                         End With
+                                                                         Formes.Frm_PersonnelAjoutModif.Txt_Feuille23.Text = "T1234"
+                                                                         Formes.Frm_PersonnelAjoutModif.DateTimePicker24.Checked = True
+                                                                         Formes.Frm_PersonnelAjoutModif.DateTimePicker24.Value = Today.AddDays(-3)
+                                                                         Formes.Frm_PersonnelAjoutModif.Enregistrer()
                                                                      End Sub)
             Formes.Frm_Personnel.ModifierEnreg()
-            Assert.Equal("T1234", Valeur("SELECT coNoPermis FROM Conducteurs WHERE coNoSeq = " & iNoSeq))
-            Assert.Equal(Today.AddDays(-3), CDate(Valeur("SELECT alDateRef FROM Alertes WHERE alTypeAlerte = 'PERMCO' AND alNoConducteur = " & iNoSeq)))
+            Assert.Equal("T1234", Valeur("SELECT coNoPermis FROM Conducteurs WHERE coNoSeq = " & iEmploye))
+            Assert.Equal(Today.AddDays(-3), CDate(Valeur("SELECT alDateRef FROM Alertes WHERE alTypeAlerte = 'PERMCO' AND alNoConducteur = " & iEmploye)))
         Finally
             Fermer()
+        End Try
+    End Sub
+
+    ' From the employee's tpVehiculesConduits tab, he is marked driver of a vehicle since today
+    ' (no end): VehiculesConduits gets the row and the tab lists it.
+    <Fact>
+    Public Sub UnEmployeEstMarqueConducteurDUnVehicule()
+        NouvelleBaseEtConfig()
+        Try
+            Dim iVehicule As Integer = AjouterVehicule("101")
+            Formes.Frm_Personnel.Show()
+            Dim iEmploye As Integer = AjouterEmploye("Tremblay")
+            Formes.Frm_Personnel.TabControl1.SelectedTab = Formes.Frm_Personnel.tpVehiculesConduits
+
+            Quand(Function() Formes.Frm_VehiculesConduitsAjoutModif.Visible, Sub()
+                                                                                 Choisir(Formes.Frm_VehiculesConduitsAjoutModif.ComboBox0, iVehicule)
+                                                                                 Formes.Frm_VehiculesConduitsAjoutModif.DateTimePicker3.Checked = False
+                                                                                 Formes.Frm_VehiculesConduitsAjoutModif.Enregistrer()
+                                                                             End Sub)
+            Formes.Frm_Personnel.AjouterVehiculesConduits()
+            Assert.Equal(iVehicule & "|" & iEmploye & "|" & Today.ToString("yyyy-MM-dd") & "|", Valeur("SELECT vcNoVehicule || '|' || vcNoConducteur || '|' || CAST(vcDateDebut AS DATE) || '|' || COALESCE(vcDateFin, '') FROM VehiculesConduits"))
+            Assert.Equal("101 - Ford/F150/2020", Formes.Frm_Personnel.dgvVehiculesConduits.Rows(0).Cells(0).Value.ToString)
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
+    ' From the employee's tpAccidents tab, an accident with a vehicle is recorded for him.
+    <Fact>
+    Public Sub UnAccidentEstAjouteAUnConducteur()
+        NouvelleBaseEtConfig()
+        Try
+            Dim iVehicule As Integer = AjouterVehicule("101")
+            Formes.Frm_Personnel.Show()
+            Dim iEmploye As Integer = AjouterEmploye("Tremblay")
+            Formes.Frm_Personnel.TabControl1.SelectedTab = Formes.Frm_Personnel.tpAccidents
+
+            Quand(Function() Formes.Frm_AccidentsAjoutModif.Visible, Sub()
+                                                                         Choisir(Formes.Frm_AccidentsAjoutModif.ComboBox0, iVehicule)
+                                                                         Formes.Frm_AccidentsAjoutModif.Txt_Feuille3.Text = "R-77"
+                                                                         Formes.Frm_AccidentsAjoutModif.Enregistrer()
+                                                                     End Sub)
+            Formes.Frm_Personnel.AjouterAccidents()
+            Assert.Equal(iVehicule & "|" & iEmploye & "|R-77", Valeur("SELECT acNoVehicule || '|' || acNoConducteur || '|' || acRef1 FROM Accidents"))
+            Assert.Equal("R-77", Formes.Frm_Personnel.dgvAccidents.Rows(0).Cells(2).Value.ToString)
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
+    ' From the employee's tpDocuments tab, a file is attached to him (FichiersConducteurs).
+    <Fact>
+    Public Sub UnFichierEstJointAUnConducteur()
+        NouvelleBaseEtConfig()
+        Try
+            Formes.Frm_Personnel.Show()
+            Dim iEmploye As Integer = AjouterEmploye("Tremblay")
+            Formes.Frm_Personnel.TabControl1.SelectedTab = Formes.Frm_Personnel.tpDocuments
+
+            Quand(Function() Formes.Frm_FichiersConducteursAjoutModif.Visible, Sub()
+                                                                                   Formes.Frm_FichiersConducteursAjoutModif.Txt_Feuille1.Text = "Permis"
+                                                                                   Formes.Frm_FichiersConducteursAjoutModif.Txt_Feuille2.Text = "/tmp/permis.pdf"
+                                                                                   Formes.Frm_FichiersConducteursAjoutModif.Enregistrer()
+                                                                               End Sub)
+            Formes.Frm_Personnel.AjouterFichiersConducteurs()
+            Assert.Equal(iEmploye & "|Permis|/tmp/permis.pdf", Valeur("SELECT fcNoConducteurs || '|' || fcTitre || '|' || fcChemin FROM FichiersConducteurs"))
+            Assert.Equal("Permis", Formes.Frm_Personnel.dgvFichiersConducteurs.Rows(0).Cells(1).Value.ToString)
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
+    ' Two employees are selected for deletion: the one still driving a vehicle is kept (the
+    ' refusal is shown), the other one is deleted.
+    <Fact>
+    Public Sub UnEmployeReferenceNEstPasSupprime()
+        NouvelleBaseEtConfig()
+        Try
+            Dim iVehicule As Integer = AjouterVehicule("101")
+            Formes.Frm_Personnel.Show()
+            Dim iReference As Integer = AjouterEmploye("Tremblay")
+            Dim iLibre As Integer = AjouterEmploye("Gagnon")
+            ExecuteQuery("INSERT INTO VehiculesConduits (vcNoVehicule, vcNoConducteur) VALUES (" & iVehicule & ", " & iReference & ")")
+
+            Formes.Frm_Personnel.DataGridView1.SelectAll()
+            Repondre("Yes")
+            Repondre("OK")
+            Formes.Frm_Personnel.btnSupprimer.PerformClick()
+            Assert.Equal(iReference.ToString, Valeur("SELECT LIST(coNoSeq) FROM Conducteurs"))
+            Assert.Equal(1, Formes.Frm_Personnel.DataGridView1.Rows.Count)
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
+    ' From Frm_Main's tpDocuments tab, a document is attached to the current vehicle
+    ' (FichiersVehicules) and listed there.
+    <Fact>
+    Public Sub UnDocumentEstJointAUnVehiculeDepuisLOnglet()
+        Dim sDossier As String = NouvelleBaseEtConfig()
+        Dim iVehicule As Integer = AjouterVehicule("101")
+        ' Frm_Main's Load reads the workstation settings from the user's folder: the same data folder.
+        WriteFile(Path.Combine(sDossier, "VehicleFleetManager", "config.cfg"), gTablFichier)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", sDossier)
+        Try
+            Formes.Frm_Main.Show()
+            Formes.Frm_Main.TabControl1.SelectedTab = Formes.Frm_Main.tpDocuments
+            Assert.Equal(iVehicule, Formes.Frm_Main.NoSeqEnCours)
+
+            Quand(Function() Formes.Frm_FichiersVehiculesAjoutModif.Visible, Sub()
+                                                                                 Formes.Frm_FichiersVehiculesAjoutModif.Txt_Feuille1.Text = "Immatriculation"
+                                                                                 Formes.Frm_FichiersVehiculesAjoutModif.Txt_Feuille2.Text = "/tmp/immatriculation.pdf"
+                                                                                 Formes.Frm_FichiersVehiculesAjoutModif.Enregistrer()
+                                                                             End Sub)
+            Formes.Frm_Main.AjouterFichiersVehicules()
+            Assert.Equal(iVehicule & "|Immatriculation", Valeur("SELECT fvNoVehicule || '|' || fvTitre FROM FichiersVehicules"))
+            Assert.Equal("Immatriculation", Formes.Frm_Main.dgvFichiersVehicules.Rows(0).Cells(1).Value.ToString)
+        Finally
+            Fermer()
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Nothing)
         End Try
     End Sub
 
