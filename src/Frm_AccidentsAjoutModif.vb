@@ -498,7 +498,7 @@ Public Class Frm_AccidentsAjoutModif
 
     End Sub
 
-    Private Sub btnSelVehicule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelVehicule.Click
+    Private Sub btnSelVehicule_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim loop1 As Integer
 
         ' No list item is expected to carry this key. If the selection dialog leaves it unchanged,

@@ -203,7 +203,9 @@ Public Class Frm_AutresFraisListeGlobale
                     .Sort(sSortColonne, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
-            If bMiseEnFormeVisuelle = True Then
+            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
+            ' layout is applied again whenever the key column is back under its own name.
+            If bMiseEnFormeVisuelle = True Or .Columns(13).Name <> "NoSeq" Then
                 .Columns(0).HeaderText = "Date"
 
                 .Columns(0).DefaultCellStyle.Format = "d"

@@ -646,8 +646,8 @@ Public Class Frm_DetailEntretienAjoutModif
                 Frm_Main.RefreshDatagridDetailEntretien(Frm_Main.NoSeqEnCoursEntretien, False, False, False, False, 0, Frm_Main.NoSeqEnCoursDetailEntretien)
             End If
         End If
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -832,8 +832,8 @@ Public Class Frm_DetailEntretienAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub RadioButton10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton10_1.CheckedChanged, RadioButton10_2.CheckedChanged, RadioButton10_3.CheckedChanged, RadioButton10_4.CheckedChanged

@@ -250,8 +250,8 @@ Public Class Frm_EntretienAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Function RetQueryINSERTINTO() As String
@@ -315,8 +315,8 @@ Public Class Frm_EntretienAjoutModif
             UpdateAjoutReleveOdo(gActionEntretienEnCours, "RE", gNoSeqEntretienEnCours, DateTimePicker0.Value, ConvertNombreValide(Txt_Feuille5.Text), NoVehiculeEnCours)
         End If
         UpdateAlertes(NoVehiculeEnCours)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Frm_EntretienAjoutModif_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged

@@ -470,8 +470,8 @@ Public Class Frm_Entretiens
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub ml_UpdateControls()
@@ -510,8 +510,8 @@ Public Class Frm_Entretiens
                 ' even when several rows are selected.
                 gNoEntretienSelEnCours = NoSeqEnCours
             End If
-            Me.Dispose()
             Me.Close()
+            Me.Dispose()
         Else
             MsgBox(ml_string(2254, "Vous devez sélectionner un entretien!"), MsgBoxStyle.Exclamation, ml_string(571, "Attention"))
         End If
@@ -522,8 +522,8 @@ Public Class Frm_Entretiens
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Frm_Entretiens_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -322,8 +322,8 @@ contchamp4:
     '---------------------------------------------------------------------------------------------------------------------
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
 
-        Me.Dispose()    'Détruit l'objet et libère la mémoire
         Me.Close()
+        Me.Dispose()    'Détruit l'objet et libère la mémoire
 
     End Sub
 
@@ -421,8 +421,8 @@ contchamp4:
 
         End If
         'Ferme l'objet en cours
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -430,15 +430,17 @@ contchamp4:
     '----------------------- KeyPress --> Sert à aller directement à la sub Enregistrer si appui sur "Enter" ------------
     '---------------------------------------------------------------------------------------------------------------------
 
-    Private Sub Txt_Feuille0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille0.KeyPress
+    ' These are not joined to their text boxes: with KeyPreview the form's KeyPress already saves on
+    ' Enter, and joined here as well one Enter saved the record twice.
+    Private Sub Txt_Feuille0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = ChrW(Keys.Enter) Then Enregistrer()
     End Sub
 
-    Private Sub Txt_Feuille2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille4.KeyPress
+    Private Sub Txt_Feuille2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = ChrW(Keys.Enter) Then Enregistrer()
     End Sub
 
-    Private Sub Txt_Feuille4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille5.KeyPress
+    Private Sub Txt_Feuille4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = ChrW(Keys.Enter) Then Enregistrer()
     End Sub
 

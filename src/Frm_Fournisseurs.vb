@@ -577,8 +577,8 @@ Public Class Frm_Fournisseurs
     '---Boutons de la fenêtre principale---------------------------------------------------------------------------------------------------
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     '####################################################################################################################################################
@@ -666,8 +666,8 @@ Public Class Frm_Fournisseurs
         ' until a supplier is shown. The choice is handed back through gNoFournisseurSelEnCours.
         If NoSeqEnCours > 0 Then
             gNoFournisseurSelEnCours = NoSeqEnCours
-            Me.Dispose()
             Me.Close()
+            Me.Dispose()
         Else
             MsgBox(MLString.ml_string(2266, "Vous devez sélectionner un fournisseur!"), MsgBoxStyle.Exclamation, MLString.ml_string(571, "Attention"))
         End If
@@ -678,8 +678,8 @@ Public Class Frm_Fournisseurs
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Txt_Rech2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Rech2.TextChanged

@@ -35,8 +35,8 @@ Public Class Frm_GestionColonnesAccidents
 
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -83,8 +83,8 @@ Public Class Frm_GestionColonnesAccidents
     ''' Leaves the globals and the file untouched, so the previous choices stay in force.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
 End Class

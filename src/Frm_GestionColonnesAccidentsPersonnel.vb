@@ -42,8 +42,8 @@ Public Class Frm_GestionColonnesAccidentsPersonnel
 
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -90,8 +90,8 @@ Public Class Frm_GestionColonnesAccidentsPersonnel
     ''' Closes without touching the globals or the file, so the previous choices are kept.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
 End Class

@@ -69,8 +69,8 @@ Public Class Frm_GestionColonnesAutresFrais
         ' these eight.
         Module1.WriteFile(Module1.sCheminApplicationDataFolder + "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -150,8 +150,8 @@ Public Class Frm_GestionColonnesAutresFrais
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 

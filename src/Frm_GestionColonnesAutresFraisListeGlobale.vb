@@ -100,8 +100,8 @@ Public Class Frm_GestionColonnesAutresFraisListeGlobale
         ' as it stands in memory.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -141,7 +141,7 @@ Public Class Frm_GestionColonnesAutresFraisListeGlobale
     ''' values.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -54,8 +54,8 @@ Public Class Frm_GestionColonnesDetailEntretienListeGlobale
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
 
-        Dispose()
         Close()
+        Dispose()
 
     End Sub
 
@@ -114,8 +114,8 @@ Public Class Frm_GestionColonnesDetailEntretienListeGlobale
     ''' Nothing is written, so the globals and config.cfg keep their earlier values.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
 End Class

@@ -50,8 +50,8 @@ Public Class Frm_GestionColonnesDetailWorkOrdersListeGlobale
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
 
-        Dispose()
         Close()
+        Dispose()
 
     End Sub
 
@@ -116,8 +116,8 @@ Public Class Frm_GestionColonnesDetailWorkOrdersListeGlobale
     ''' Nothing is written, so the globals and config.cfg keep their previous values.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
 End Class

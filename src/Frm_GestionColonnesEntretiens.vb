@@ -92,8 +92,8 @@ Public Class Frm_GestionColonnesEntretiens
         ' The whole gTablFichier array is passed, so its other slots must already hold their
         ' current values.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
-        Dispose()
         Close()
+        Dispose()
 
     End Sub
 
@@ -173,6 +173,6 @@ Public Class Frm_GestionColonnesEntretiens
     ''' The shared flags and the file stay as they were.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Dispose() : Close()
+        Close() : Dispose()
     End Sub
 End Class

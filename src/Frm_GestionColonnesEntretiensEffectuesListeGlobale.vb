@@ -99,8 +99,8 @@ Public Class Frm_GestionColonnesEntretiensEffectuesListeGlobale
         'Ecrire dans le fichier 
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -195,7 +195,7 @@ Public Class Frm_GestionColonnesEntretiensEffectuesListeGlobale
     ''' discarded.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -34,8 +34,8 @@ Public Class Frm_GestionColonnesFichiersConducteurs
         gTablFichier(236) = g236ColonneFichiersConducteurs2.ToString
         gTablFichier(237) = g237ColonneFichiersConducteurs3.ToString
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
         Enregistrer()
@@ -81,7 +81,7 @@ Public Class Frm_GestionColonnesFichiersConducteurs
     ''' Closes without touching the globals or the file, so the last saved choices remain.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -32,8 +32,8 @@ Public Class Frm_GestionColonnesFichiersVehicules
         gTablFichier(228) = g228ColonneFichiersVehicules2.ToString
         gTablFichier(229) = g229ColonneFichiersVehicules3.ToString
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
         Enregistrer()
@@ -80,7 +80,7 @@ Public Class Frm_GestionColonnesFichiersVehicules
     ''' Closes without saving anything.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -66,8 +66,8 @@ Public Class Frm_GestionColonnesListeVehicules
         ' current values.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
 
     End Sub
@@ -138,7 +138,7 @@ Public Class Frm_GestionColonnesListeVehicules
     ''' Cancel leaves both the globals and config.cfg as they were.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

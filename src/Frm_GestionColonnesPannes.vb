@@ -74,8 +74,8 @@ Public Class Frm_GestionColonnesPannes
         ' The whole array is rewritten, so other settings keep whatever gTablFichier holds now.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
 
     End Sub
@@ -154,7 +154,7 @@ Public Class Frm_GestionColonnesPannes
     ''' Cancel writes nothing and leaves the globals as they were.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

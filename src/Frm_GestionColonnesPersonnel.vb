@@ -58,8 +58,8 @@ Public Class Frm_GestionColonnesPersonnel
         ' Ecriture dans le fichier config.cfg
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -127,7 +127,7 @@ Public Class Frm_GestionColonnesPersonnel
     ''' Closes without touching the globals or config.cfg, so the earlier choices stay in effect.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -71,8 +71,8 @@ Public Class Frm_GestionColonnesPieces
         ' Ecriture dans le fichier config.cfg
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -155,7 +155,7 @@ Public Class Frm_GestionColonnesPieces
     ''' effect.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

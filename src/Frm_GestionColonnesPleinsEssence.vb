@@ -113,8 +113,8 @@ Public Class Frm_GestionColonnesPleinsEssence
         ' Writes the whole gTablFichier to config.cfg, so every other setting held in the array is
         ' written along with these flags.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
@@ -219,7 +219,7 @@ Public Class Frm_GestionColonnesPleinsEssence
     ''' Leaves the globals and the file untouched, so any boxes changed in this window are dropped.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -143,8 +143,8 @@ Public Class Frm_GestionColonnesPleinsEssenceListeGlobale
         ' it holds is saved again with its current value. The shared flags are already updated
         ' before this write runs.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
@@ -279,7 +279,7 @@ Public Class Frm_GestionColonnesPleinsEssenceListeGlobale
     ''' dialog opened.
     ''' </summary>
     Private Sub btnAnnuler_Click(sender As System.Object, e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -89,8 +89,8 @@ Public Class Frm_GestionColonnesPneus
         ' fails.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
@@ -173,7 +173,7 @@ Public Class Frm_GestionColonnesPneus
     ''' Leaves the globals and the file untouched, so the next opening shows the previous choices.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 End Class

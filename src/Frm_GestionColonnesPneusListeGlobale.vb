@@ -126,8 +126,8 @@ Public Class Frm_GestionColonnesPneusListeGlobale
         ' The whole shared array is passed, so the other settings it holds are written along with
         ' these fifteen.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -253,7 +253,7 @@ Public Class Frm_GestionColonnesPneusListeGlobale
     ''' Cancel leaves the globals and the file unchanged, since only Enregistrer writes them.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 End Class

@@ -70,8 +70,8 @@ Public Class Frm_GestionColonnesProgrammeEntretienGlobal
         ' with its current value.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnEnregistrer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
@@ -140,7 +140,7 @@ Public Class Frm_GestionColonnesProgrammeEntretienGlobal
     ''' Nothing is written here, and the globals keep the values they had when the form opened.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

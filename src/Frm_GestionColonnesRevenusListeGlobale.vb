@@ -116,8 +116,8 @@ Public Class Frm_GestionColonnesRevenusListeGlobale
         ' The whole table is written, so every other setting held in gTablFichier is saved again
         ' along with the seventeen column flags.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
         Enregistrer()
@@ -231,7 +231,7 @@ Public Class Frm_GestionColonnesRevenusListeGlobale
     ''' their previous values.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -36,8 +36,8 @@ Public Class Frm_GestionColonnesVehiculesConduits
         ' "0") are saved along with every other setting it holds.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
 
     End Sub
@@ -89,8 +89,8 @@ Public Class Frm_GestionColonnesVehiculesConduits
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 End Class

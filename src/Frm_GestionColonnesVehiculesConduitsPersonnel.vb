@@ -36,8 +36,8 @@ Public Class Frm_GestionColonnesVehiculesConduitsPersonnel
         ' "1" or "0", apart from slots 214 to 217 of the general view.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
 
     End Sub
@@ -89,8 +89,8 @@ Public Class Frm_GestionColonnesVehiculesConduitsPersonnel
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 End Class

@@ -80,8 +80,8 @@ Public Class Frm_GestionColonnesWorkOrders
         ' in-memory value, not only these eleven.
         WriteFile(sCheminApplicationDataFolder & "\" & "VehicleFleetManager" & "\" & "config.cfg", gTablFichier)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
     Private Sub btnEnregistrer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
@@ -172,8 +172,8 @@ Public Class Frm_GestionColonnesWorkOrders
     ''' Nothing is written: the globals and the config file keep their earlier values.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
 End Class

@@ -118,8 +118,8 @@ Public Class Frm_GestionColonnesWorkOrdersListeGlobale
         ' The whole gTablFichier array is passed, so every other setting it holds is written back
         ' along with these sixteen slots.
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
@@ -230,7 +230,7 @@ Public Class Frm_GestionColonnesWorkOrdersListeGlobale
     ''' dropped.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class

@@ -554,8 +554,8 @@ Public Class Frm_GestionGroupesVE
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Dispose()
         Me.Close()
+        Dispose()
 
     End Sub
 

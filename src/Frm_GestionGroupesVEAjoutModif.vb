@@ -288,8 +288,8 @@ Public Class Frm_GestionGroupesVEAjoutModif
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -352,8 +352,8 @@ Public Class Frm_GestionGroupesVEAjoutModif
             Call RetQueryUPDATE()
             Frm_GestionGroupesVE.RefreshGrid(True, True, False, False, 0, 0)
         End If
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 

@@ -19,8 +19,8 @@ Public Class Frm_InfoConnexion
 
             WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-            Dispose()
             Close()
+            Dispose()
 
 
             ' The restart notice is shown only when the form was opened from the menu.
@@ -47,8 +47,8 @@ Public Class Frm_InfoConnexion
         If bProvLoadApp = True Then
             End
         Else
-            Dispose()
             Close()
+            Dispose()
         End If
     End Sub
 

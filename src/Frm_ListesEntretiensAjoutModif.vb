@@ -245,8 +245,8 @@ Public Class Frm_ListesEntretiensAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Function RetQueryINSERTINTO() As String
@@ -297,8 +297,8 @@ Public Class Frm_ListesEntretiensAjoutModif
             Call Frm_ListesEntretiens.RefreshGrid(True, True, False, False, 0, 0)
         End If
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 

@@ -44,8 +44,6 @@ Partial Public Class Frm_Main
         End If
         'Issue no seq du premier enreg sélectionné dans le datagrid
         If dgvDetailPannes.SelectedRows.Count > 0 Then
-            ' "NoSeq" exists only after a refresh with bMiseEnFormeVisuelle = True renames column
-            ' 5. Without that pass the query column is still deNoSeq and this lookup fails.
             NoSeqEnCoursDetailPannes = dgvDetailPannes.SelectedRows(0).Cells("NoSeq").Value
         Else
             NoSeqEnCoursDetailPannes = 0
@@ -173,7 +171,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Then
+            If bMiseEnFormeVisuelle Or .Columns(5).Name <> "NoSeq" Then
 
                 ' Indexes follow the SELECT order, so reordering the query shifts every header,
                 ' format and width.

@@ -539,7 +539,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            If bMiseEnFormeVisuelle = True Or .Columns(7).Name <> "NoSeq" Then
                 .Columns(0).HeaderText = ml_string(1529, "Numéro")
                 .Columns(1).HeaderText = ml_string(1528, "Description")
                 .Columns(2).HeaderText = ml_string(1681, "Manufacturier")

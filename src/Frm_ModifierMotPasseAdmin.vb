@@ -30,8 +30,8 @@ Public Class Frm_ModifierMotPasseAdmin
         Dim msg2 As MsgBoxResult = MsgBox(ml_string(668, "Le mot de passe administrateur a été modifié avec succès!"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Vehicle Fleet Manager")
         Dim sResult2 As String = msg2.ToString
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click
@@ -39,8 +39,8 @@ Public Class Frm_ModifierMotPasseAdmin
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
 

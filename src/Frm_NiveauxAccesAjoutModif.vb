@@ -594,8 +594,8 @@ Public Class Frm_NiveauxAccesAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Public Function RetQueryINSERTINTO() As String
 
@@ -656,8 +656,8 @@ Public Class Frm_NiveauxAccesAjoutModif
             RetQueryUPDATE()
             Frm_NiveauxAcces.RefreshGrid(True, True, False, False, 0, 0)
         End If
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub Txt_Feuille0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille30.KeyPress
         If e.KeyChar = ChrW(Keys.Enter) Then

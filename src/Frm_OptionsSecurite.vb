@@ -65,8 +65,8 @@ Public Class Frm_OptionsSecurite
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Public Sub Enregistrer()
@@ -98,8 +98,8 @@ Public Class Frm_OptionsSecurite
         MsgBox(ml_string(713, "Vous devrez redémarrer le logiciel avant que les modifications ne prennent effets.  "), MsgBoxStyle.Question Or MsgBoxStyle.OkOnly, _
             ml_string(1747, "Attention!"))
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnEnregistrer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnregistrer.Click

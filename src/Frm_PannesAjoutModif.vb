@@ -284,8 +284,8 @@ Public Class Frm_PannesAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Close()
+        Me.Dispose()
     End Sub
 
     Public Function RetQueryINSERTINTO() As String
@@ -351,8 +351,8 @@ Public Class Frm_PannesAjoutModif
 
         UpdateAlertes(NoVehiculeEnCours, 0, True, False, False)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 

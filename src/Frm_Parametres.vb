@@ -73,8 +73,8 @@ Public Class Frm_Parametres
         If bValInitChkTriNumerique <> chkSortNumerically.Checked Then
             Frm_Main.RefreshGrid(True, False, False, True, 0, 0)
         End If
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
         ' While bProvLoadApp is set, Cancel ends the whole application instead of only closing the
@@ -82,8 +82,8 @@ Public Class Frm_Parametres
         If bProvLoadApp = True Then
             End
         End If
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 #End Region
 

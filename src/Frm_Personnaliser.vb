@@ -147,8 +147,8 @@ Public Class Frm_Personnaliser
         WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
         ' The message tells the user to restart for the changes to take effect.
         MsgBox(MLString.ml_string(2367, "Vous devrez redémarrer le logiciel pour que les modifications prennent effet."), MsgBoxStyle.Information, "Vehicle Fleet Manager").ToString()
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 #End Region
 
@@ -282,8 +282,8 @@ Public Class Frm_Personnaliser
     ''' Closes without touching the globals or the file, so nothing is saved.
     ''' </summary>
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 #End Region
 

@@ -755,8 +755,8 @@ Public Class Frm_Pieces
 
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub ml_UpdateControls()
@@ -789,16 +789,16 @@ Public Class Frm_Pieces
             Else
                 gNoPieceSelEnCours = NoSeqEnCours
             End If
-            Me.Dispose()
             Me.Close()
+            Me.Dispose()
         Else
             MsgBox(ml_string(2249, "Vous devez sélectionner une pièce!"), MsgBoxStyle.Exclamation, ml_string(571, "Attention"))
         End If
     End Sub
 
     Private Sub btnQuitter_Click(sender As System.Object, e As System.EventArgs) Handles btnQuitter.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnImportExcel_Click(sender As System.Object, e As System.EventArgs) Handles btnImportExcel.Click

@@ -357,8 +357,8 @@ Public Class Frm_PiecesAjoutModif
 
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Public Function RetQueryINSERTINTO() As String
         Dim sCmdSQL As String, sValues As String
@@ -433,8 +433,8 @@ Public Class Frm_PiecesAjoutModif
             Frm_Pieces.RefreshGrid(True, True, False, False, 0, 0)
         End If
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
     Private Sub Txt_Feuille0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Feuille0.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then

@@ -266,9 +266,10 @@ Public Class Frm_PneusListeGlobale
             End If
 
 
-            ' Headers, formats, widths and visibility are applied only when this is requested,
-            ' which happens on first display and after the column manager closes.
-            If bMiseEnFormeVisuelle = True Then
+            ' Headers, formats, widths and visibility are applied when this is requested, which
+            ' happens on first display and after the column manager closes, and under Mono, where a
+            ' new DataSource regenerates the columns, whenever the key column is back under its own name.
+            If bMiseEnFormeVisuelle = True Or .Columns(15).Name <> "NoSeq" Then
 
                 'Modifie les entêtes de colonnes
                 .Columns(0).HeaderText = MLString.ml_string(1617, "Date")

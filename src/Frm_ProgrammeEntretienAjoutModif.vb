@@ -327,8 +327,8 @@ Public Class Frm_ProgrammeEntretienAjoutModif
   End Sub
 
   Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-    Me.Dispose()
     Me.Close()
+    Me.Dispose()
   End Sub
 
   Public Function RetQueryINSERTINTO() As String
@@ -439,8 +439,8 @@ Public Class Frm_ProgrammeEntretienAjoutModif
       End If
     End If
 
-    Me.Dispose()
     Me.Close()
+    Me.Dispose()
 
   End Sub
 

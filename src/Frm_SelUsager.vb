@@ -599,8 +599,8 @@ LabelEnregistre:
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -624,8 +624,8 @@ LabelEnregistre:
 
             ' The result leaves only through gNoUsagerSelEnCours or gsNoUsagerMultiSelEnCours, and
             ' DialogResult is not set. Cancel leaves both globals unchanged.
-            Me.Dispose()
             Me.Close()
+            Me.Dispose()
         Else
             MsgBox(ml_string(2422, "Vous devez sélectionner un usager!"), MsgBoxStyle.Exclamation, ml_string(571, "Attention"))
         End If

@@ -131,8 +131,8 @@ Public Class Frm_SelectionFields
   End Sub
 
   Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-    Me.Dispose()
     Me.Close()
+    Me.Dispose()
   End Sub
 
   Private Sub btnAjouterImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjouterImage.Click

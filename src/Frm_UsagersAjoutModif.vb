@@ -499,8 +499,8 @@ Public Class Frm_UsagersAjoutModif
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Public Function RetQueryINSERTINTO(Optional ByRef bCancel As Boolean = False) As Object
@@ -586,8 +586,8 @@ Public Class Frm_UsagersAjoutModif
                 Frm_Usagers.RefreshGrid(True, False, False, False, 0, NouvNoSeq)    'Rafrîchir la grid
 
                 'Fermer la fenêtre
-                Me.Dispose()
                 Me.Close()
+                Me.Dispose()
             End If
         ElseIf gActionEnCours = Action.Modifier Then
             Call RetQueryUPDATE(bCancel)
@@ -596,8 +596,8 @@ Public Class Frm_UsagersAjoutModif
                 Frm_Usagers.RefreshGrid(True, True, False, False, 0, 0)   'Rafrîchir la grid
 
                 'Fermer la fenêtre
-                Me.Dispose()
                 Me.Close()
+                Me.Dispose()
             End If
         End If
     End Sub

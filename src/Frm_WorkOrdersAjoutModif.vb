@@ -302,8 +302,8 @@ Public Class Frm_WorkOrdersAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Public Function RetQueryINSERTINTO() As String
@@ -393,8 +393,8 @@ Public Class Frm_WorkOrdersAjoutModif
         'Ajouté le 21 janvier 2009:
         UpdateAlertes(NoVehiculeEnCours, 0L, True, False, False)
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 

@@ -1123,8 +1123,8 @@ Public Class Frm_WorkOrdersListeGlobale
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnModifierDetailWorkOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifierDetailWorkOrders.Click

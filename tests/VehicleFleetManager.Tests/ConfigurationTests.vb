@@ -233,7 +233,7 @@ Public Class ConfigurationTests
             Assert.False(Formes.Frm_Fournisseurs.btnAjouter.Enabled)
         Finally
             For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
-                If Champ.Name.StartsWith("gNA_") Then Champ.SetValue(Nothing, 0)
+                If Champ.Name.StartsWith("gNA_") And Champ.FieldType Is GetType(Integer) Then Champ.SetValue(Nothing, 0)
             Next
             gNoUsagerEnCours = 0
             Formes.Frm_Fournisseurs.Dispose()
@@ -261,7 +261,7 @@ Public Class ConfigurationTests
         Finally
             If t IsNot Nothing Then t.Stop()
             For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
-                If Champ.Name.StartsWith("gNA_") Then Champ.SetValue(Nothing, 0)
+                If Champ.Name.StartsWith("gNA_") And Champ.FieldType Is GetType(Integer) Then Champ.SetValue(Nothing, 0)
             Next
             gNoUsagerEnCours = 0
             frm.Dispose()

@@ -5,6 +5,8 @@ Public Class PersonnelTests
 
     Private ReadOnly Formes As VehicleFleetManager.My.MyProject.MyForms = VehicleFleetManager.My.MyProject.Forms
 
+    Private ReadOnly Attentes As New List(Of EventHandler)
+
     ' Runs action once, at the first idle moment of the message loop (of a dialog about to open)
     ' when pret() holds.
     Private Sub Quand(ByVal pret As Func(Of Boolean), ByVal action As System.Action)
@@ -14,13 +16,13 @@ Public Class PersonnelTests
                 RemoveHandler Application.Idle, h
                 action()
             End Sub
+        Attentes.Add(h)
         AddHandler Application.Idle, h
     End Sub
 
     ' The button of an open message box whose text is sTexte ("Yes", "OK"), if any.
     Private Function Bouton(ByVal sTexte As String) As Button
         For Each f As Form In Application.OpenForms
-            File.AppendAllText("/tmp/pers_threadex.txt", "FORM " & f.Name & " " & f.Text & " : " & String.Join(",", f.Controls.Cast(Of Control).Select(Function(c) c.GetType.Name & "=" & c.Text)) & vbLf) 'DEBUGTMP
             For Each c As Control In f.Controls
                 If TypeOf c Is Button AndAlso c.Visible AndAlso c.Text.Replace("&", "") = sTexte Then Return CType(c, Button)
             Next
@@ -51,7 +53,6 @@ Public Class PersonnelTests
     ' config.cfg (widths 100, columns and boxes ticked), and the settings folder.
     Private Function NouvelleBaseEtConfig() As String
         NouvelleBaseEtConfig = NouvelleBase()
-        AddHandler Application.ThreadException, Sub(o, ev) File.AppendAllText("/tmp/pers_threadex.txt", "THREADEX:" & ev.Exception.ToString & vbLf) 'DEBUGTMP
         Directory.CreateDirectory(Path.Combine(NouvelleBaseEtConfig, "VehicleFleetManager"))
         For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
             If Not Champ.FieldType Is GetType(Integer) OrElse Not Champ.Name Like "g#*" Then Continue For
@@ -65,9 +66,12 @@ Public Class PersonnelTests
         Next
     End Function
 
-    ' Closes the windows left open; a dialog leaves a WindowsFormsSynchronizationContext under
-    ' which FermetureDBase never returns.
+    ' Drops the answers a failed test left waiting and closes the windows left open; a dialog
+    ' leaves a WindowsFormsSynchronizationContext under which FermetureDBase never returns.
     Private Sub Fermer()
+        For Each h As EventHandler In Attentes
+            RemoveHandler Application.Idle, h
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             f.Close()
         Next
@@ -76,7 +80,7 @@ Public Class PersonnelTests
     End Sub
 
     Private Function AjouterVehicule(ByVal sNumero As String) As Integer
-        ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele, veAnneeFabrication) VALUES ('" & sNumero & "', 'Ford', 'F150', '2020')")
+        ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele, veAnneeFabrication, veOdoAchat, veCoutAchat, veTauxHoraireFacturation, veTransactLocMontantDefaut) VALUES ('" & sNumero & "', 'Ford', 'F150', '2020', 0, 0, 0, 0)")
         Return CInt(Valeur("SELECT MAX(veNoSeq) FROM Vehicules"))
     End Function
 
