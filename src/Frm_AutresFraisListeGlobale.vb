@@ -88,7 +88,7 @@ Public Class Frm_AutresFraisListeGlobale
         End If
 
         If DirectCast(ComboBox_Rech6.SelectedItem, ValueDescriptionPair).Value > 0 Then
-            sProvFournisseur = " AND paNoFournisseur = " & DirectCast(ComboBox_Rech6.SelectedItem, ValueDescriptionPair).Value.ToString & " "
+            sProvFournisseur = " AND afNoFournisseur = " & DirectCast(ComboBox_Rech6.SelectedItem, ValueDescriptionPair).Value.ToString & " "
         Else : sProvFournisseur = " "
         End If
 

@@ -523,8 +523,8 @@ Public Class Frm_FichiersConducteursAjoutModif
 
         ' Once disposed, this instance cannot be shown again, so each add or edit needs a new
         ' form.
-        Me.Dispose() ' v 2.5.137 ' Dispose cette feuille volontairement pour libérer de la place mémoire
         Me.Close()
+        Me.Dispose() ' v 2.5.137 ' Dispose cette feuille volontairement pour libérer de la place mémoire
 
     End Sub
 
@@ -724,8 +724,8 @@ Public Class Frm_FichiersConducteursAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose() ' v 2.5.137
         Me.Close()
+        Me.Dispose() ' v 2.5.137
     End Sub
 
 

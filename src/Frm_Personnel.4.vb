@@ -495,8 +495,8 @@ suite:
 
 #Region "btnAnnuler_Click"
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 #End Region
 
@@ -514,8 +514,8 @@ suite:
 
 #Region "btnQuitter_Click"
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 #End Region
 
@@ -529,8 +529,8 @@ suite:
         ' means nothing is shown, so the window stays open with a warning.
         If NoSeqEnCours > 0 Then
             gNoConducteurSelEnCours = NoSeqEnCours
-            Me.Dispose()
             Me.Close()
+            Me.Dispose()
         Else
             MsgBox(ml_string(2368, "Vous devez sélectionner un conducteur!"), MsgBoxStyle.Exclamation, ml_string(571, "Attention"))
         End If

@@ -474,7 +474,7 @@ Public Class Frm_PersonnelAjoutModif
             ' alone. Otherwise the grid moves to the new row and alerts are recalculated for it.
             If bProvFrm_VehiculesAjoutModif = True Or bProvFrm_PleinsEssenceAjoutModif = True Or bProvFrm_AutresFraisAjoutModif _
                         Or bProvFrm_VehiculesConduitsAjoutModif = True Or bProvFrm_WorkOrdersAjoutModif = True _
-                        Or bProvFrm_LivraisonsAjoutModif = True Then
+                        Or bProvFrm_LivraisonsAjoutModif = True Or bProvFrm_AccidentsAjoutModif = True Then
                 gNoConducteurSelEnCours = Me.NouvNoSeq
             Else
                 Frm_Personnel.RefreshGrid(True, False, False, False, 0, Me.NouvNoSeq)
@@ -1069,11 +1069,12 @@ Public Class Frm_PersonnelAjoutModif
     End Sub
     ''' <summary>
     ''' KeyPreview is set in the designer, so this handler sees Enter pressed in any control on the
-    ''' form.
+    ''' form. Handled: the text box's own KeyPress would otherwise save a second time.
     ''' </summary>
     Private Sub Frm_KeyPressAjoutModif_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(13) Then
             Call Enregistrer()
+            e.Handled = True
         End If
     End Sub
     '#########################################################################################################################################################

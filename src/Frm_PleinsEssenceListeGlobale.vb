@@ -123,10 +123,9 @@ Public Class Frm_PleinsEssenceListeGlobale
         End If
 
 
-        ' Province/state is matched on the displayed text rather than the key, so the description
-        ' is quoted with embedded quotes doubled.
+        ' Province/state holds the key of SF_EtatProv (sepNoSeq), as the fill-up form saves it.
         If CType(Me.ComboBox_Rech8.SelectedItem, ValueDescriptionPair).Value > 0 Then
-            sAjoutProvEtat = " AND peProvEtat = '" & Replace(Me.ComboBox_Rech8.Text, "'", "''") & "' "
+            sAjoutProvEtat = " AND peProvEtat = " & CType(Me.ComboBox_Rech8.SelectedItem, ValueDescriptionPair).Value.ToString & " "
         Else
             sAjoutProvEtat = " "
 

@@ -261,8 +261,8 @@ Public Class Frm_VehiculesConduitsAjoutModif
     End Sub
 
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Public Function RetQueryINSERTINTO() As String
@@ -340,8 +340,8 @@ Public Class Frm_VehiculesConduitsAjoutModif
                 Frm_Personnel.RefreshDatagridVehiculesConduits(NoConducteurEnCours, True, False, False, False, 0, 0)
             End If
         End If
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Txt_Feuille0_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles Txt_Feuille6.Enter, DateTimePicker1.Enter, DateTimePicker2_Time.Enter, DateTimePicker3.Enter, DateTimePicker4_Time.Enter
