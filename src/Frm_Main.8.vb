@@ -68,7 +68,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            If bMiseEnFormeVisuelle = True Or .Columns(5).Visible Then
                 .Columns(0).HeaderText = ml_string(1880, "Entretien")
                 .Columns(1).HeaderText = ml_string(1879, "Fréquence")
                 .Columns(2).HeaderText = ml_string(1878, "Exécuté le")

@@ -11,7 +11,7 @@ Public Class Frm_ProgrammeEntretienAjoutModif
   Public sTypeControleChampsEditable() As String 'Utilisés pour compléter typage tableau
   Public sValEnCoursChampsEditable() As String 'Utilisés pour update
 
-  Public Const NB_ChampsSpeciaux = 0
+  Public Const NB_ChampsSpeciaux = 1
   Public sNomChampsSpeciaux() As String
   Public sValChampsSpeciaux() As String
   Public sTypeChampsSpeciaux() As String
@@ -490,7 +490,7 @@ Public Class Frm_ProgrammeEntretienAjoutModif
       sValAjoutParDefautChampsEditable(5) = "1"
       sValAjoutParDefautChampsEditable(6) = "2"
       sValAjoutParDefautChampsEditable(7) = "500"
-      sValAjoutParDefautChampsEditable(8) = ""
+      sValAjoutParDefautChampsEditable(8) = Date.Today.ToString
       sValAjoutParDefautChampsEditable(9) = ""
 
       sTypeChampsEditable(0) = "texte"
@@ -514,11 +514,15 @@ Public Class Frm_ProgrammeEntretienAjoutModif
       sTypeControleChampsEditable(7) = "case_texte"
       sTypeControleChampsEditable(8) = "datetime_picker"
       sTypeControleChampsEditable(9) = "case_texte"
+      sNomChampsSpeciaux(0) = "svNoVehicule"
+      sTypeChampsSpeciaux(0) = "nombre0"   'Valeur précédée d'une espace : RetListeValuesINSERT retire une valeur spéciale d'un seul caractère
 
       If bProvFrm_ProgrammeEntretienListeGlobale Then
         Lbl_UniteDist1.Text = RetStrTypeOdometre(Frm_ProgrammeEntretienListeGlobale.NoSeqVehiculeEnCours)
+        sValChampsSpeciaux(0) = " " & Frm_ProgrammeEntretienListeGlobale.NoSeqVehiculeEnCours.ToString
       Else
         Lbl_UniteDist1.Text = RetStrTypeOdometre(Frm_Main.NoSeqEnCours)
+        sValChampsSpeciaux(0) = " " & Frm_Main.NoSeqEnCours.ToString
       End If
       Lbl_UniteDist2.Text = Lbl_UniteDist1.Text
       Lbl_UniteDist3.Text = Lbl_UniteDist1.Text & MLString.ml_string(2386, " avant l'expiration")

@@ -189,6 +189,7 @@ Partial Module Module1
                 gNA_CONFIG_ImportationDonnees = 3
                 gNA_CONFIG_ConnexionBaseDonnees = 3
                 gNA_CONFIG_WorkOrders = 3
+                gPasSuppressionEtEditionPourCeNA = False 'sinon l'administrateur garde l'interdiction de l'usager précédent (verrouillage)
                 ReaderFB.Close()
                 Return True
             Else

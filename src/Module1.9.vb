@@ -416,6 +416,17 @@ Partial Module Module1
 
     End Sub
 
+    'Sous Mono, un dialogue qui s'élimine (Dispose) avant de se fermer laisse désactivées les fenêtres
+    'qu'il avait désactivées : dès qu'aucun dialogue n'est ouvert, elles sont réactivées (Application.Idle)
+    Public Sub RetablirFenetresApresDialogue(ByVal sender As Object, ByVal e As EventArgs)
+        For Each Fenetre As Form In Application.OpenForms
+            If Fenetre.Modal Then Exit Sub
+        Next
+        For Each Fenetre As Form In Application.OpenForms
+            If Not Fenetre.Enabled Then Fenetre.Enabled = True
+        Next
+    End Sub
+
     'Mémorise les valeurs des champs de recherche au KeyDown
     Public Sub FormKeyDown(ByVal controls As Control.ControlCollection, _
                           ByVal NB_ChampsRecherche As Integer, _

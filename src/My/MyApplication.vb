@@ -56,6 +56,7 @@ Namespace My
         ''' created.
         ''' </summary>
         Private Sub MyApplication_Startup(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.StartupEventArgs) Handles Me.Startup
+            AddHandler System.Windows.Forms.Application.Idle, AddressOf RetablirFenetresApresDialogue
             Dim frmSelectLanguage As New SelectLanguage
             frmSelectLanguage.LoadSettingsAndShow(False)
             frmSelectLanguage.Dispose()

@@ -22,7 +22,7 @@ Public Class MaintenanceTests
     ''' in its list; access level 3 on the tabs.
     ''' </summary>
     Private Function VehiculeEnCours() As Integer
-        ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele, veAnneeFabrication, veInactif, veLectureOdometreEn) VALUES('V1', 'Ford', 'F150', '2020', 0, 1)")
+        ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele, veAnneeFabrication, veInactif, veLectureOdometreEn, veNbreJourRappelAssurance, veNbreJourRappelInspection, veNbreJourRappelPermis) VALUES('V1', 'Ford', 'F150', '2020', 0, 1, 30, 30, 30)")
         Dim NoVE As Integer = RetUneValeurDBase("MAX(veNoSeq)", "Vehicules", "", "INT", False)
         ExecuteQuery("INSERT INTO ReleveOdometre (roNoVehicule, roDate, roOdometre, roProv, roProvNoSeq) VALUES(" & NoVE.ToString & ", '01.01.2025', 1000, 'RO', 0)")
         gNA_VE_ProgrammeEntretien = 3
