@@ -98,7 +98,7 @@ Partial Public Class Frm_Main
 
       End If
 
-      If bMiseEnFormeVisuelle Then
+      If bMiseEnFormeVisuelle Or .Columns(4).Name <> sNomColonneNoSeq Then
         .Columns(0).HeaderText = MLString.ml_string(1612, "# Référence")
         .Columns(1).HeaderText = MLString.ml_string(1721, "Titre")
         .Columns(2).HeaderText = MLString.ml_string(37, "Fichier")

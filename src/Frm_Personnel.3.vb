@@ -64,7 +64,9 @@ Partial Public Class Frm_Personnel
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
+            ' layout is applied again whenever the key column 7 shows again.
+            If bMiseEnFormeVisuelle = True Or .Columns.Item(7).Visible Then
                 '-- format h1,h2:mm,x:ss,m/y,m/y h:nn, d, t, c0 à c9, n0 à n9 ()
 
                 For itemIndex = 0 To 6

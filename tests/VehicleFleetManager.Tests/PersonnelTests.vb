@@ -79,6 +79,7 @@ Public Class PersonnelTests
         FermetureDBase()
     End Sub
 
+    ' A vehicle with its amounts at 0, as its window saves them (Frm_Main's sheet formats them).
     Private Function AjouterVehicule(ByVal sNumero As String) As Integer
         ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele, veAnneeFabrication, veOdoAchat, veCoutAchat, veTauxHoraireFacturation, veTransactLocMontantDefaut) VALUES ('" & sNumero & "', 'Ford', 'F150', '2020', 0, 0, 0, 0)")
         Return CInt(Valeur("SELECT MAX(veNoSeq) FROM Vehicules"))
