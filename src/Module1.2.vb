@@ -176,7 +176,12 @@ Partial Module Module1
 
     Public Function GetLocaleInfo(ByVal Flag As GetLocaleInfoFlags) As String
         Dim sBuffer As String = Space(255)
-        GetLocaleInfoA(0, Flag, sBuffer, Len(sBuffer))
+        Try
+            GetLocaleInfoA(0, Flag, sBuffer, Len(sBuffer))
+        Catch ex As DllNotFoundException
+            'kernel32 n'existe pas hors de Windows : le format d'heure (seul demandé) de la culture en cours
+            Return Globalization.CultureInfo.CurrentCulture.DateTimeFormat.LongTimePattern
+        End Try
         Return sBuffer
     End Function
 
