@@ -232,9 +232,7 @@ Public Class ConfigurationTests
             Formes.Frm_Fournisseurs.Show()
             Assert.False(Formes.Frm_Fournisseurs.btnAjouter.Enabled)
         Finally
-            For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
-                If Champ.Name.StartsWith("gNA_") And Champ.FieldType Is GetType(Integer) Then Champ.SetValue(Nothing, 0)
-            Next
+            RetrieveAccessData("admin", "") ' (les niveaux de départ : contrôle total)
             gNoUsagerEnCours = 0
             Formes.Frm_Fournisseurs.Dispose()
             Formes.Frm_Usagers.Dispose()
@@ -260,10 +258,7 @@ Public Class ConfigurationTests
             Assert.True(RetrieveAccessData("admin", "Neuf-2024"))
         Finally
             If t IsNot Nothing Then t.Stop()
-            For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
-                If Champ.Name.StartsWith("gNA_") And Champ.FieldType Is GetType(Integer) Then Champ.SetValue(Nothing, 0)
-            Next
-            gNoUsagerEnCours = 0
+            gNoUsagerEnCours = 0 ' (RetrieveAccessData de l'administrateur a remis les niveaux de départ)
             frm.Dispose()
             FermetureDBase()
         End Try
