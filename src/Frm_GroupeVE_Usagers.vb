@@ -10,29 +10,6 @@ Public Class Frm_GroupeVE_Usagers
     ''' </summary>
     Public NoGroupeEnCours As Integer = 0
 
-    ''' <summary>
-    ''' Builds a command whose values are passed as OLE DB parameters, in the order of the "?"
-    ''' placeholders.
-    ''' </summary>
-    Private Function RetCommandeParam(ByVal mConn As OleDb.OleDbConnection, ByVal sQuery As String, ByVal ParamArray valeurs() As Object) As OleDb.OleDbCommand
-        Dim cmd As New OleDb.OleDbCommand(sQuery, mConn)
-        For Each oValeur As Object In valeurs
-            cmd.Parameters.AddWithValue("?", oValeur)
-        Next
-        Return cmd
-    End Function
-
-    Private Sub ExecuteQueryParam(ByVal sQuery As String, ByVal ParamArray valeurs() As Object)
-        Dim mConn As New OleDb.OleDbConnection(ConnStr)
-        Dim cmd As OleDb.OleDbCommand = RetCommandeParam(mConn, sQuery, valeurs)
-        mConn.Open()
-        cmd.Transaction = mConn.BeginTransaction
-        gsQueryEnCours = sQuery
-        cmd.ExecuteNonQuery()
-        cmd.Transaction.Commit()
-        mConn.Close()
-    End Sub
-
     Private Function RetValeurParam(ByVal sQuery As String, ByVal ParamArray valeurs() As Object) As Object
         Dim mConn As New OleDb.OleDbConnection(ConnStr)
         Dim cmd As OleDb.OleDbCommand = RetCommandeParam(mConn, sQuery, valeurs)

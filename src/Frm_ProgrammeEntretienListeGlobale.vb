@@ -116,23 +116,6 @@ Public Class Frm_ProgrammeEntretienListeGlobale
         mConn.Close()
     End Sub
 
-    ''' <summary>
-    ''' Runs one statement whose values are passed as OLE DB parameters.
-    ''' </summary>
-    Private Sub ExecuteQueryParam(ByVal sQuery As String, ByVal ParamArray valeurs() As Object)
-        Dim mConn As New OleDb.OleDbConnection(ConnStr)
-        Dim cmd As New OleDb.OleDbCommand(sQuery, mConn)
-        For Each oValeur As Object In valeurs
-            cmd.Parameters.AddWithValue("?", oValeur)
-        Next
-        mConn.Open()
-        cmd.Transaction = mConn.BeginTransaction
-        gsQueryEnCours = sQuery
-        cmd.ExecuteNonQuery()
-        cmd.Transaction.Commit()
-        mConn.Close()
-    End Sub
-
     Public Sub AjouterProgrammeEntretien()
         ' The new service belongs to a vehicle chosen first.
         gNoVehiculeSelEnCours = 9999999

@@ -416,6 +416,29 @@ Partial Module Module1
 
     End Sub
 
+    ''' <summary>
+    ''' Builds a command whose values are passed as OLE DB parameters, in the order of the "?"
+    ''' placeholders.
+    ''' </summary>
+    Public Function RetCommandeParam(ByVal mConn As OleDb.OleDbConnection, ByVal sQuery As String, ByVal ParamArray valeurs() As Object) As OleDb.OleDbCommand
+        Dim cmd As New OleDb.OleDbCommand(sQuery, mConn)
+        For Each oValeur As Object In valeurs
+            cmd.Parameters.AddWithValue("?", oValeur)
+        Next
+        Return cmd
+    End Function
+
+    Public Sub ExecuteQueryParam(ByVal sQuery As String, ByVal ParamArray valeurs() As Object)
+        Dim mConn As New OleDb.OleDbConnection(ConnStr)
+        Dim cmd As OleDb.OleDbCommand = RetCommandeParam(mConn, sQuery, valeurs)
+        mConn.Open()
+        cmd.Transaction = mConn.BeginTransaction
+        gsQueryEnCours = sQuery
+        cmd.ExecuteNonQuery()
+        cmd.Transaction.Commit()
+        mConn.Close()
+    End Sub
+
     'Sous Mono, un dialogue qui s'élimine (Dispose) avant de se fermer laisse désactivées les fenêtres
     'qu'il avait désactivées : dès qu'aucun dialogue n'est ouvert, elles sont réactivées (Application.Idle)
     Public Sub RetablirFenetresApresDialogue(ByVal sender As Object, ByVal e As EventArgs)
