@@ -131,12 +131,21 @@ Partial Public Class Frm_Main
 
             ' The "open" verb hands the file to the program associated with its type. Show command
             ' 3 asks for a maximized window.
-            ShellExecute(0 _
-            , "open" _
-            , NomFichierComplet _
-            , "" _
-            , "" _
-            , 3)
+            Try
+                ShellExecute(0 _
+                , "open" _
+                , NomFichierComplet _
+                , "" _
+                , "" _
+                , 3)
+            Catch ex As TypeLoadException 'DllNotFoundException, ou EntryPointNotFoundException sous Mono
+                ' xdg-open opens the file with its associated program; without it, the failure is
+                ' ignored, as ShellExecute's error return is.
+                Try
+                    Process.Start("xdg-open", """" & NomFichierComplet & """")
+                Catch exOuvrir As System.ComponentModel.Win32Exception
+                End Try
+            End Try
 
         End If
 

@@ -279,7 +279,16 @@ Partial Public Class Frm_Personnel
                 MsgBox(MLString.ml_string(2358, "Le fichier que vous tentez d'ouvrir est introuvable! Vérifiez si le chemin est valide."), MsgBoxStyle.Critical, MLString.ml_string(2357, "Erreur"))
             Else
                 ' Opens the file with the program associated with it through the "open" verb.
-                Call ShellExecute(0, "open", sCheminFichier, "", "", 3)
+                Try
+                    Call ShellExecute(0, "open", sCheminFichier, "", "", 3)
+                Catch ex As TypeLoadException 'DllNotFoundException, ou EntryPointNotFoundException sous Mono
+                    ' xdg-open opens the file with its associated program; without it, the failure is
+                    ' ignored, as ShellExecute's error return is.
+                    Try
+                        Process.Start("xdg-open", """" & sCheminFichier & """")
+                    Catch exOuvrir As System.ComponentModel.Win32Exception
+                    End Try
+                End Try
             End If
         End If
     End Sub

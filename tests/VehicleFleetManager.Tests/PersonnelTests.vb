@@ -169,10 +169,17 @@ Public Class PersonnelTests
         End Try
     End Sub
 
-    ' From the employee's tpDocuments tab, a file is attached to him (FichiersConducteurs).
+    ' From the employee's tpDocuments tab, a file is attached to him (FichiersConducteurs), then
+    ' opened: without shell32 it goes to xdg-open (here a stand-in that notes the file it got).
     <Fact>
     Public Sub UnFichierEstJointAUnConducteur()
-        NouvelleBaseEtConfig()
+        Dim sDossier As String = NouvelleBaseEtConfig()
+        Dim sFichier As String = Path.Combine(sDossier, "mon permis.pdf")
+        File.WriteAllText(sFichier, "")
+        File.WriteAllText(Path.Combine(sDossier, "xdg-open"), "#!/bin/sh" & vbLf & "cd """ & sDossier & """ && echo ""$1"" > note && mv note ouvert" & vbLf)
+        Diagnostics.Process.Start("chmod", "+x """ & Path.Combine(sDossier, "xdg-open") & """").WaitForExit()
+        Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", sDossier & ":" & sPath)
         Try
             Formes.Frm_Personnel.Show()
             Dim iEmploye As Integer = AjouterEmploye("Tremblay")
@@ -180,13 +187,18 @@ Public Class PersonnelTests
 
             Quand(Function() Formes.Frm_FichiersConducteursAjoutModif.Visible, Sub()
                                                                                    Formes.Frm_FichiersConducteursAjoutModif.Txt_Feuille1.Text = "Permis"
-                                                                                   Formes.Frm_FichiersConducteursAjoutModif.Txt_Feuille2.Text = "/tmp/permis.pdf"
+                                                                                   Formes.Frm_FichiersConducteursAjoutModif.Txt_Feuille2.Text = sFichier
                                                                                    Formes.Frm_FichiersConducteursAjoutModif.Enregistrer()
                                                                                End Sub)
             Formes.Frm_Personnel.AjouterFichiersConducteurs()
-            Assert.Equal(iEmploye & "|Permis|/tmp/permis.pdf", Valeur("SELECT fcNoConducteurs || '|' || fcTitre || '|' || fcChemin FROM FichiersConducteurs"))
+            Assert.Equal(iEmploye & "|Permis|" & sFichier, Valeur("SELECT fcNoConducteurs || '|' || fcTitre || '|' || fcChemin FROM FichiersConducteurs"))
             Assert.Equal("Permis", Formes.Frm_Personnel.dgvFichiersConducteurs.Rows(0).Cells(1).Value.ToString)
+
+            Formes.Frm_Personnel.OpenFileDoc()
+            Threading.SpinWait.SpinUntil(Function() File.Exists(Path.Combine(sDossier, "ouvert")), 10000)
+            Assert.Equal(sFichier, File.ReadAllText(Path.Combine(sDossier, "ouvert")).TrimEnd())
         Finally
+            Environment.SetEnvironmentVariable("PATH", sPath)
             Fermer()
         End Try
     End Sub
