@@ -111,7 +111,6 @@ Public Class Frm_ImportRO
         End Try
 
         LectureFBReader(DR, "SELECT * FROM [" & oSheets(0).ToString & "]", oCOLConexcel)
-        DR.Read() 'ignorer la première ligne qui contient les entêtes
 
         While DR.Read
 

@@ -84,7 +84,7 @@ Public Class ImportTests
     End Sub
 
     ' Odometer readings menu: column A the vehicle, column B the reading, stamped with the date
-    ' picked.
+    ' picked; the first row under the header row is imported too.
     <Fact>
     Public Sub ImportRelevesOdometre()
         NouvelleBase()
@@ -99,6 +99,7 @@ Public Class ImportTests
             Assert.Equal({"Importation terminée!"}, repondeur.Messages)
         End Using
 
+        Assert.Equal(10500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-10' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-100')", "String", False)))
         Assert.Equal(20500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-10' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
     End Sub
 
