@@ -194,7 +194,7 @@ Partial Public Class Frm_Personnel
                 orCC.lblDepartement.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "Departement")})
                 orCC.lblDescrTel1.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CODESCRTEL1")})
                 orCC.lblDescrTel2.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CODESCRTEL2")})
-                orCC.lblEmbaucheLe.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CODATENAISSANCE")})
+                orCC.lblEmbaucheLe.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "CODATEEMBAUCHE")})
                 orCC.lblEmbaucheLe.DataBindings(0).FormatString = "{0:d}"
                 orCC.lblNoExamSante.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "coRefExamenSante")})
                 orCC.lblNom.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "coNom")})

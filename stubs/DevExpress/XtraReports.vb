@@ -815,6 +815,8 @@ Namespace Global.DevExpress.XtraReports.UI
             zone.BackColor = Color.White
             zone.Text = mPs.Text
             f.Controls.Add(zone)
+            ' Mono selects the whole text when the area first takes the focus.
+            AddHandler f.Shown, Sub(s, e) zone.Select(0, 0)
             Return f
         End Function
 
