@@ -509,7 +509,7 @@ Partial Public Class Frm_Main
 
       End If
 
-      If bMiseEnFormeVisuelle Then
+      If bMiseEnFormeVisuelle Or .Columns(4).Name <> "NoSeq" Then
         .Columns(0).HeaderText = MLString.ml_string(2002, "Créée le")
         .Columns(1).HeaderText = MLString.ml_string(2000, "Type d'alerte")
         .Columns(2).HeaderText = MLString.ml_string(2001, "Date dù")
@@ -519,7 +519,7 @@ Partial Public Class Frm_Main
         .Columns(0).HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         ' Code elsewhere reads cells by the names "alDateRef", "NoSeq", "alProvNoSeq",
         ' "alNbreJourRappel", "alTypeAlerte" and "alLu". Those lookups rely on these renames,
-        ' which only run when bMiseEnFormeVisuelle is True. The indexes here follow the SELECT
+        ' which also run when a new DataSource rebuilt the columns. The indexes here follow the SELECT
         ' column order.
         .Columns(2).Name = "alDateRef"
         .Columns(4).Visible = False

@@ -185,9 +185,11 @@ Partial Public Class Frm_Main
         End If
         Me.Enabled = True 'Sous Mono, la fenêtre en chargement reste désactivée après ces dialogues modaux
 
-        'Paiements de location et relevés d'odomètre automatiques du jour; Tim_AjoutLocations les reprend ensuite
+        'Paiements de location et relevés d'odomètre automatiques du jour; Tim_AjoutLocations les reprend ensuite;
+        'puis la mise à jour quotidienne des alertes (Frm_PrgBar), une fois par jour selon rcDateDerniereMAJAlertes
         UpdateTransactionsLocation()
         UpdateOdometre()
+        MAJQuotidienneAlertes()
 
         TimerVerouillage.Start()
         TimerVerifActivite.Start()

@@ -4,4 +4,11 @@
 ''' </summary>
 Public Class Frm_PrgBar
 
+    'Le message est repeint avec la fenêtre : l'appelant ne rend pas la main à la boucle des messages
+    'pendant la mise à jour, et sous Mono Refresh ne repeint que la fenêtre elle-même.
+    Public Overrides Sub Refresh()
+        MyBase.Refresh()
+        lblMessage.Refresh()
+    End Sub
+
 End Class

@@ -70,6 +70,28 @@ Public Class AlertsTests
         Assert.Equal("0", RetUneValeurDBase("alLu", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Int", False))
     End Sub
 
+    ' The vehicle's alerts tab: shown, then one alert acknowledged; the refresh that follows,
+    ' without formatting, still finds the grid's named columns (Mono rebuilds them).
+    <Fact>
+    Public Sub OngletAlertesReconnaitUneAlerte()
+        NouvelleBase()
+        Dim iNoVehicule As Integer = VehiculeAvecEcheances()
+        UpdateAlertes(iNoVehicule)
+        g116ColonneAlertes0 = 100 : g117ColonneAlertes1 = 100 : g118ColonneAlertes2 = 100 : g119ColonneAlertes3 = 100
+        Dim frm As Frm_Main = VehicleFleetManager.My.MyProject.Forms.Frm_Main
+        Dim dt As New DataTable
+        dt.Columns.Add("veNoSeq", GetType(Integer))
+        dt.Rows.Add(iNoVehicule)
+        frm.DataGridView1.DataSource = dt
+        frm.NoSeqEnCours = iNoVehicule
+        frm.RefreshDatagridAlertes(iNoVehicule, False, False, True, True)
+
+        frm.MarquerReconnues()
+
+        Assert.Equal("Reconnue", frm.dgvAlertes.Rows(0).Cells("Etat").Value.ToString.Trim)
+        Assert.Equal("1", RetUneValeurDBase("COUNT(*)", "Alertes", "WHERE alLu = 1", "Int", False))
+    End Sub
+
     ' Acting on the service alert from the list: the "maintenance done" dialog is confirmed, the
     ' service is recorded, its next due date moves 6 months on and the alert goes.
     <Fact>
