@@ -400,7 +400,8 @@ Partial Module Module1
         For i = 0 To NB_ChampsRecherche - 1
             If i = 0 Then sResult = " WHERE "
 
-            Dim sValRech As String = CheckApos(CStr(sTxt_Rech(i)))
+            ' RetTexteRech has already doubled the apostrophes.
+            Dim sValRech As String = CStr(sTxt_Rech(i))
 
             If i < NB_ChampsRecherche - 1 Then
                 If sTxt_Rech(i) = "" Or sTxt_Rech(i) = "%" Then

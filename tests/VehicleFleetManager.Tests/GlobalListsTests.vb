@@ -1,6 +1,7 @@
 ' The global lists of the main window's history menu, each through its own query code on a fresh
 ' database with records on two vehicles: both vehicles' rows show, a search box and a filter
-' combo narrow them, and the selected row is the one the modify form reads.
+' combo narrow them (a search text with an apostrophe too), and the selected row is the one the
+' modify form reads; a search keeps the grid's headers.
 Public Class GlobalListsTests
 
     Private ReadOnly Formes As VehicleFleetManager.My.MyProject.MyForms = VehicleFleetManager.My.MyProject.Forms
@@ -90,20 +91,20 @@ Public Class GlobalListsTests
     Public Sub LesAutresFraisDeTousLesVehiculesSontListesEtFiltres()
         DeuxVehicules()
         Ajout("AutresFrais", "afNoVehicule", "afDate, afDescription, afNoFournisseur", "'2026-03-01', 'Lavage', 0", "101")
-        Ajout("AutresFrais", "afNoVehicule", "afDate, afDescription, afNoFournisseur", "'2026-04-01', 'Permis', (SELECT MAX(foNoSeq) FROM Fournisseurs)", "102")
-        Dim iPermis As Integer = Valeur("SELECT afNoSeq FROM AutresFrais WHERE afDescription = 'Permis'")
+        Ajout("AutresFrais", "afNoVehicule", "afDate, afDescription, afNoFournisseur", "'2026-04-01', 'Frais d''immatriculation', (SELECT MAX(foNoSeq) FROM Fournisseurs)", "102")
+        Dim iFrais As Integer = Valeur("SELECT afNoSeq FROM AutresFrais WHERE afDescription = 'Frais d''immatriculation'")
         Dim frm As Frm_AutresFraisListeGlobale = Formes.Frm_AutresFraisListeGlobale
         Try
             frm.Show()
             Assert.Equal(2, frm.dgvAutresFrais.Rows.Count)
-            frm.Txt_Rech4.Text = "perm"
+            frm.Txt_Rech4.Text = "frais d'"
             frm.RefreshDatagridAutresFrais()
             Assert.Equal(1, frm.dgvAutresFrais.Rows.Count)
-            Assert.Equal(iPermis, CInt(frm.NoSeqEnCoursAutresFrais))
+            Assert.Equal(iFrais, CInt(frm.NoSeqEnCoursAutresFrais))
             frm.Txt_Rech4.Text = ""
             frm.ComboBox_Rech6.SelectedIndex = 1
             Assert.Equal(1, frm.dgvAutresFrais.Rows.Count)
-            Assert.Equal(iPermis, CInt(frm.NoSeqEnCoursAutresFrais))
+            Assert.Equal(iFrais, CInt(frm.NoSeqEnCoursAutresFrais))
         Finally
             Fermer(frm)
         End Try
@@ -145,6 +146,7 @@ Public Class GlobalListsTests
             frm.Txt_Rech0.Text = "102"
             frm.RefreshDatagridRevenus()
             Assert.Equal(1, frm.dgvRevenus.Rows.Count)
+            Assert.Equal("Client", frm.dgvRevenus.Columns(5).HeaderText)
             Assert.Equal(iPub, CInt(frm.NoSeqEnCoursRevenus))
             frm.Txt_Rech0.Text = ""
             frm.ComboBox_Rech6.SelectedIndex = 1
