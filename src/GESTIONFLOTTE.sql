@@ -522,8 +522,8 @@ CREATE TABLE Vehicules (
     veInactif SMALLINT DEFAULT 0,
     veLectureOdometreEn SMALLINT DEFAULT 1,
     veModele VARCHAR(100),
-    veNbreJourRappelAssurance INTEGER,
-    veNbreJourRappelInspection INTEGER,
+    veNbreJourRappelAssurance INTEGER DEFAULT 30,
+    veNbreJourRappelInspection INTEGER DEFAULT 30,
     veNbreJoursEntreTransactLoc INTEGER,
     veNoConducteurs INTEGER,
     veNoFournisseur INTEGER,
@@ -556,7 +556,7 @@ CREATE TABLE Vehicules (
     veUSER1 VARCHAR(100),
     veUSER2 VARCHAR(100),
     veVisiteTechnique VARCHAR(100),
-    veNbreJourRappelPermis INTEGER
+    veNbreJourRappelPermis INTEGER DEFAULT 30
 );
 
 CREATE TABLE VehiculesConduits (

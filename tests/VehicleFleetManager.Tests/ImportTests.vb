@@ -61,7 +61,8 @@ Public Class ImportTests
     End Sub
 
     ' Custom import: one sheet, vehicles (with their first odometer reading), employees and
-    ' suppliers side by side, two of each, imported by the three buttons.
+    ' suppliers side by side, two of each, imported by the three buttons. The vehicles' alerts are
+    ' then computed, as the daily update at start does, from the reminder counts the import leaves out.
     <Fact>
     Public Sub ImportPersonnalise()
         NouvelleBase()
@@ -81,6 +82,8 @@ Public Class ImportTests
         Assert.Equal(12000, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-300')", "String", False)))
         Assert.Equal(2, CInt(RetUneValeurDBase("COUNT(*)", "Conducteurs", "WHERE coIsConducteur = 1", "Int", False)))
         Assert.Equal("Lyon", RetUneValeurDBase("foVille", "Fournisseurs", "WHERE foNom = 'Garage Sud'", "String", False))
+        UpdateAlertes(CInt(RetUneValeurDBase("veNoSeq", "Vehicules", "WHERE veNumero2 = 'V-300'", "Int", False)))
+        Assert.Equal(1, CInt(RetUneValeurDBase("COUNT(*)", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Int", False)))
     End Sub
 
     ' Odometer readings menu: column A the vehicle, column B the reading, stamped with the date
