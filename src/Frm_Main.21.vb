@@ -139,12 +139,7 @@ Partial Public Class Frm_Main
                 , "" _
                 , 3)
             Catch ex As TypeLoadException 'DllNotFoundException, ou EntryPointNotFoundException sous Mono
-                ' xdg-open opens the file with its associated program; without it, the failure is
-                ' ignored, as ShellExecute's error return is.
-                Try
-                    Process.Start("xdg-open", """" & NomFichierComplet & """")
-                Catch exOuvrir As System.ComponentModel.Win32Exception
-                End Try
+                OuvrirAvecXdgOpen(NomFichierComplet)
             End Try
 
         End If

@@ -282,12 +282,7 @@ Partial Public Class Frm_Personnel
                 Try
                     Call ShellExecute(0, "open", sCheminFichier, "", "", 3)
                 Catch ex As TypeLoadException 'DllNotFoundException, ou EntryPointNotFoundException sous Mono
-                    ' xdg-open opens the file with its associated program; without it, the failure is
-                    ' ignored, as ShellExecute's error return is.
-                    Try
-                        Process.Start("xdg-open", """" & sCheminFichier & """")
-                    Catch exOuvrir As System.ComponentModel.Win32Exception
-                    End Try
+                    OuvrirAvecXdgOpen(sCheminFichier)
                 End Try
             End If
         End If

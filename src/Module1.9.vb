@@ -450,6 +450,15 @@ Partial Module Module1
         Next
     End Sub
 
+    'Sans shell32 (Mono), le fichier est confié à xdg-open, qui l'ouvre avec le programme associé à son
+    'type; sans xdg-open, l'échec est ignoré, comme l'est le code d'erreur de ShellExecute
+    Public Sub OuvrirAvecXdgOpen(ByVal sCheminFichier As String)
+        Try
+            Process.Start("xdg-open", """" & sCheminFichier & """")
+        Catch ex As System.ComponentModel.Win32Exception
+        End Try
+    End Sub
+
     'Mémorise les valeurs des champs de recherche au KeyDown
     Public Sub FormKeyDown(ByVal controls As Control.ControlCollection, _
                           ByVal NB_ChampsRecherche As Integer, _

@@ -162,19 +162,8 @@ Public Class ReportTests
     ' birth date) and the hourly cost of the employee.
     <Fact>
     Public Sub FicheDetailleePersonnelDonneLEmbauche()
-        Dim sDossier As String = NouvelleBase()
+        NouvelleBaseEtConfig()
         Try
-            Directory.CreateDirectory(Path.Combine(sDossier, "VehicleFleetManager"))
-            ' The list's settings as Frm_Main's Load gives them from an empty config.cfg (widths
-            ' 100, boxes ticked), so that the employee is listed.
-            For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
-                If Not Champ.FieldType Is GetType(Integer) OrElse Not Champ.Name Like "g#*" Then Continue For
-                If Champ.Name Like "g*LargColonne*" Then
-                    Champ.SetValue(Nothing, 100)
-                ElseIf Champ.Name Like "g*Colonne*" Or Champ.Name Like "g*[Cc]hk*" Then
-                    Champ.SetValue(Nothing, 1)
-                End If
-            Next
             ExecuteQuery("INSERT INTO Conducteurs (coNumero, coNom, coPrenom, coIsConducteur, coDateEmbauche, coDateNaissance, coSalCoutant) VALUES ('E1', 'Tremblay', 'Luc', 1, '01.03.2020', '15.06.1985', 25)")
 
             Dim frm As Frm_Personnel = Global.VehicleFleetManager.My.MyProject.Forms.Frm_Personnel

@@ -23,4 +23,21 @@ Public Module TestDatabase
         Return sDossier
     End Function
 
+    ' A fresh database, the workstation settings at the defaults Frm_Main's Load gives an empty
+    ' config.cfg (widths 100, columns and boxes ticked), and the settings folder.
+    Public Function NouvelleBaseEtConfig() As String
+        NouvelleBaseEtConfig = NouvelleBase()
+        Directory.CreateDirectory(Path.Combine(NouvelleBaseEtConfig, "VehicleFleetManager"))
+        For Each Champ As System.Reflection.FieldInfo In GetType(Module1).GetFields()
+            If Not Champ.FieldType Is GetType(Integer) OrElse Not Champ.Name Like "g#*" Then Continue For
+            If Champ.Name Like "g*LargColonne*" Then
+                Champ.SetValue(Nothing, 100)
+            ElseIf Champ.Name Like "g*LargFenetre*" Or Champ.Name Like "g*HautFenetre*" Then
+                Champ.SetValue(Nothing, 700)
+            ElseIf Champ.Name Like "g*Colonne*" Or Champ.Name Like "g*[Cc]hk*" Then
+                Champ.SetValue(Nothing, 1)
+            End If
+        Next
+    End Function
+
 End Module
