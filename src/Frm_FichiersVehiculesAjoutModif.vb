@@ -38,28 +38,14 @@ Public Class Frm_FichiersVehiculesAjoutModif
     End Sub
 
     ''' <summary>
-    ''' Runs one command whose values are passed as OLE DB parameters, in the order of the "?"
-    ''' placeholders. An empty text is stored as NULL.
+    ''' The values for ExecuteQueryParam, an empty text stored as NULL.
     ''' </summary>
-    Private Function RetCommandeParam(ByVal mConn As OleDb.OleDbConnection, ByVal sQuery As String, ByVal ParamArray valeurs() As Object) As OleDb.OleDbCommand
-        Dim cmd As New OleDb.OleDbCommand(sQuery, mConn)
-        For Each oValeur As Object In valeurs
-            If TypeOf oValeur Is String AndAlso oValeur = "" Then oValeur = DBNull.Value
-            cmd.Parameters.AddWithValue("?", oValeur)
+    Private Function ValeursVideANull(ByVal ParamArray valeurs() As Object) As Object()
+        For i As Integer = 0 To valeurs.Length - 1
+            If TypeOf valeurs(i) Is String AndAlso valeurs(i) = "" Then valeurs(i) = DBNull.Value
         Next
-        Return cmd
+        Return valeurs
     End Function
-
-    Private Sub ExecuteQueryParam(ByVal sQuery As String, ByVal ParamArray valeurs() As Object)
-        Dim mConn As New OleDb.OleDbConnection(ConnStr)
-        Dim cmd As OleDb.OleDbCommand = RetCommandeParam(mConn, sQuery, valeurs)
-        mConn.Open()
-        cmd.Transaction = mConn.BeginTransaction
-        gsQueryEnCours = sQuery
-        cmd.ExecuteNonQuery()
-        cmd.Transaction.Commit()
-        mConn.Close()
-    End Sub
 
     ''' <summary>
     ''' Mode 1 fills the boxes from the stored row, mode 2 empties them.
@@ -93,7 +79,7 @@ Public Class Frm_FichiersVehiculesAjoutModif
     Public Sub Enregistrer()
         If gActionFichiersVehiculesEnCours = 2 Then
             ExecuteQueryParam("INSERT INTO " & sTable & " (fvNoVehicule, " & String.Join(", ", sChampsEditable) & ") VALUES(?, ?, ?, ?, ?)", _
-                              NoVehiculeEnCours, Txt_Feuille0.Text, Txt_Feuille1.Text, Txt_Feuille2.Text, Txt_Feuille3.Text)
+                              ValeursVideANull(NoVehiculeEnCours, Txt_Feuille0.Text, Txt_Feuille1.Text, Txt_Feuille2.Text, Txt_Feuille3.Text))
             ' The sequence of the new row is taken as the highest fvNoSeq in the table.
             Dim FBReader As OleDb.OleDbDataReader = Nothing
             LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTable, Nothing)
@@ -105,7 +91,7 @@ Public Class Frm_FichiersVehiculesAjoutModif
             End If
         ElseIf gActionFichiersVehiculesEnCours = 1 Then
             ExecuteQueryParam("UPDATE " & sTable & " SET " & String.Join(" = ?, ", sChampsEditable) & " = ? WHERE " & sChampsRef & " = ?", _
-                              Txt_Feuille0.Text, Txt_Feuille1.Text, Txt_Feuille2.Text, Txt_Feuille3.Text, CInt(gNoSeqFichiersVehiculesEnCours))
+                              ValeursVideANull(Txt_Feuille0.Text, Txt_Feuille1.Text, Txt_Feuille2.Text, Txt_Feuille3.Text, CInt(gNoSeqFichiersVehiculesEnCours)))
             If bProvFrm_Main = True Then
                 Frm_Main.RefreshDatagridFichiersVehicules(NoVehiculeEnCours, True, False, False, False, 0, 0)
             End If
