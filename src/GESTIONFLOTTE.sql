@@ -22,7 +22,7 @@ CREATE TABLE Alertes (
     alDateCree DATE,
     alDateRef DATE,
     alLu SMALLINT DEFAULT 0,
-    alNbreJourRappel INTEGER,
+    alNbreJourRappel INTEGER DEFAULT 0,
     alNoConducteur INTEGER,
     alNoVehicule INTEGER,
     alProvNoSeq INTEGER,

@@ -39,17 +39,22 @@ Public Class AlertsTests
         Assert.Equal("2", RetUneValeurDBase("svEtatEntretien", "ServicesVehicules", "", "Int", False))
     End Sub
 
-    ' Reminders list: both alerts are listed; without "other alerts" only the service one is;
-    ' the "acknowledged" button, once confirmed, marks it so; the list prints through xrAlertes.
+    ' Reminders list: the three alerts are listed, the plate one (inserted without a reminder
+    ' count) in red; without "other alerts" only the service one is; the "acknowledged" button,
+    ' once confirmed, marks it so; the list prints through xrAlertes.
     <Fact>
     Public Sub ListeDesRappelsFiltreEtReconnait()
         NouvelleBase()
-        UpdateAlertes(VehiculeAvecEcheances())
+        Dim iNoVehicule As Integer = VehiculeAvecEcheances()
+        ExecuteQuery("UPDATE Vehicules SET veImmatrDateRenouvellement = " & FormatDateDBase(Today.AddDays(-1), "d"))
+        UpdateAlertes(iNoVehicule)
         ReglagesDuPoste()
 
         Using frm As New Frm_Alertes, repondeur As New RepondeurMessages(DialogResult.Yes)
             frm.Show()
-            Assert.Equal(2, frm.dgvAlertes.Rows.Count)
+            Assert.Equal(3, frm.dgvAlertes.Rows.Count)
+            Dim rPlaque As DataGridViewRow = frm.dgvAlertes.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("alTypeAlerte").Value.ToString = "PLAQUE")
+            Assert.Equal(Drawing.Color.Tomato, rPlaque.Cells("alDateRef").Style.BackColor)
 
             ' A click goes through CheckState, which raises CheckStateChanged.
             frm.ChkBox_AutresAlertes.CheckState = CheckState.Unchecked
