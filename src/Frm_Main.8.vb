@@ -250,13 +250,16 @@ Partial Public Class Frm_Main
         ' restore it.
         RemplirTabl_sTablSelectedRowsPieces()
 
-        gNoSeqPiecesEnCours = NoSeqEnCoursPieces
-        gActionPiecesEnCours = 1
+        gNoSeqEnCours = piNoSeqEnCoursPieces
+        gActionEnCours = 1
 
         ' Only rows with a link number above 0 can be edited; history-only rows exit without a
         ' message.
-        If gNoSeqPiecesEnCours > 0 Then
+        If NoSeqEnCoursPieces > 0 Then
+            bProvFrm_Main = True
             Frm_PiecesAjoutModif.ShowDialog()
+            bProvFrm_Main = False
+            RefreshDatagridPieces(NoSeqEnCours, True)
         Else
             Exit Sub
         End If

@@ -135,7 +135,7 @@ Public Class Frm_PiecesAjoutModif
             'Si on est en mode modification, on utilise le ReadReader
             'pour lire les infos dans la BD
             '==============================================================
-            LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Pieces.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
+            LectureFBReader(FBReader, RetQuerySelonNoSeq(gNoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             FBReader.Read()
 
 
@@ -430,7 +430,9 @@ Public Class Frm_PiecesAjoutModif
             End If
         ElseIf gActionEnCours = 1 Then
             RetQueryUPDATE()
-            Frm_Pieces.RefreshGrid(True, True, False, False, 0, 0)
+            If bProvFrm_Main = False Then
+                Frm_Pieces.RefreshGrid(True, True, False, False, 0, 0)
+            End If
         End If
 
         Me.Close()

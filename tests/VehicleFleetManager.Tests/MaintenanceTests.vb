@@ -169,6 +169,26 @@ Public Class MaintenanceTests
         Assert.Equal("Pneus", RetUneValeurDBase("svDescrService", "ServicesVehicules", "WHERE svNoVehicule = " & NoVE.ToString, "String", False))
     End Sub
 
+    ' Parts tab: Modifier opens the part attached to the vehicle; the tab shows the saved change.
+    <Fact>
+    Public Sub PieceDuVehiculeModifiee()
+        Dim NoVE As Integer = VehiculeEnCours()
+        Dim NoPiece As Integer = PieceEnStock()
+        ExecuteQuery("INSERT INTO DetailPiecesVE (dpvNoVE, dpvNoPieces) VALUES(" & NoVE.ToString & ", " & NoPiece.ToString & ")")
+        F.Frm_Main.RefreshDatagridPieces(NoVE)
+
+        AuAffichage(F.Frm_PiecesAjoutModif, Sub()
+                                                Assert.Equal("Filtre", F.Frm_PiecesAjoutModif.Txt_Feuille3.Text)
+                                                F.Frm_PiecesAjoutModif.Txt_Feuille3.Text = "Filtre neuf"
+                                                F.Frm_PiecesAjoutModif.Enregistrer()
+                                            End Sub)
+        F.Frm_Main.ModifierPieces()
+        Verifier()
+
+        Assert.Equal(NoPiece, CInt(RetUneValeurDBase("MAX(piNoSeq)", "Pieces", "", "INT", False)))
+        Assert.Equal("Filtre neuf", F.Frm_Main.dgvPieces.SelectedRows(0).Cells(1).Value)
+    End Sub
+
     ' Breakdowns tab: a breakdown, then a cost line that takes 2 parts out of stock.
     <Fact>
     Public Sub LigneDeCoutDePanneSortLaPieceDuStock()
