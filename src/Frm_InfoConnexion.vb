@@ -19,14 +19,14 @@ Public Class Frm_InfoConnexion
 
             WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
 
-            Close()
-            Dispose()
-
-
-            ' The restart notice is shown only when the form was opened from the menu.
+            ' The restart notice is shown only when the form was opened from the menu, before the
+            ' form is closed and disposed.
             If bProvMenuInfoConnexion = True Then
                 MsgBox(ml_string(652, "Vous devrez redémarrer le logiciel avant que les modifications ne prennent effet."))
             End If
+
+            Close()
+            Dispose()
         End If
     End Sub
 

@@ -783,6 +783,8 @@ Partial Class Frm_Main
         Placer(Me.SplitContainer2.Panel2, Me.TabControl1, "TabControl1", 0, 0, 661, 771)
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.Multiline = True
+        'Chaque rangée d'onglets est ajustée à la largeur du contrôle, sans onglet au-delà du bord droit
+        Me.TabControl1.SizeMode = System.Windows.Forms.TabSizeMode.FillToRight
         Me.TabControl1.DrawMode = System.Windows.Forms.TabDrawMode.OwnerDrawFixed
         Me.TabControl1.ContextMenuStrip = Me.cmsOngletsVE
 

@@ -54,9 +54,11 @@ Partial Public Class Frm_VehiculesAjoutModif
                     For Each DateTimePick In DateTimePicks
                         If DateTimePick.Name = "DateTimePicker" & a.ToString Then
                             ' A database null comes back as the text "NULL". The picker then shows
-                            ' today but stays unchecked, so the date reads as not set.
+                            ' today with its checkbox unchecked, so the date reads as not set until
+                            ' the user checks it.
                             If FormatChampsDBase(sTypeChampsEditable(a), FBReader, a, "") = "NULL" Then
                                 DateTimePick.Value = Date.Now.ToString
+                                DateTimePick.ShowCheckBox = True
                                 DateTimePick.Checked = False
                             Else
                                 DateTimePick.Value = FormatChampsDBase(sTypeChampsEditable(a), FBReader, a, "")

@@ -313,6 +313,37 @@ Public Class VehicleJobsTests
         End Try
     End Sub
 
+    ' A vehicle added without lease dates: through Modifier the user ticks the check boxes of
+    ' "À partir du" and "Jusqu'au" with the mouse and picks the dates, which are saved.
+    <Fact>
+    Public Sub DatesDeLocationSaisiesEnModification()
+        SurUnFil(AddressOf DatesDeLocationSaisiesEnModificationSurLeFil)
+    End Sub
+
+    Private Sub DatesDeLocationSaisiesEnModificationSurLeFil()
+        Dim Main As Frm_Main = FenetrePrincipale()
+        Try
+            Dim NoVE As Integer = AjouterVehicule(Main)
+            ' A left click at the left end of a picker, where its check box is drawn.
+            Dim ClicCaseACocher = Sub(Picker As DateTimePicker) GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                                      .Invoke(Picker, {New MouseEventArgs(MouseButtons.Left, 1, 6, Picker.Height \ 2, 0)})
+            AuAffichage(F.Frm_VehiculesAjoutModif, Sub()
+                                                       With F.Frm_VehiculesAjoutModif
+                                                           .RadioButton32_2.Checked = True
+                                                           ClicCaseACocher(.DateTimePicker33)
+                                                           .DateTimePicker33.Value = New Date(2025, 3, 1)
+                                                           ClicCaseACocher(.DateTimePicker34)
+                                                           .DateTimePicker34.Value = New Date(2026, 3, 1)
+                                                           .btnEnregistrer.PerformClick()
+                                                       End With
+                                                   End Sub)
+            Main.btnModifier.PerformClick()
+            Assert.Equal("1", Valeur("COUNT(*)", "Vehicules", "WHERE veTransactLocAPartirDe = '01.03.2025' AND veTransactLocJusqua = '01.03.2026' AND veNoSeq = " & NoVE))
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
     ' A delivery is added, then deleted from its tab: the odometer reading of a revenue that has
     ' the same number stays.
     <Fact>
