@@ -52,6 +52,15 @@ Namespace My
         End Sub
 
         ''' <summary>
+        ''' Once the handler has run and Application.Exit has closed the windows, the process ends:
+        ''' under Mono, Application.Exit called inside a dialog ends only the dialog's loop.
+        ''' </summary>
+        Protected Overrides Function OnUnhandledException(ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) As Boolean
+            OnUnhandledException = MyBase.OnUnhandledException(e)
+            If e.ExitApplication Then End
+        End Function
+
+        ''' <summary>
         ''' Startup fires before OnCreateMainForm, so the language is chosen before Frm_Main is
         ''' created.
         ''' </summary>
