@@ -105,8 +105,8 @@ Public Class AlertsTests
         UpdateAlertes(VehiculeAvecEcheances())
         ReglagesDuPoste()
         Dim frmEntretien As Frm_EntretienEffectue = VehicleFleetManager.My.MyProject.Forms.Frm_EntretienEffectue
-        Dim hConfirme As EventHandler = Sub() frmEntretien.btnEnregistrer.PerformClick()
-        AddHandler frmEntretien.Shown, hConfirme
+        Dim hConfirme As EventHandler = Sub() If frmEntretien.Visible Then frmEntretien.BeginInvoke(Sub() frmEntretien.btnEnregistrer.PerformClick())
+        AddHandler frmEntretien.VisibleChanged, hConfirme
 
         Using frm As New Frm_Alertes
             frm.Show()
@@ -115,7 +115,7 @@ Public Class AlertsTests
             frm.btnShowProvAlerte.PerformClick()
             Assert.Equal(0, frm.dgvAlertes.Rows.Count)
         End Using
-        RemoveHandler frmEntretien.Shown, hConfirme
+        RemoveHandler frmEntretien.VisibleChanged, hConfirme
 
         Assert.Equal("Vidange", RetUneValeurDBase("entDescription", "Entretiens", "", "String", False))
         Assert.Equal(Today.AddMonths(6), CDate(RetUneValeurDBase("svNextDueDate", "ServicesVehicules", "", "Date", False)))

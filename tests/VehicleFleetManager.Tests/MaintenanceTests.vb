@@ -64,7 +64,8 @@ Public Class MaintenanceTests
     Private Sub AuAffichage(ByVal Fenetre As Form, ByVal Faire As System.Action)
         Dim h As EventHandler = Nothing
         h = Sub()
-                RemoveHandler Fenetre.Shown, h
+                If Not Fenetre.Visible Then Return
+                RemoveHandler Fenetre.VisibleChanged, h
                 Fenetre.BeginInvoke(Sub()
                                         Try
                                             Faire.Invoke()
@@ -74,7 +75,7 @@ Public Class MaintenanceTests
                                         End Try
                                     End Sub)
             End Sub
-        AddHandler Fenetre.Shown, h
+        AddHandler Fenetre.VisibleChanged, h
     End Sub
 
     ''' <summary>Cost line in the detail dialog: Qte units of a part.</summary>

@@ -90,7 +90,8 @@ Public Class VehicleJobsTests
     Private Sub AuAffichage(ByVal Fenetre As Form, ByVal Faire As System.Action)
         Dim h As EventHandler = Nothing
         h = Sub()
-                RemoveHandler Fenetre.Shown, h
+                If Not Fenetre.Visible Then Return
+                RemoveHandler Fenetre.VisibleChanged, h
                 If Not Fenetre.IsHandleCreated Then Fenetre.Close() : Return
                 Fenetre.BeginInvoke(Sub()
                                         Try
@@ -101,7 +102,7 @@ Public Class VehicleJobsTests
                                         End Try
                                     End Sub)
             End Sub
-        AddHandler Fenetre.Shown, h
+        AddHandler Fenetre.VisibleChanged, h
     End Sub
 
     Private ExDansFenetre As Exception
