@@ -44,6 +44,15 @@ Public Class ConfigurationTests
         Return t
     End Function
 
+    ' Clicks the middle of a link label as the mouse does (under Mono, LinkLabel's PerformClick does
+    ' nothing); a link without text has nothing there to click.
+    Private Sub CliquerLien(ByVal lien As LinkLabel)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, lien.Width \ 2, lien.Height \ 2, 0)
+        For Each sMethode As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(LinkLabel).GetMethod(sMethode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lien, {e})
+        Next
+    End Sub
+
     ' A supplier saved through Frm_FournisseursAjoutModif is added once and shown; deleting it is
     ' refused while a vehicle refers to it.
     <Fact>
@@ -95,7 +104,7 @@ Public Class ConfigurationTests
     End Sub
 
     ' A group is made, a vehicle picked in Frm_SelVehicule joins it, and a user picked through
-    ' Frm_GroupeVE_Usagers (the group's link) is given access to it.
+    ' Frm_GroupeVE_Usagers, opened by a click on the group's link, is given access to it.
     <Fact>
     Public Sub UnGroupeRecoitSesVehiculesEtSesUsagers()
         PreparerPoste()
@@ -124,7 +133,7 @@ Public Class ConfigurationTests
                            Formes.Frm_GroupeVE_Usagers.btnAjouter.PerformClick()
                            Formes.Frm_GroupeVE_Usagers.btnFermer.PerformClick()
                        End Sub)
-            Formes.Frm_GroupeVE_Usagers.ShowDialog()
+            CliquerLien(frm.LinkLabel1)
             Assert.Equal("1", RetUneValeurDBase("COUNT(*)", "UsagersGroupes JOIN Usagers ON usNoSeq = ugNoUsager", "WHERE usUsername = 'lroy' AND ugNoGroupe = " & sGroupe, "INT", False))
         Finally
             bSecuriteActive = False
