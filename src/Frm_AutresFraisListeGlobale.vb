@@ -203,9 +203,7 @@ Public Class Frm_AutresFraisListeGlobale
                     .Sort(sSortColonne, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
-            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
-            ' layout is applied again whenever the key column is back under its own name.
-            If bMiseEnFormeVisuelle = True Or .Columns(13).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvAutresFrais, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = "Date"
 
                 .Columns(0).DefaultCellStyle.Format = "d"

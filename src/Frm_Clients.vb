@@ -162,7 +162,7 @@ Public Class Frm_Clients
 
             End If
             '
-            If bMiseEnFormeVisuelle Or RefreshVisuelOnly Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle Or RefreshVisuelOnly) Then
                 For i = 0 To NB_ChampsGrid - 1
                     DataGridView1.Columns(i).HeaderText = sTitreChampsGrid(i)
                     '

@@ -156,7 +156,7 @@ Public Class Frm_Entretiens
                     .Sort(hdrCell, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 For i = 0 To NB_ChampsGrid - 1
                     .Columns(i).HeaderText = sTitreChampsGrid(i)             'Titre de chaque colonne
                     If sTypeChampsGrid(i) Like "argent*" Or sTypeChampsGrid(i) Like "nombre*" Then

@@ -299,10 +299,9 @@ Public Class Frm_EntretiensEffectuesListeGlobale
             End If
 
             ' Header texts, formats, widths and visibility are applied when bMiseEnFormeVisuelle is
-            ' True, and under Mono, where a new DataSource regenerates the columns, whenever the key
-            ' column is back under its own name. Widths come from globals 314 to 326 and visibility
-            ' from 301 to 313, where 0 hides the column.
-            If bMiseEnFormeVisuelle Or .Columns(13).Name <> "NoSeq" Then
+            ' True, and whenever a new DataSource rebuilt the columns (Mono). Widths come from
+            ' globals 314 to 326 and visibility from 301 to 313, where 0 hides the column.
+            If MiseEnFormeAAppliquer(dgvEntretiens, bMiseEnFormeVisuelle) Then
                 'LISTE D'ENTRETIEN 301-327
                 .Columns(0).HeaderText = ml_string(1617, "Date") 'entDate
                 .Columns(0).DefaultCellStyle.Format = "d"
@@ -628,9 +627,7 @@ Public Class Frm_EntretiensEffectuesListeGlobale
                 End If
             End If
 
-            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
-            ' layout is applied again whenever the key column is back under its own name.
-            If bMiseEnFormeVisuelle Or .Columns(5).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvDetailEntretiens, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1570, "Type de dépense")
                 .Columns(1).HeaderText = ml_string(1528, "Description")
                 .Columns(2).HeaderText = ml_string(2011, "Qté.")

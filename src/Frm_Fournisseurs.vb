@@ -143,7 +143,7 @@ Public Class Frm_Fournisseurs
             End If
 
 
-            If bMiseEnFormeVisuelle Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 For i = 0 To 3
                     .Columns(i).HeaderText = sTitreChampsGrid(i)
                     If sTypeChampsGrid(i) Like "argent*" Or sTypeChampsGrid(i) Like "nombre*" Then

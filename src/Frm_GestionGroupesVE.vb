@@ -138,7 +138,7 @@ Public Class Frm_GestionGroupesVE
 
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 For iCol = 0 To NB_ChampsGrid - 1
 
                     'Mise en forme des entetes de colonne
@@ -814,7 +814,7 @@ Public Class Frm_GestionGroupesVE
             End If
 
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(dgvVehicule, bMiseEnFormeVisuelle) Then
 
                 'Modif visuel
                 '** N° unité et description

@@ -247,7 +247,7 @@ Public Class Frm_ListesEntretiens
             End If
         End With
 
-        If bMiseEnFormeVisuelle Then
+        If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
 
             Dim intBoucle As Integer
 
@@ -568,7 +568,7 @@ Public Class Frm_ListesEntretiens
 
         End With
 
-        If bMiseEnFormeVisuelle = True Then
+        If MiseEnFormeAAppliquer(dgvEntretien, bMiseEnFormeVisuelle) Then
 
             With Me.dgvEntretien
                 .Columns(0).HeaderText = MLString.ml_string(1880, "Entretien")
@@ -833,6 +833,7 @@ Public Class Frm_ListesEntretiens
 
         ' Reloads the services of the current template so changes made in the dialog appear.
         RefreshDatagridEntretien(NoSeqEnCours)
+        RefreshNoSeqEntretien()
 
     End Sub
 
@@ -877,5 +878,6 @@ Public Class Frm_ListesEntretiens
         Else
             RefreshDatagridEntretien(NoSeqEnCours)
         End If
+        RefreshNoSeqEntretien()
     End Sub
 End Class

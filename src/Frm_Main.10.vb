@@ -267,7 +267,7 @@ Partial Public Class Frm_Main
             End If
 
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(dgvRevenus, bMiseEnFormeVisuelle) Then
                 '***************************************************
                 'Pour trouver le nom de table/column de la BD 
                 'en fonction du header de la colonne : Ouvrir 

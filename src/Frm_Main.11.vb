@@ -67,7 +67,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Then
+            If MiseEnFormeAAppliquer(dgvLivraisons, bMiseEnFormeVisuelle) Then
                 .Columns.Item(0).HeaderText = ml_string(1617, "Date")
                 .Columns.Item(0).DefaultCellStyle.Format = "d"
                 .Columns.Item(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

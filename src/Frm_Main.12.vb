@@ -85,9 +85,9 @@ Partial Public Class Frm_Main
             End If
 
 
-            ' Headers, formats, widths and names are applied only when requested. Calls without
-            ' this flag keep the formatting from an earlier call.
-            If bMiseEnFormeVisuelle Then
+            ' Headers, formats, widths and names are applied when requested, or when a new
+            ' DataSource rebuilt the columns (Mono).
+            If MiseEnFormeAAppliquer(dgvReleveOdometre, bMiseEnFormeVisuelle) Then
 
                 .Columns(0).HeaderText = ml_string(1617, "Date")
                 .Columns(1).HeaderText = ml_string(2318, "Créé...")
@@ -488,7 +488,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Then
+            If MiseEnFormeAAppliquer(dgvAutresFrais, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1617, "Date")
                 .Columns(1).HeaderText = ml_string(1680, "Fournisseur")
                 .Columns(2).HeaderText = ml_string(1399, "Conducteur")

@@ -216,7 +216,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(dgvPneus, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = MLString.ml_string(1617, "Date")
                 .Columns(1).HeaderText = MLString.ml_string(1680, "Fournisseur")
                 .Columns(2).HeaderText = MLString.ml_string(1786, "Marque")

@@ -98,7 +98,7 @@ Partial Public Class Frm_Main
 
       End If
 
-      If bMiseEnFormeVisuelle Or .Columns(4).Name <> sNomColonneNoSeq Then
+      If MiseEnFormeAAppliquer(dgvFichiersVehicules, bMiseEnFormeVisuelle) Then
         .Columns(0).HeaderText = MLString.ml_string(1612, "# Référence")
         .Columns(1).HeaderText = MLString.ml_string(1721, "Titre")
         .Columns(2).HeaderText = MLString.ml_string(37, "Fichier")
@@ -509,7 +509,7 @@ Partial Public Class Frm_Main
 
       End If
 
-      If bMiseEnFormeVisuelle Or .Columns(4).Name <> "NoSeq" Then
+      If MiseEnFormeAAppliquer(dgvAlertes, bMiseEnFormeVisuelle) Then
         .Columns(0).HeaderText = MLString.ml_string(2002, "Créée le")
         .Columns(1).HeaderText = MLString.ml_string(2000, "Type d'alerte")
         .Columns(2).HeaderText = MLString.ml_string(2001, "Date dù")

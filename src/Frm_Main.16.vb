@@ -248,7 +248,7 @@ Partial Public Class Frm_Main
             End If
 
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(dgvPaiements, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1617, "Date")
                 .Columns(1).HeaderText = ml_string(2349, "# Réf.")
                 .Columns(2).HeaderText = ml_string(2348, "Montant")

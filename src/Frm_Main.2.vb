@@ -207,7 +207,7 @@ Partial Public Class Frm_Main
                     .Sort(iCol, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 For i = 0 To 7
                     .Columns(i).HeaderText = sTitreChampsGrid(i)
 

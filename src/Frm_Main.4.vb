@@ -571,7 +571,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Or .Columns(8).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvPannes, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1727, "Description de la panne")
                 .Columns(1).HeaderText = ml_string(1726, "Date de la panne")
                 .Columns(1).DefaultCellStyle.Format = "g"

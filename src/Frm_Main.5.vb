@@ -171,7 +171,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Or .Columns(5).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvDetailPannes, bMiseEnFormeVisuelle) Then
 
                 ' Indexes follow the SELECT order, so reordering the query shifts every header,
                 ' format and width.

@@ -64,7 +64,7 @@ Partial Public Class Frm_Main
 
             ' Indexes follow the order of the SELECT list. Adding or moving a selected field
             ' shifts every index below, including the hidden ones.
-            If bMiseEnFormeVisuelle Or .Columns(12).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvWorkOrders, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(2976, "Créé le")
                 .Columns(0).DefaultCellStyle.Format = "d"
                 .Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -413,7 +413,7 @@ Partial Public Class Frm_Main
             End If
 
 
-            If bMiseEnFormeVisuelle Or .Columns(5).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvDetailWorkOrders, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1570, "Type de dépense")
                 .Columns(1).HeaderText = ml_string(1528, "Description")
                 .Columns(2).HeaderText = ml_string(2011, "Qté.")

@@ -133,7 +133,7 @@ Partial Public Class Frm_Main
 
             ' The NoSeq column is only renamed in this branch. Every Cells("NoSeq") lookup, here
             ' and in RefreshNoSeqEntretien, depends on that name.
-            If bMiseEnFormeVisuelle = True Or .Columns(9).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvEntretiens, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1617, "Date")
                 .Columns(0).DefaultCellStyle.Format = "d"
                 .Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -486,7 +486,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Or .Columns(5).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvDetailEntretiens, bMiseEnFormeVisuelle) Then
 
                 .Columns(0).HeaderText = ml_string(1570, "Type de dépense")
                 .Columns(1).HeaderText = ml_string(1528, "Description")

@@ -68,7 +68,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Or .Columns(5).Visible Then
+            If MiseEnFormeAAppliquer(dgvProgrammeEntretien, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1880, "Entretien")
                 .Columns(1).HeaderText = ml_string(1879, "Fréquence")
                 .Columns(2).HeaderText = ml_string(1878, "Exécuté le")
@@ -539,7 +539,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Or .Columns(7).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvPieces, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1529, "Numéro")
                 .Columns(1).HeaderText = ml_string(1528, "Description")
                 .Columns(2).HeaderText = ml_string(1681, "Manufacturier")

@@ -268,7 +268,7 @@ Partial Public Class Frm_Main
 
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(dgvPleinsEssence, bMiseEnFormeVisuelle) Then
 
                 ' Indexes 0-13 follow the SELECT list order. Adding or moving a selected column
                 ' shifts every header, format, width and visibility line below.

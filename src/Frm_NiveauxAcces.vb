@@ -540,7 +540,7 @@ Public Class Frm_NiveauxAcces
             ' 5-Mise en forme visuelle du DataGridView (si bMiseEnFormeVisuelle=True) et pointage des
             ' curseurs visuel selon valeurs reçues :
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 Dim intcolhead As Integer
                 For intcolhead = 0 To NB_ChampsGrid - 1
                     .Columns(intcolhead).HeaderText = sTitreChampsGrid(intcolhead)

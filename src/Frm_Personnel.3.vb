@@ -64,9 +64,7 @@ Partial Public Class Frm_Personnel
                 End If
             End If
 
-            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
-            ' layout is applied again whenever the key column 7 shows again.
-            If bMiseEnFormeVisuelle = True Or .Columns.Item(7).Visible Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 '-- format h1,h2:mm,x:ss,m/y,m/y h:nn, d, t, c0 à c9, n0 à n9 ()
 
                 For itemIndex = 0 To 6

@@ -81,9 +81,7 @@ Partial Public Class Frm_Personnel
                 End If
             End If
 
-            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
-            ' layout is applied again whenever the key column is back under its own name.
-            If bMiseEnFormeVisuelle = True Or .Columns(4).Name <> sNomChampNoSeq Then
+            If MiseEnFormeAAppliquer(dgvFichiersConducteurs, bMiseEnFormeVisuelle) Then
                 ' Column indexes follow the SELECT list order: 0 fcID, 1 fcTitre, 2 fcChemin, 3
                 ' fcNote, 4 fcNoSeq. Changing the query means changing these indexes.
                 .Columns(0).HeaderText = MLString.ml_string(1612, "# Référence") 'fcID
@@ -491,9 +489,7 @@ Partial Public Class Frm_Personnel
                 End If
             End If
 
-            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
-            ' layout is applied again whenever the key column is back under its own name.
-            If bMiseEnFormeVisuelle = True Or .Columns(4).Name <> sNomChampNoSeq Then
+            If MiseEnFormeAAppliquer(dgvAccidents, bMiseEnFormeVisuelle) Then
                 ' Column indexes follow the SELECT list order: 0 acDate, 1 Vehicule, 2 acRef1, 3
                 ' acNote, 4 acNoSeq.
                 .Columns(0).HeaderText = MLString.ml_string(1617, "Date") 'acDate

@@ -162,9 +162,7 @@ Partial Public Class Frm_Personnel
             End If
 
 
-            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
-            ' layout is applied again whenever the key column is back under its own name.
-            If bMiseEnFormeVisuelle Or .Columns(4).Name <> IndiceColonneTriee Then
+            If MiseEnFormeAAppliquer(dgvVehiculesConduits, bMiseEnFormeVisuelle) Then
                 ' Translate the columns
                 .Columns(0).HeaderText = ml_string(1718, "Véhicule")
                 .Columns(1).HeaderText = ml_string(1744, "Début")

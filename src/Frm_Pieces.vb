@@ -390,7 +390,7 @@ Public Class Frm_Pieces
 
             ' Column 8 is the key, placed after the eight grid columns. It is hidden here and read
             ' through Cells(8) for selecting, editing, deleting and linking.
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 'Mise en forme de la grille
                 For Cnt = 0 To NB_ChampsGrid - 1
 

@@ -311,9 +311,7 @@ Public Class Frm_PleinsEssenceListeGlobale
             End If
 
 
-            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
-            ' layout is applied again whenever the key column is back under its own name.
-            If bMiseEnFormeVisuelle Or .Columns(18).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvPleinsEssence, bMiseEnFormeVisuelle) Then
 
                 .Columns(0).HeaderText = MLString.ml_string(1617, "Date")
                 .Columns(0).DefaultCellStyle.Format = "d"

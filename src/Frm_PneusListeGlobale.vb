@@ -267,9 +267,9 @@ Public Class Frm_PneusListeGlobale
 
 
             ' Headers, formats, widths and visibility are applied when this is requested, which
-            ' happens on first display and after the column manager closes, and under Mono, where a
-            ' new DataSource regenerates the columns, whenever the key column is back under its own name.
-            If bMiseEnFormeVisuelle = True Or .Columns(15).Name <> "NoSeq" Then
+            ' happens on first display and after the column manager closes, and whenever a new
+            ' DataSource rebuilt the columns (Mono).
+            If MiseEnFormeAAppliquer(dgvPneus, bMiseEnFormeVisuelle) Then
 
                 'Modifie les entêtes de colonnes
                 .Columns(0).HeaderText = MLString.ml_string(1617, "Date")

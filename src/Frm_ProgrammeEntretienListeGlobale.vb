@@ -251,9 +251,7 @@ Public Class Frm_ProgrammeEntretienListeGlobale
                     .Sort(sSortColonne, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
-            ' Under Mono a new DataSource regenerates the columns (the framework keeps them), so the
-            ' layout is applied again whenever the key column is back under its own name.
-            If bMiseEnFormeVisuelle = True Or .Columns(11).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvProgrammeEntretien, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(2239, "Véhicule (numéro/marque/modèle/année/plaque)")
                 .Columns(1).HeaderText = ml_string(1469, "Type de véhicule")
                 .Columns(2).HeaderText = ml_string(2245, "Département")

@@ -297,7 +297,7 @@ Partial Public Class Frm_Rapports
             End If
 
             '*** Mise en forme des colonnes numériques et des colonnes dates
-            If bMiseEnFormeVisuelle Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 ' Only columns 0 to 6 are formatted, so sTitreChampsGrid and sTypeChampsGrid need
                 ' at least seven entries.
                 For i = 0 To 6

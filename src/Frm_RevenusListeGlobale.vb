@@ -236,9 +236,7 @@ Public Class Frm_RevenusListeGlobale
 
             End If
 
-            ' Under Mono a new DataSource regenerates the columns, so the layout is applied again
-            ' whenever the key column has lost the name given to it below.
-            If bMiseEnFormeVisuelle Or .Columns(17).Name <> "rvNoSeq" Then
+            If MiseEnFormeAAppliquer(dgvRevenus, bMiseEnFormeVisuelle) Then
 
                 .Columns(0).HeaderText = MLString.ml_string(1617, "Date")
                 .Columns(0).DefaultCellStyle.Format = "d"

@@ -236,7 +236,7 @@ Public Class Frm_SelUsager
             End If
 
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 For i = 0 To NB_ChampsGrid - 1
 
                     .Columns(i).HeaderText = sTitreChampsGrid(i)

@@ -280,7 +280,7 @@ Public Class Frm_SelVehicule
         End If
 
         ' Mise en forme de l'entête des colonnes dans le DataGridView
-        If bMiseEnFormeVisuelle Then
+        If MiseEnFormeAAppliquer(gridView, bMiseEnFormeVisuelle) Then
 
             ' Formatting applies to the six visible columns only, and must run after the arrays
             ' are filled in VisibleChanged. Widths come from LargeurColGrid, which holds saved

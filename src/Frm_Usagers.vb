@@ -229,7 +229,7 @@ Public Class Frm_Usagers
                 End If
             End If
 
-            If bMiseEnFormeVisuelle = True Then
+            If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then
                 For col = 0 To NB_ChampsGrid - 1
                     .Columns(col).HeaderText = sTitreChampsGrid(col)
 

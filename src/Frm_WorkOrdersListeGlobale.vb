@@ -385,7 +385,7 @@ Public Class Frm_WorkOrdersListeGlobale
                     .Sort(colTriee, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
-            If bMiseEnFormeVisuelle Or .Columns(17).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvWorkOrders, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = MLString.ml_string(2976, "Créé le")
                 .Columns(0).DefaultCellStyle.Format = "d"
                 .Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -752,7 +752,7 @@ Public Class Frm_WorkOrdersListeGlobale
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Or .Columns(5).Name <> "NoSeq" Then
+            If MiseEnFormeAAppliquer(dgvDetailWorkOrders, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = MLString.ml_string(1570, "Type de dépense")
                 .Columns(1).HeaderText = MLString.ml_string(1528, "Description")
                 .Columns(2).HeaderText = MLString.ml_string(2011, "Qté.")

@@ -536,5 +536,14 @@ Partial Module Module1
 
     End Sub
 
+    ''' <summary>
+    ''' Whether a grid's layout (captions, hidden columns, formats) is to be applied: when asked,
+    ''' or when its new DataSource built its columns again, each caption then being its field name
+    ''' (Mono does so; the framework keeps the columns it had).
+    ''' </summary>
+    Public Function MiseEnFormeAAppliquer(ByVal dgv As DataGridView, ByVal bMiseEnFormeVisuelle As Boolean) As Boolean
+        Return bMiseEnFormeVisuelle OrElse dgv.Columns.Cast(Of DataGridViewColumn).All(Function(c) c.HeaderText = c.DataPropertyName)
+    End Function
+
 
 End Module

@@ -66,7 +66,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Or .Columns(4).Name <> acNoSeq Then
+            If MiseEnFormeAAppliquer(dgvAccidents, bMiseEnFormeVisuelle) Then
                 ' Column indices follow the SELECT list: 0 acDate, 1 driver name, 2 acRef1, 3
                 ' acNote, 4 acNoSeq. Reordering the query requires changing these indices and the
                 ' width and visibility preferences tied to them.
@@ -464,7 +464,7 @@ Partial Public Class Frm_Main
                 End If
             End If
 
-            If bMiseEnFormeVisuelle Or .Columns(4).Name <> vcNoSeq Then
+            If MiseEnFormeAAppliquer(dgvVehiculesConduits, bMiseEnFormeVisuelle) Then
                 .Columns(0).HeaderText = ml_string(1399, "Conducteur")
                 .Columns(1).HeaderText = ml_string(1744, "Début")
                 .Columns(2).HeaderText = ml_string(1743, "Fin")

@@ -370,6 +370,35 @@ Public Class VehicleJobsTests
         End Try
     End Sub
 
+    ' After a save and after a delete the payments grid is refreshed without asking for its layout;
+    ' under Mono its new DataSource builds new columns, which still get their captions, formats and
+    ' hidden key (Module1's MiseEnFormeAAppliquer).
+    <Fact>
+    Public Sub GrilleDesPaiementsGardeSaMiseEnForme()
+        SurUnFil(AddressOf GrilleDesPaiementsGardeSaMiseEnFormeSurLeFil)
+    End Sub
+
+    Private Sub GrilleDesPaiementsGardeSaMiseEnFormeSurLeFil()
+        Dim Main As Frm_Main = FenetrePrincipale()
+        Try
+            AjouterVehicule(Main)
+            AuAffichage(F.Frm_PaiementAjoutModif, Sub()
+                                                      F.Frm_PaiementAjoutModif.Txt_Feuille2.Text = "350"
+                                                      F.Frm_PaiementAjoutModif.btnEnregistrer.PerformClick()
+                                                  End Sub)
+            Main.AjouterPaiement()
+            Assert.Equal("Montant", Main.dgvPaiements.Columns(2).HeaderText)
+            Onglet(Main, "tpFraisLocation")
+            Main.btnSupprimerPaiement.PerformClick()
+            Assert.Equal(0, Main.dgvPaiements.RowCount)
+            Assert.Equal("Montant", Main.dgvPaiements.Columns(2).HeaderText)
+            Assert.Equal("c", Main.dgvPaiements.Columns(2).DefaultCellStyle.Format)
+            Assert.False(Main.dgvPaiements.Columns("NoSeq").Visible)
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
     ' Opened elsewhere than from the main window (here the odometer form, as from the alerts), a
     ' form takes its vehicle from the picker Frm_SelVehicule.
     <Fact>
