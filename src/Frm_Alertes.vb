@@ -636,8 +636,8 @@ Public Class Frm_Alertes
 
             FillListeControles()
 
-            Me.Width = g131LargFenetreAlertes
-            Me.Height = g132HautFenetreAlertes
+            If g131LargFenetreAlertes > 0 Then Me.Width = g131LargFenetreAlertes
+            If g132HautFenetreAlertes > 0 Then Me.Height = g132HautFenetreAlertes
             If g133EtatFenetreAlertes = 1 Then
                 Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
             Else

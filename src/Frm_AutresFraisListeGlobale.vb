@@ -455,8 +455,8 @@ Public Class Frm_AutresFraisListeGlobale
             ' ComboBox_Rech control it feeds.
             ReDim sTableComboBox(NB_ComboBox - 1, 1), sChampsComboBox(NB_ComboBox - 1, 1)
 
-            Me.Width = g438LargFenetreAutresFraisGlobal
-            Me.Height = g439HautFenetreAutresFraisGlobal
+            If g438LargFenetreAutresFraisGlobal > 0 Then Me.Width = g438LargFenetreAutresFraisGlobal
+            If g439HautFenetreAutresFraisGlobal > 0 Then Me.Height = g439HautFenetreAutresFraisGlobal
             If g440EtatFenetreAutresFraisGlobal = 1 Then Me.WindowState = FormWindowState.Maximized Else Me.WindowState = FormWindowState.Normal
 
             FillListeControles()

@@ -586,8 +586,8 @@ Public Class Frm_Entretiens
             LargeurColGrid(1) = 196           'Largeur de depart des colonnes du DataGrid
             LargeurColGrid(2) = 302
 
-            Me.Width = g58LargFenetreEntretiens
-            Me.Height = g59HautFenetreEntretiens
+            If g58LargFenetreEntretiens > 0 Then Me.Width = g58LargFenetreEntretiens
+            If g59HautFenetreEntretiens > 0 Then Me.Height = g59HautFenetreEntretiens
             If g134EtatFenetreEntretiens = 1 Then
                 Me.WindowState = FormWindowState.Maximized
             Else

@@ -837,8 +837,8 @@ Public Class Frm_EntretiensEffectuesListeGlobale
 
             ' Size is set before WindowState so the saved normal size is in place when the form is
             ' not maximized.
-            Me.Width = g327LargFenetreEntretiensGlobal
-            Me.Height = g328HautFenetreEntretiensGlobal
+            If g327LargFenetreEntretiensGlobal > 0 Then Me.Width = g327LargFenetreEntretiensGlobal
+            If g328HautFenetreEntretiensGlobal > 0 Then Me.Height = g328HautFenetreEntretiensGlobal
 
             If g329EtatFenetreEntretiensGlobal = 1 Then
                 Me.WindowState = FormWindowState.Maximized

@@ -815,8 +815,8 @@ Public Class Frm_Fournisseurs
             LargeurColGrid(1) = g50LargColonneFournisseur1
             LargeurColGrid(2) = g51LargColonneFournisseur2
             LargeurColGrid(3) = g52LargColonneFournisseur3
-            Me.Width = g53LargFenetreFournisseur
-            Me.Height = g54HautFenetreFournisseur
+            If g53LargFenetreFournisseur > 0 Then Me.Width = g53LargFenetreFournisseur
+            If g54HautFenetreFournisseur > 0 Then Me.Height = g54HautFenetreFournisseur
             If g135EtatFenetreFournisseurs = 1 Then
                 Me.WindowState = FormWindowState.Maximized
             Else

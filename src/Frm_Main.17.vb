@@ -33,7 +33,7 @@ Partial Public Class Frm_Main
         ' %0A is an encoded line feed, and the case of its hex digits does not matter. Each label
         ' is followed by a blank line in the drafted body.
         strBody = ml_string(1319, "Message d'erreur reçu :") & "%0A%0a" & ml_string(1321, "Étapes pour reproduire le problème : ") & "%0A%0a"
-        Process.Start("mailto:support@zaltelin.example?subject=" & strSubject & "&body=" & strBody)
+        OuvrirAdresse("mailto:support@zaltelin.example?subject=" & strSubject & "&body=" & strBody)
     End Sub
 
 #End Region

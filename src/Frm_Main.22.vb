@@ -203,12 +203,11 @@ Partial Public Class Frm_Main
 
     ''' <summary>
     ''' Valeur d'une case de config.cfg encore vide, selon le nom de son g… : onglets, colonnes et
-    ''' cases à cocher affichés, largeurs de colonnes et tailles de fenêtres usuelles, 0 pour le reste.
+    ''' cases à cocher affichés, largeurs de colonnes usuelles, 0 pour le reste (une taille de fenêtre
+    ''' à 0 laisse à la fenêtre sa taille dessinée).
     ''' </summary>
     Private Function ValeurParDefautConfigPoste(ByVal sNomChamp As String) As String
         If sNomChamp Like "g*LargColonne*" Or sNomChamp Like "g*ColonneReleveOdometre[0-3]" Or sNomChamp Like "g*ColonneAlertes*" Then Return "100" 'largeurs, malgré leur nom
-        If sNomChamp Like "g*LargFenetre*" Then Return "900"
-        If sNomChamp Like "g*HautFenetre*" Then Return "650"
         If sNomChamp Like "g*ngl*" Or sNomChamp Like "g*Colonne*" Or sNomChamp Like "g*[Cc]hk*" Then Return "1"
         Return "0"
     End Function

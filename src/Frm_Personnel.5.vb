@@ -115,8 +115,8 @@ Partial Public Class Frm_Personnel
             LargeurColGrid(5) = 5
             LargeurColGrid(6) = 5
 
-            Me.Width = g43LargFenetrePersonnel
-            Me.Height = g44HautFenetrePersonnel
+            If g43LargFenetrePersonnel > 0 Then Me.Width = g43LargFenetrePersonnel
+            If g44HautFenetrePersonnel > 0 Then Me.Height = g44HautFenetrePersonnel
             ' A saved state of 1 means maximized; any other value gives a normal window.
             If g136EtatFenetrePersonnel = 1 Then
                 Me.WindowState = System.Windows.Forms.FormWindowState.Maximized

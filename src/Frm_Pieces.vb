@@ -163,8 +163,8 @@ Public Class Frm_Pieces
         LargeurColGrid(6) = g93LargColonnePieces6
         LargeurColGrid(7) = g94LargColonnePieces7
 
-        Me.Width = g95LargFenetrePieces
-        Me.Height = g96HautFenetrePieces
+        If g95LargFenetrePieces > 0 Then Me.Width = g95LargFenetrePieces
+        If g96HautFenetrePieces > 0 Then Me.Height = g96HautFenetrePieces
 
         '------------------------------------------------------------------------------------------
         'Définition des champs de recherche

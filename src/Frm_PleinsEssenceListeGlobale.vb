@@ -710,8 +710,8 @@ Public Class Frm_PleinsEssenceListeGlobale
         ReDim sChampsComboBox(NB_ComboBox - 1, 1)
 
         'Pour que la taille de la forme ne charge pas au maximum de l'écran à l'ouverture.
-        Me.Width = g376LargFenetrePleinsEssenceGlobal
-        Me.Height = g377HautFenetrePleinsEssenceGlobal
+        If g376LargFenetrePleinsEssenceGlobal > 0 Then Me.Width = g376LargFenetrePleinsEssenceGlobal
+        If g377HautFenetrePleinsEssenceGlobal > 0 Then Me.Height = g377HautFenetrePleinsEssenceGlobal
 
 
         If g378EtatFenetrePleinsEssenceGlobal = 1 Then

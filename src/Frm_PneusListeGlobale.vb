@@ -578,8 +578,8 @@ Public Class Frm_PneusListeGlobale
         ReDim sTableComboBox(NB_ComboBox - 1, 1)
         ReDim sChampsComboBox(NB_ComboBox - 1, 1)
 
-        Me.Width = g409LargFenetrePneusGlobal
-        Me.Height = g410HautFenetrePneusGlobal
+        If g409LargFenetrePneusGlobal > 0 Then Me.Width = g409LargFenetrePneusGlobal
+        If g410HautFenetrePneusGlobal > 0 Then Me.Height = g410HautFenetrePneusGlobal
 
         If g411EtatFenetrePneusGlobal = 1 Then
             Me.WindowState = FormWindowState.Maximized

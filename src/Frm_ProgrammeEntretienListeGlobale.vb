@@ -404,8 +404,8 @@ Public Class Frm_ProgrammeEntretienListeGlobale
             ReDim sChampsRecherche(NB_ChampsRecherche - 1), sMemChampsRecherche(NB_ChampsRecherche - 1), sTxt_Rech(NB_ChampsRecherche - 1)
             ReDim sTableComboBox(NB_ComboBox - 1, 1), sChampsComboBox(NB_ComboBox - 1, 1)
 
-            Me.Width = g441LargFenetreProgrammeEntretienGlobal
-            Me.Height = g442HautFenetreProgrammeEntretienGlobal
+            If g441LargFenetreProgrammeEntretienGlobal > 0 Then Me.Width = g441LargFenetreProgrammeEntretienGlobal
+            If g442HautFenetreProgrammeEntretienGlobal > 0 Then Me.Height = g442HautFenetreProgrammeEntretienGlobal
             If g443EtatFenetreProgrammeEntretienGlobal = 1 Then Me.WindowState = FormWindowState.Maximized Else Me.WindowState = FormWindowState.Normal
 
             ChkBox_NonEchus.Checked = (g298FenetreProgrammeEntretienGlobalChkBox_NonEchus <> 0)

@@ -96,8 +96,8 @@ Partial Public Class Frm_Rapports
             Next
 
             'Recuperer la taille de cette fenetre
-            Me.Width = g454LargFenetreRapports
-            Me.Height = g455HautFenetreRapports
+            If g454LargFenetreRapports > 0 Then Me.Width = g454LargFenetreRapports
+            If g455HautFenetreRapports > 0 Then Me.Height = g455HautFenetreRapports
 
             ' Only 1 maximizes; any other stored value restores the normal state.
             Select Case g456EtatFenetreRapports

@@ -562,8 +562,8 @@ Public Class Frm_RevenusListeGlobale
             ReDim sTableComboBox(NB_ComboBox - 1, 1)
             ReDim sChampsComboBox(NB_ComboBox - 1, 1)
 
-            Me.Width = g510LargFenetreRevenusGlobal
-            Me.Height = g511HautFenetreRevenusGlobal
+            If g510LargFenetreRevenusGlobal > 0 Then Me.Width = g510LargFenetreRevenusGlobal
+            If g511HautFenetreRevenusGlobal > 0 Then Me.Height = g511HautFenetreRevenusGlobal
             If g512EtatFenetreRevenusGlobal = 1 Then
                 Me.WindowState = FormWindowState.Maximized
             Else

@@ -753,9 +753,9 @@ Public Class Frm_SelVehicule
             LargeurColGrid(5) = g145LargColonneSelVehicule5
 
             ' Redimensionnement du Form
-            Me.Width = g172LargFenetreSelVehicule
+            If g172LargFenetreSelVehicule > 0 Then Me.Width = g172LargFenetreSelVehicule
             ' The size saved by FormClosing in slots 172 and 173 is restored here.
-            Me.Height = g173HautFenetreSelVehicule
+            If g173HautFenetreSelVehicule > 0 Then Me.Height = g173HautFenetreSelVehicule
 
 
             ' Annexe des champs qui seront affichés dans la feuille

@@ -989,8 +989,8 @@ Public Class Frm_WorkOrdersListeGlobale
             ReDim sTableComboBox(NB_ComboBox - 1, 1)
             ReDim sChampsComboBox(NB_ComboBox - 1, 1)
 
-            Me.Width = g597LargFenetreWorkOrdersGlobal
-            Me.Height = g598HautFenetreWorkOrdersGlobal
+            If g597LargFenetreWorkOrdersGlobal > 0 Then Me.Width = g597LargFenetreWorkOrdersGlobal
+            If g598HautFenetreWorkOrdersGlobal > 0 Then Me.Height = g598HautFenetreWorkOrdersGlobal
             If g599EtatFenetreWorkOrdersGlobal = 1 Then
                 Me.WindowState = FormWindowState.Maximized
             Else

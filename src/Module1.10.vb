@@ -340,33 +340,29 @@ Partial Module Module1
         End Try
     End Function
 
-    ''' <summary>
-    ''' There is no Try here, unlike the order and contact routines, so a failure to start the
-    ''' browser reaches the caller.
-    ''' </summary>
     Public Sub TutorialCreateVehicle()
         'Purpose: To show the tutorial about How Add a new Vehicule from Vehicle Fleet Manager Flash page.
-        Process.Start("http://www.zaltelin.example/flashdemo/vfm_addnewvehicle/AddNewVehicle.html")
+        OuvrirAdresse("http://www.zaltelin.example/flashdemo/vfm_addnewvehicle/AddNewVehicle.html")
     End Sub
 
     Public Sub TutorialCreateVehicleGroup()
         'Purpose: To show the tutorial about How create a Vehicule Group from Vehicle Fleet Manager Flash page.
-        Process.Start("http://www.zaltelin.example/flashdemo/vfm_createvehiclegroup/CreateVehicleGroup.html")
+        OuvrirAdresse("http://www.zaltelin.example/flashdemo/vfm_createvehiclegroup/CreateVehicleGroup.html")
     End Sub
 
     Public Sub TutorialCreateMasterService()
         'Purpose: To show the tutorial about How create a Master Service from Vehicle Fleet Manager Flash page.
-        Process.Start("http://www.zaltelin.example/flashdemo/vfm_addmasterservice/AddMasterService.html")
+        OuvrirAdresse("http://www.zaltelin.example/flashdemo/vfm_addmasterservice/AddMasterService.html")
     End Sub
 
     Public Sub TutorialExportToExcel()
         'Purpose: To show the tutorial about How Export a Report to Excel from Vehicle Fleet Manager Flash page.
-        Process.Start("http://www.zaltelin.example/flashdemo/vfm_exportreportstoexcel/ExportReportsToExcel.html")
+        OuvrirAdresse("http://www.zaltelin.example/flashdemo/vfm_exportreportstoexcel/ExportReportsToExcel.html")
     End Sub
 
     Public Sub TutorialCreateServiceTemplate()
         'Purpose: To show the tutorial about How create and apply Service Template from Vehicle Fleet Manager Flash page.
-        Process.Start("http://www.zaltelin.example/flashdemo/vfm_howtocreateandapplyservicetemplate/HowToCreateAndApplyAServiceTemplateToAVehicle.html")
+        OuvrirAdresse("http://www.zaltelin.example/flashdemo/vfm_howtocreateandapplyservicetemplate/HowToCreateAndApplyAServiceTemplateToAVehicle.html")
     End Sub
 
     ''' <summary>

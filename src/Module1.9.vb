@@ -459,6 +459,16 @@ Partial Module Module1
         End Try
     End Sub
 
+    'Adresse web ou mailto : sous Mono, Process.Start ne lui trouve aucun programme (Win32Exception
+    '« Cannot find the specified file »); elle est alors confiée à xdg-open
+    Public Sub OuvrirAdresse(ByVal sAdresse As String)
+        Try
+            Process.Start(sAdresse)
+        Catch ex As System.ComponentModel.Win32Exception
+            OuvrirAvecXdgOpen(sAdresse)
+        End Try
+    End Sub
+
     'Mémorise les valeurs des champs de recherche au KeyDown
     Public Sub FormKeyDown(ByVal controls As Control.ControlCollection, _
                           ByVal NB_ChampsRecherche As Integer, _

@@ -5,12 +5,7 @@ Public Class StartTests
     ' folder beside it, then connected.
     <Fact>
     Public Sub LeDemarrageSurUnDossierVideCreeConfigEtBase()
-        Dim sDossierUsager As String = Path.Combine(Path.GetTempPath(), "vfm-start-" & Guid.NewGuid().ToString("N"))
-        Dim sDossierProgramme As String = Path.Combine(sDossierUsager, "VehicleFleetManager")
-        Directory.CreateDirectory(sDossierUsager)
-        ' Under Mono, the application-data folder is XDG_CONFIG_HOME; a new process has no data folder yet.
-        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", sDossierUsager)
-        sCheminData = ""
+        Dim sDossierProgramme As String = Path.Combine(DossierUsagerVide(), "VehicleFleetManager")
 
         Dim frm As New Frm_Main
         Try
@@ -20,6 +15,35 @@ Public Class StartTests
             Assert.True(File.Exists(Path.Combine(sDossierProgramme, "GESTIONFLOTTE.FDB")))
             Assert.True(gConnexionOK, gsErreurConnexion)
         Finally
+            frm.Close()
+            FermetureDBase()
+            Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Nothing)
+        End Try
+    End Sub
+
+    ' A user's new, empty application-data folder.
+    Private Function DossierUsagerVide() As String
+        DossierUsagerVide = Path.Combine(Path.GetTempPath(), "vfm-start-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(DossierUsagerVide)
+        ' Under Mono, the application-data folder is XDG_CONFIG_HOME; a new process has no data folder yet.
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", DossierUsagerVide)
+        sCheminData = ""
+    End Function
+
+    ' After that start, a window that takes its size from config.cfg, whose slot is still empty,
+    ' opens at its designed size, so that each of its controls is in it.
+    <Fact>
+    Public Sub UneFenetreSansTailleEnregistreeSOuvreASaTailleDessinee()
+        DossierUsagerVide()
+        Dim frm As New Frm_Main
+        Dim Liste As New Frm_WorkOrdersListeGlobale
+        Dim TailleDessinee As Drawing.Size = Liste.ClientSize
+        Try
+            frm.Show()
+            Liste.Show()
+            Assert.Equal(TailleDessinee, Liste.ClientSize)
+        Finally
+            Liste.Dispose()
             frm.Close()
             FermetureDBase()
             Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Nothing)
