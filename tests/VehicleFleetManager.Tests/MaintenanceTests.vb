@@ -60,22 +60,9 @@ Public Class MaintenanceTests
         Return RetUneValeurDBase("MAX(piNoSeq)", "Pieces", "", "INT", False)
     End Function
 
-    ''' <summary>Runs Faire in the modal loop of a dialog that the code under test opens, once it is shown.</summary>
+    ''' <summary>TestDatabase.AuAffichage; the first exception there is kept for Verifier.</summary>
     Private Sub AuAffichage(ByVal Fenetre As Form, ByVal Faire As System.Action)
-        Dim h As EventHandler = Nothing
-        h = Sub()
-                If Not Fenetre.Visible Then Return
-                RemoveHandler Fenetre.VisibleChanged, h
-                Fenetre.BeginInvoke(Sub()
-                                        Try
-                                            Faire.Invoke()
-                                        Catch ex As Exception
-                                            If mErreur Is Nothing Then mErreur = ex
-                                            Fenetre.Close()
-                                        End Try
-                                    End Sub)
-            End Sub
-        AddHandler Fenetre.VisibleChanged, h
+        TestDatabase.AuAffichage(Fenetre, Faire, Sub(ex) If mErreur Is Nothing Then mErreur = ex)
     End Sub
 
     ''' <summary>Cost line in the detail dialog: Qte units of a part.</summary>

@@ -40,4 +40,28 @@ Public Module TestDatabase
         Next
     End Function
 
+    ''' <summary>
+    ''' Runs Faire inside the next showing of Fenetre, a dialog that the code under test opens, as
+    ''' the user's typing and clicks. It waits for VisibleChanged, not Shown: a dialog that the
+    ''' program hides rather than disposes raises Shown only once. An exception there closes the
+    ''' window and is handed to Erreur.
+    ''' </summary>
+    Public Sub AuAffichage(ByVal Fenetre As Form, ByVal Faire As System.Action, ByVal Erreur As Action(Of Exception))
+        Dim h As EventHandler = Nothing
+        h = Sub()
+                If Not Fenetre.Visible Then Return
+                RemoveHandler Fenetre.VisibleChanged, h
+                If Not Fenetre.IsHandleCreated Then Fenetre.Close() : Return
+                Fenetre.BeginInvoke(Sub()
+                                        Try
+                                            Faire.Invoke()
+                                        Catch ex As Exception
+                                            Erreur(ex)
+                                            If Not Fenetre.IsDisposed Then Fenetre.Close()
+                                        End Try
+                                    End Sub)
+            End Sub
+        AddHandler Fenetre.VisibleChanged, h
+    End Sub
+
 End Module

@@ -83,26 +83,9 @@ Public Class VehicleJobsTests
         If ExDansFenetre IsNot Nothing Then Throw New Exception("Dans une fenêtre : " & ExDansFenetre.Message, ExDansFenetre)
     End Sub
 
-    ''' <summary>
-    ''' Runs Faire inside the next modal showing of Fenetre, as the user's typing and clicks. An
-    ''' exception there closes the window and is kept in ExDansFenetre.
-    ''' </summary>
+    ''' <summary>TestDatabase.AuAffichage; an exception there is kept in ExDansFenetre.</summary>
     Private Sub AuAffichage(ByVal Fenetre As Form, ByVal Faire As System.Action)
-        Dim h As EventHandler = Nothing
-        h = Sub()
-                If Not Fenetre.Visible Then Return
-                RemoveHandler Fenetre.VisibleChanged, h
-                If Not Fenetre.IsHandleCreated Then Fenetre.Close() : Return
-                Fenetre.BeginInvoke(Sub()
-                                        Try
-                                            Faire.Invoke()
-                                        Catch ex As Exception
-                                            ExDansFenetre = ex
-                                            If Not Fenetre.IsDisposed Then Fenetre.Close()
-                                        End Try
-                                    End Sub)
-            End Sub
-        AddHandler Fenetre.VisibleChanged, h
+        TestDatabase.AuAffichage(Fenetre, Faire, Sub(ex) ExDansFenetre = ex)
     End Sub
 
     Private ExDansFenetre As Exception
