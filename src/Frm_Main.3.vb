@@ -312,7 +312,7 @@ Partial Public Class Frm_Main
             btnModifier.Enabled = True
          End If
 
-         If gNA_VE_ProgrammeEntretien = 1 Then
+         If gNA_VE_ProgrammeEntretien = 3 Then
             LinkLabel1.Enabled = True
          End If
 

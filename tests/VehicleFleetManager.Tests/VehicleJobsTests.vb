@@ -183,6 +183,23 @@ Public Class VehicleJobsTests
         End Try
     End Sub
 
+    ' A new vehicle, its programme still empty: a maintenance list can be applied to it.
+    <Fact>
+    Public Sub ListeEntretiensApplicableAUnNouveauVehicule()
+        SurUnFil(AddressOf ListeEntretiensApplicableAUnNouveauVehiculeSurLeFil)
+    End Sub
+
+    Private Sub ListeEntretiensApplicableAUnNouveauVehiculeSurLeFil()
+        Dim Main As Frm_Main = FenetrePrincipale()
+        Try
+            AjouterVehicule(Main)
+            Onglet(Main, "tpProgrammeEntretien")
+            Assert.True(Main.LinkLabel1.Enabled)
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
     ' A manual reading lower than an earlier one flags the earlier one as incoherent.
     <Fact>
     Public Sub ReleveOdometreManuelEtIncoherence()
