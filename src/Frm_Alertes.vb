@@ -146,7 +146,7 @@ Public Class Frm_Alertes
 
     End Sub
 
-    Private Sub dgvAlertes_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgvAlertes.DataBindingComplete
+    Private Sub dgvAlertes_DataBindingComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvAlertes.DataBindingComplete, dgvAlertes.Sorted
         If bFormLoadCommence Then
             UpdDGVEtatAlertes()
         End If

@@ -400,7 +400,7 @@ Partial Public Class Frm_Main
     WriteFile(sCheminApplicationDataFolder & "\VehicleFleetManager\config.cfg", gTablFichier)
   End Sub
 
-  Private Sub dgvAlertes_DataBindingComplete(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewBindingCompleteEventArgs) Handles dgvAlertes.DataBindingComplete
+  Private Sub dgvAlertes_DataBindingComplete(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvAlertes.DataBindingComplete, dgvAlertes.Sorted
     UpdDGVEtatAlertes()
   End Sub
 

@@ -75,6 +75,23 @@ Public Class AlertsTests
         Assert.Equal("0", RetUneValeurDBase("alLu", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Int", False))
     End Sub
 
+    ' Reminders list sorted by a header: the overdue plate alert keeps its red date cell.
+    <Fact>
+    Public Sub ListeDesRappelsTrieeGardeSesCouleurs()
+        NouvelleBase()
+        Dim iNoVehicule As Integer = VehiculeAvecEcheances()
+        ExecuteQuery("UPDATE Vehicules SET veImmatrDateRenouvellement = " & FormatDateDBase(Today.AddDays(-1), "d"))
+        UpdateAlertes(iNoVehicule)
+        ReglagesDuPoste()
+
+        Using frm As New Frm_Alertes
+            frm.Show()
+            frm.dgvAlertes.Sort(frm.dgvAlertes.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+            Dim rPlaque As DataGridViewRow = frm.dgvAlertes.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("alTypeAlerte").Value.ToString = "PLAQUE")
+            Assert.Equal(Drawing.Color.Tomato, rPlaque.Cells("alDateRef").Style.BackColor)
+        End Using
+    End Sub
+
     ' The vehicle's alerts tab: shown, then one alert acknowledged; the refresh that follows,
     ' without formatting, still finds the grid's named columns (Mono rebuilds them).
     <Fact>
