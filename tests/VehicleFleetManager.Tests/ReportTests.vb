@@ -158,6 +158,31 @@ Public Class ReportTests
         End Try
     End Sub
 
+    ' The cost-per-distance sheet of the Coût/km tab: the fill-ups' caption on the line of their total
+    ' and cost per km (80.00 over 1,200 km).
+    <Fact>
+    Public Sub CoutKmLegendeSurLaLigneDuMontant()
+        Dim sDossier As String = NouvelleBase()
+        Try
+            DeuxVehicules()
+            ExecuteQuery("INSERT INTO ReleveOdometre (roNoVehicule, roDate, roOdometre) VALUES (1, '01.03.2024', 10000)")
+            ExecuteQuery("INSERT INTO ReleveOdometre (roNoVehicule, roDate, roOdometre) VALUES (1, '31.03.2024', 11200)")
+            ExecuteQuery("INSERT INTO PleinsEssence (peNoVehicule, peDate, peQte, peCout) VALUES (1, '10.03.2024', 50, 80)")
+
+            Dim frm As Frm_Rapports = OuvrirRapports(sDossier)
+            frm.TabControl1.SelectedTab = frm.tpCoutKm
+            frm.RadBtnPerTousCK.Checked = True
+            frm.chkTD_PE_CK.Checked = True
+            frm.LanceImpressionCK(1, False, True)
+            Dim sTexte As String = frm.PrintControl2.DocumentText
+            frm.Close()
+
+            Assert.Contains(sTexte.Split(CChar(vbLf)), Function(l) l.StartsWith("Pleins d'essence") AndAlso l.Contains(Format(80, "c")) AndAlso l.Contains(Format(80 / 1200, "c")))
+        Finally
+            FermerBase()
+        End Try
+    End Sub
+
     ' Frm_Personnel's reports tab, the detailed sheet of every employee: the hire date (not the
     ' birth date) and the hourly cost of the employee.
     <Fact>
