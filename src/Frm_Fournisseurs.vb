@@ -735,7 +735,7 @@ Public Class Frm_Fournisseurs
             End If
 
             'Open up a webbrowser window to go to the URL we've created.
-            Process.Start(sb.ToString)
+            OuvrirAdresse(sb.ToString)
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString, MLString.ml_string(2267, "Unable to Retrieve Map"))
         End Try
@@ -756,7 +756,7 @@ Public Class Frm_Fournisseurs
             If Not Uri.TryCreate(sSiteWeb, UriKind.Absolute, oUri) OrElse (oUri.Scheme <> Uri.UriSchemeHttp AndAlso oUri.Scheme <> Uri.UriSchemeHttps) Then
                 If Not Uri.TryCreate("http://" & sSiteWeb, UriKind.Absolute, oUri) OrElse oUri.Scheme <> Uri.UriSchemeHttp Then Exit Sub
             End If
-            Process.Start(oUri.AbsoluteUri)
+            OuvrirAdresse(oUri.AbsoluteUri)
 
         Catch ex As Exception
 

@@ -95,6 +95,6 @@ Public Class Frm_InfoConnexion
     End Sub
 
     Private Sub btnShowFileInFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowFileInFolder.Click
-        Process.Start("explorer.exe", txtCheminData.Text)
+        OuvrirAvecXdgOpen(txtCheminData.Text)
     End Sub
 End Class

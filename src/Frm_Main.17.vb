@@ -12,9 +12,9 @@ Partial Public Class Frm_Main
     Public Sub HelpFiles()
         Dim strLink As String = ml_string(807, "http://www.zaltelin.example/help_vfm/fr/application.htm")
         Try
-            Process.Start(strLink)
+            OuvrirAdresse(strLink)
         Catch ex As Exception
-            ' The link is checked only after Process.Start fails. The notice and contact page
+            ' The link is checked only after OuvrirAdresse fails. The notice and contact page
             ' appear only if the link also fails that check; otherwise the failure is silent.
             If IsURLValid(strLink) = False Then
                 MsgBox(ml_string(2350, "Le fichier d'aide de cette application est présentement en construction! Il sera disponible très bientôt. En attendant, n'hésitez pas à nous contacter pour toutes questions ou commentaires. Vous allez maintenant être redirigé vers le site de ZalteLin."), MsgBoxStyle.Exclamation, ml_string(2351, "En construction!"))

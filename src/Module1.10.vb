@@ -195,9 +195,9 @@ Partial Module Module1
                 ' operands, so the test holds when the value is 1. The two links differ only in
                 ' the source parameter.
                 If gCust_garviren = "1" Then
-                    Process.Start("http://sites.fastspring.com/zaltelin/product/vehiclefleetmanager" & sVersion & "edition?source=vehiculefleet")
+                    OuvrirAdresse("http://sites.fastspring.com/zaltelin/product/vehiclefleetmanager" & sVersion & "edition?source=vehiculefleet")
                 Else
-                    Process.Start("http://sites.fastspring.com/zaltelin/product/vehiclefleetmanager" & sVersion & "edition")
+                    OuvrirAdresse("http://sites.fastspring.com/zaltelin/product/vehiclefleetmanager" & sVersion & "edition")
                 End If
             Catch ex As Exception
 
@@ -218,7 +218,7 @@ Partial Module Module1
             Try
                 ' The address comes from the language strings, so each translation can point to
                 ' its own page.
-                Process.Start(MLString.ml_string(750, "http://www.zaltelin.example/fr/order.html"))
+                OuvrirAdresse(MLString.ml_string(750, "http://www.zaltelin.example/fr/order.html"))
             Catch ex As Exception
 
             End Try
@@ -230,16 +230,16 @@ Partial Module Module1
 
         If gCust_galrolio = 1 Then
             Try
-                Process.Start("http://galrolio.example/Contac.aspx")
+                OuvrirAdresse("http://galrolio.example/Contac.aspx")
             Catch ex As Exception
 
             End Try
         Else
             Try
                 If gCust_garviren = "1" Then
-                    Process.Start("mailto:sales@zaltelin.example")
+                    OuvrirAdresse("mailto:sales@zaltelin.example")
                 Else
-                    Process.Start(MLString.ml_string(751, "http://www.zaltelin.example/fr/support.html"))
+                    OuvrirAdresse(MLString.ml_string(751, "http://www.zaltelin.example/fr/support.html"))
                 End If
             Catch ex As Exception
 

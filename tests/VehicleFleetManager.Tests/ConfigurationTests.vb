@@ -302,4 +302,30 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
+    ' Fichier > Connexion à la base de données… > "Ouvrir le dossier" hands the data folder to
+    ' xdg-open, here a script first on PATH that writes down what it is given.
+    <Fact>
+    Public Sub OuvrirLeDossierConfieLeDossierDeDonneesAXdgOpen()
+        PreparerPoste()
+        Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
+        Dim sJournal As String = Path.Combine(sCheminData, "xdg-open.log")
+        File.WriteAllText(Path.Combine(sCheminData, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & sJournal & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(sCheminData, "xdg-open")).WaitForExit()
+        Dim frm As Frm_InfoConnexion = Formes.Frm_InfoConnexion
+        Try
+            Environment.SetEnvironmentVariable("PATH", sCheminData & ":" & sPath)
+            frm.Show()
+            frm.btnShowFileInFolder.PerformClick()
+            For i As Integer = 1 To 50
+                If File.Exists(sJournal) AndAlso New FileInfo(sJournal).Length > 0 Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.Equal(sCheminData, File.ReadAllText(sJournal).Trim())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", sPath)
+            frm.Dispose()
+            FermetureDBase()
+        End Try
+    End Sub
+
 End Class
