@@ -2,13 +2,16 @@ Public Class LoginForm1
 
     ''' <summary>
     ''' Each showing starts with an empty password. A login asked from the main window (menu
-    ''' "Verrouiller" or the inactivity lock, bProvMainLogin) can't be cancelled.
+    ''' "Verrouiller" or the inactivity lock, bProvMainLogin) can't be cancelled, and keeps the name
+    ''' of the accepted login (the form is hidden between showings), read-only: the user who locked
+    ''' unlocks. With security off no one logged in, and the empty name stays free.
     ''' </summary>
     Private Sub LoginForm1_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible = False Then Exit Sub
 
         Txt_MotPasse.Text = ""
         btnAnnuler.Enabled = Not bProvMainLogin
+        Txt_NomUsager.ReadOnly = bProvMainLogin And Txt_NomUsager.Text <> ""
         If Txt_NomUsager.Text = "" Then
             Txt_NomUsager.Select()
         Else
@@ -20,7 +23,7 @@ Public Class LoginForm1
         ' RetrieveAccessData fills the gNA_* levels of the user and gives False when the name or
         ' the password is refused.
         If RetrieveAccessData(Txt_NomUsager.Text, Txt_MotPasse.Text) Then
-            ' From the main window the new levels are applied at once; at the start the main
+            ' From the main window the levels are applied at once; at the start the main
             ' window applies them itself when it first shows.
             If bProvMainLogin Then Frm_Main.CheckUserAccess(True)
             Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -250,6 +250,34 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
+    ' The user who logged in at the start locks (bProvMainLogin): the lock's login shows his name,
+    ' and it can't be changed, so no other user's levels reach the running main window.
+    <Fact>
+    Public Sub LeVerrouillageGardeLeNomDeLUsagerQuiAVerrouille()
+        PreparerPoste()
+        Dim frm As LoginForm1 = Formes.LoginForm1
+        Dim sNom As String = "", bLectureSeule As Boolean = False
+        Try
+            AuAffichage(frm, Sub()
+                                 frm.Txt_NomUsager.Text = "admin"
+                                 frm.btnOK.PerformClick()
+                             End Sub, Sub(ex) Throw ex)
+            Assert.Equal(DialogResult.OK, frm.ShowDialog())
+            bProvMainLogin = True
+            AuAffichage(frm, Sub()
+                                 sNom = frm.Txt_NomUsager.Text : bLectureSeule = frm.Txt_NomUsager.ReadOnly
+                                 frm.DialogResult = DialogResult.OK
+                             End Sub, Sub(ex) Throw ex)
+            frm.ShowDialog()
+            Assert.Equal("admin", sNom)
+            Assert.True(bLectureSeule)
+        Finally
+            bProvMainLogin = False
+            frm.Dispose()
+            FermetureDBase()
+        End Try
+    End Sub
+
     ' Frm_ModifierMotPasseAdmin replaces the admin password: the login takes the new one only.
     <Fact>
     Public Sub LeMotDePasseAdministrateurEstChange()
