@@ -40,7 +40,7 @@ Public Class AlertsTests
     End Sub
 
     ' Reminders list: the three alerts are listed, the plate one (inserted without a reminder
-    ' count) in red; without "other alerts" only the service one is; the "acknowledged" button,
+    ' count) in red, sorted too; without "other alerts" only the service one is; the "acknowledged" button,
     ' once confirmed, marks it so; the list prints through xrAlertes.
     <Fact>
     Public Sub ListeDesRappelsFiltreEtReconnait()
@@ -54,6 +54,10 @@ Public Class AlertsTests
             frm.Show()
             Assert.Equal(3, frm.dgvAlertes.Rows.Count)
             Dim rPlaque As DataGridViewRow = frm.dgvAlertes.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("alTypeAlerte").Value.ToString = "PLAQUE")
+            Assert.Equal(Drawing.Color.Tomato, rPlaque.Cells("alDateRef").Style.BackColor)
+            ' Sorted by a header, it keeps its colour.
+            frm.dgvAlertes.Sort(frm.dgvAlertes.Columns(0), System.ComponentModel.ListSortDirection.Descending)
+            rPlaque = frm.dgvAlertes.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("alTypeAlerte").Value.ToString = "PLAQUE")
             Assert.Equal(Drawing.Color.Tomato, rPlaque.Cells("alDateRef").Style.BackColor)
 
             ' A click goes through CheckState, which raises CheckStateChanged.
@@ -73,23 +77,6 @@ Public Class AlertsTests
 
         Assert.Equal("1", RetUneValeurDBase("alLu", "Alertes", "WHERE alTypeAlerte = 'ENTRET'", "Int", False))
         Assert.Equal("0", RetUneValeurDBase("alLu", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Int", False))
-    End Sub
-
-    ' Reminders list sorted by a header: the overdue plate alert keeps its red date cell.
-    <Fact>
-    Public Sub ListeDesRappelsTrieeGardeSesCouleurs()
-        NouvelleBase()
-        Dim iNoVehicule As Integer = VehiculeAvecEcheances()
-        ExecuteQuery("UPDATE Vehicules SET veImmatrDateRenouvellement = " & FormatDateDBase(Today.AddDays(-1), "d"))
-        UpdateAlertes(iNoVehicule)
-        ReglagesDuPoste()
-
-        Using frm As New Frm_Alertes
-            frm.Show()
-            frm.dgvAlertes.Sort(frm.dgvAlertes.Columns(0), System.ComponentModel.ListSortDirection.Descending)
-            Dim rPlaque As DataGridViewRow = frm.dgvAlertes.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("alTypeAlerte").Value.ToString = "PLAQUE")
-            Assert.Equal(Drawing.Color.Tomato, rPlaque.Cells("alDateRef").Style.BackColor)
-        End Using
     End Sub
 
     ' The vehicle's alerts tab: shown, then one alert acknowledged; the refresh that follows,
