@@ -95,6 +95,6 @@ Public Class Frm_InfoConnexion
     End Sub
 
     Private Sub btnShowFileInFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShowFileInFolder.Click
-        OuvrirAvecXdgOpen(txtCheminData.Text)
+        OuvrirAvecXdgOpen(txtCheminData.Text.Replace("\", "/"))
     End Sub
 End Class

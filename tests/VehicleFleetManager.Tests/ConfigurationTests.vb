@@ -330,25 +330,32 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
-    ' Fichier > Connexion à la base de données… > "Ouvrir le dossier" hands the data folder to
-    ' xdg-open, here a script first on PATH that writes down what it is given.
+    ' Fichier > Connexion à la base de données… > "Ouvrir le dossier" hands the data folder, as
+    ' the program names it at its start (with a "\"), to xdg-open, here a script first on PATH
+    ' that writes down what it is given: a folder that holds the database, written with "/".
     <Fact>
     Public Sub OuvrirLeDossierConfieLeDossierDeDonneesAXdgOpen()
         PreparerPoste()
+        Dim sDossier As String = sCheminData
         Dim sPath As String = Environment.GetEnvironmentVariable("PATH")
-        Dim sJournal As String = Path.Combine(sCheminData, "xdg-open.log")
-        File.WriteAllText(Path.Combine(sCheminData, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & sJournal & "'" & vbLf)
-        Process.Start("chmod", "+x " & Path.Combine(sCheminData, "xdg-open")).WaitForExit()
+        Dim sJournal As String = Path.Combine(sDossier, "xdg-open.log")
+        File.WriteAllText(Path.Combine(sDossier, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & sJournal & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(sDossier, "xdg-open")).WaitForExit()
+        FermetureDBase()
+        gTablFichier(3) = "" : sCheminData = ""
+        Assert.True(ConnexionDBase(), gsErreurConnexion)
         Dim frm As Frm_InfoConnexion = Formes.Frm_InfoConnexion
         Try
-            Environment.SetEnvironmentVariable("PATH", sCheminData & ":" & sPath)
+            Environment.SetEnvironmentVariable("PATH", sDossier & ":" & sPath)
             frm.Show()
             frm.btnShowFileInFolder.PerformClick()
             For i As Integer = 1 To 50
                 If File.Exists(sJournal) AndAlso New FileInfo(sJournal).Length > 0 Then Exit For
                 Threading.Thread.Sleep(100)
             Next
-            Assert.Equal(sCheminData, File.ReadAllText(sJournal).Trim())
+            Dim sRecu As String = File.ReadAllText(sJournal).Trim()
+            Assert.Equal(Path.Combine(sDossier, "VehicleFleetManager"), sRecu)
+            Assert.True(File.Exists(Path.Combine(sRecu, sNomFichierDBase)))
         Finally
             Environment.SetEnvironmentVariable("PATH", sPath)
             frm.Dispose()
