@@ -51,7 +51,8 @@ Public Class ReportTests
     End Sub
 
     ' Expenses grouped by vehicle, in summary mode: each vehicle's costs of the year are summed
-    ' (fuel, other costs, a breakdown), then the whole report; a fill-up of 2023 is left out.
+    ' (fuel, other costs, a breakdown), then the whole report; a fill-up of 2023 is left out. Then
+    ' in detail mode, where each breakdown prints under its columns' captions.
     <Fact>
     Public Sub RapportDepensesSommeChaqueVehicule()
         Dim sDossier As String = NouvelleBase()
@@ -68,14 +69,20 @@ Public Class ReportTests
             Dim frm As Frm_Rapports = OuvrirRapports(sDossier)
             frm.ChkAffDetailTD.Checked = False
             Dim sTexte As String = TexteRapport(frm, Frm_Rapports.iRappDepenses_GroupeVehicule)
+            frm.ChkAffDetailTD.Checked = True
+            Dim lignesDetail() As String = TexteRapport(frm, Frm_Rapports.iRappDepenses_GroupeVehicule).Split(CChar(vbLf))
             frm.Close()
 
             Assert.Contains("V-01 - Renault/Kangoo/2019/AB-123", sTexte)
             Assert.Contains("V-02 - Ford/Transit/2021/CD-456", sTexte)
             Assert.Contains(Format(120.25, "c"), sTexte)
             Assert.Contains(Format(180, "c"), sTexte)
-            Assert.Contains(Format(300.25, "c"), sTexte)
             Assert.DoesNotContain(Format(500, "c"), sTexte)
+            ' As printed: the grand total after its caption, the breakdown's start date under "Date début".
+            Dim sGrandTotal As String = sTexte.Split(CChar(vbLf)).First(Function(l) l.Contains("Grand total :"))
+            Assert.StartsWith(Format(300.25, "c"), sGrandTotal.Substring(sGrandTotal.IndexOf("Grand total :") + 13).Trim())
+            Dim sDebut As String = Format(#3/13/2024#, "d")
+            Assert.Equal(lignesDetail.First(Function(l) l.Contains("Date début")).IndexOf("Date début"), lignesDetail.First(Function(l) l.Contains(sDebut)).IndexOf(sDebut))
         Finally
             FermerBase()
         End Try
