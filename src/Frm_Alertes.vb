@@ -183,7 +183,7 @@ Public Class Frm_Alertes
             ExecuteQuery("UPDATE Alertes SET alLu = 1 WHERE alNoSeq = " & sTablSelectedRows(1, i))
         Next
 
-        If dgvAlertes.RowCount > 1 Then
+        If dgvAlertes.RowCount > 1 AndAlso dgvAlertes.SelectedRows.Count > 0 Then
             RefreshDatagridAlertes(False, False, False, False, dgvAlertes.SelectedRows(0).Index, 0)
         Else
             RefreshDatagridAlertes(False, False, False, False, 0, 0)
@@ -201,7 +201,7 @@ Public Class Frm_Alertes
             ExecuteQuery("UPDATE Alertes SET alLu = 0 WHERE alNoSeq = " & sTablSelectedRows(1, i))
         Next
 
-        If dgvAlertes.RowCount > 1 Then
+        If dgvAlertes.RowCount > 1 AndAlso dgvAlertes.SelectedRows.Count > 0 Then
             RefreshDatagridAlertes(False, False, False, False, dgvAlertes.SelectedRows(0).Index, 0)
         Else
             RefreshDatagridAlertes(False, False, False, False, 0, 0)
@@ -244,18 +244,22 @@ Public Class Frm_Alertes
                     ElseIf CInt(FBReader.GetValue(1)) = 4 Then
                         dEprv2ProchEntretienPrevue = DateAdd(DateInterval.Year, FBReader.GetValue(0), Frm_EntretienEffectue.DateEntretien)
                     End If
-                    lEprv2ProchKilometrageAFaire = CLng(FBReader.GetValue(2)) + Frm_EntretienEffectue.lLectureOdometre
+                    If Frm_EntretienEffectue.lLectureOdometre > 0 Then
+                        lEprv2ProchKilometrageAFaire = CLng(FBReader.GetValue(2)) + Frm_EntretienEffectue.lLectureOdometre
+                    Else
+                        lEprv2ProchKilometrageAFaire = CLng(FBReader.GetValue(2)) + LastOdometerReading(lNoVehicule, 1)
+                    End If
                     strEprv2ProchaineDescription = FBReader.GetString(3)
                     lNoVehicule = FBReader.GetValue(6)
                     FBReader.Close()
                     mConn2.Close()
 
+                    If dEprv2ProchEntretienPrevue < CDate("1801-01-01") Then Exit Sub
+                    If Frm_EntretienEffectue.DateEntretien < CDate("1801-01-01") Then Exit Sub
                     ExecuteQuery("UPDATE ServicesVehicules SET svLastPerformed = " & FormatDateDBase(Frm_EntretienEffectue.DateEntretien, "d") & _
                     ", svNextDueDate = " & FormatDateDBase(dEprv2ProchEntretienPrevue, "d") & _
                       ", svNextDueODO = " & lEprv2ProchKilometrageAFaire.ToString & "  WHERE svNoSeq = " & pNoSeqAPointer.ToString)
 
-                    If dEprv2ProchEntretienPrevue < CDate("1801-01-01") Then dEprv2ProchEntretienPrevue = CDate("asdf")
-                    If Frm_EntretienEffectue.DateEntretien < CDate("1801-01-01") Then dEprv2ProchEntretienPrevue = CDate("qwer")
                     If Frm_EntretienEffectue.lLectureOdometre > 0 Then
                         bReclcOdometreEnCours = True
                     End If
@@ -575,8 +579,13 @@ Public Class Frm_Alertes
     End Sub
 
     Private Sub Frm_Alertes_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        g131LargFenetreAlertes = Me.Width
-        g132HautFenetreAlertes = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g131LargFenetreAlertes = Me.Width
+            g132HautFenetreAlertes = Me.Height
+        Else
+            g131LargFenetreAlertes = Me.RestoreBounds.Width
+            g132HautFenetreAlertes = Me.RestoreBounds.Height
+        End If
 
         If Me.WindowState = FormWindowState.Maximized Then
             g133EtatFenetreAlertes = 1
@@ -700,6 +709,7 @@ Public Class Frm_Alertes
                             While FBReader.Read
                                 ComboBox.Items.Add(New ValueDescriptionPair(FBReader.GetValue(1), FBReader.GetString(0)))
                             End While
+                            FBReader.Close()
 
                             If ComboBox.Items.Count > 0 Then ComboBox.SelectedIndex = 0
                         End If
@@ -825,8 +835,8 @@ Public Class Frm_Alertes
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs)
