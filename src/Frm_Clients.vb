@@ -542,7 +542,7 @@ Public Class Frm_Clients
         ' SelectedRows(0) is read from the grid before the refresh. Asking for the same index
         ' selects the row that moved up into the deleted row's place, or the last row if the index
         ' is now past the end.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(, , , , DataGridView1.SelectedRows(0).Index)
         Else
             RefreshGrid()
