@@ -190,7 +190,7 @@ Public Class Frm_ClientsAjoutModif
             'Lecture de la BD
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Clients.NoSeqEnCours, _
                                                          NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             For I = 0 To NB_ChampsEditable - 1
                 Dim bRubriqueEnCours As Boolean
@@ -319,6 +319,8 @@ Public Class Frm_ClientsAjoutModif
                     Next
                 End If
             Next
+
+            FBReader.Close()
 
         ElseIf gActionEnCours = 2 Then
 
