@@ -148,7 +148,7 @@ Public Class Frm_DetailEntretienAjoutModif
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursDetailEntretien, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             End If
 
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             'POUR CHAQUE CHAMPS EDITABLE ET SPÉCIAL, ON LUI MET LA VALEUR CONTENUE DANS LA DATABASE:
             'Changement de text box
@@ -614,13 +614,19 @@ Public Class Frm_DetailEntretienAjoutModif
             If NoSeqPieceOuMat > 0 Then
                 Dim Dr_coût As OleDbDataReader = Nothing
                 If NoSeqPieceOuMat > 0 Then
-                    LectureFBReader(Dr_coût, "SELECT deQte FROM DetailEntretiens WHERE deNoSeq = " & gNoSeqDetailEntretienEnCours.ToString, Nothing)
+                    LectureFBReader(Dr_coût, "SELECT deQte, deNoPiece FROM DetailEntretiens WHERE deNoSeq = " & gNoSeqDetailEntretienEnCours.ToString, Nothing)
                     Dr_coût.Read()
 
                     'Update inventaire réserves dans qui débute la durée en main
                     Dim PrevQte As Double = CDbl(Dr_coût.GetValue(0))
+                    Dim PrevNoPiece As Integer = If(IsDBNull(Dr_coût.GetValue(1)), 0, CInt(Dr_coût.GetValue(1)))
                     Dr_coût.Close()
-                    ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & FormatValMoneyDBase((PrevQte - ConvertNombreValide(Txt_Feuille3.Text)).ToString) & " WHERE piNoSeq = " & NoSeqPieceOuMat)
+                    If PrevNoPiece = NoSeqPieceOuMat Then
+                        ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & FormatValMoneyDBase((PrevQte - ConvertNombreValide(Txt_Feuille3.Text)).ToString) & " WHERE piNoSeq = " & NoSeqPieceOuMat)
+                    Else
+                        ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & FormatValMoneyDBase(PrevQte.ToString) & " WHERE piNoSeq = " & PrevNoPiece)
+                        ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain - " & FormatValMoneyDBase(Txt_Feuille3.Text) & " WHERE piNoSeq = " & NoSeqPieceOuMat)
+                    End If
                 End If
             End If
             RetQueryUPDATE()
@@ -1012,12 +1018,12 @@ Public Class Frm_DetailEntretienAjoutModif
                 ComboBox2.Items.Clear()
 
                 'Refresh combobox conducteurs
-                SQLQuery = "SELECT " & sChampsComboBox(2, 0) & " FROM " & sTableComboBox(2, 0)
+                SQLQuery = "SELECT " & sChampsComboBox(2, 0) & " FROM " & sTableComboBox(2, 0) & " WHERE coIsTechnicien = 1 AND coInactif = 0" & AjoutOrderByComboBox(sTableComboBox(2, 0))
+                ComboBox2.Items.Add(New ValueDescriptionPair(0, "N/D")) 'Ajout de l'item qui est égal à aucune valeur
                 LectureFBReader(FBReader, SQLQuery, Nothing)
                 Do While FBReader.Read()
                     ComboBox2.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
                 Loop
-                ComboBox2.Items.Add(New ValueDescriptionPair(0, "N/D")) 'Ajout de l'item qui est égal à aucune valeur
 
                 If ComboBox2.Items.Count > 0 Then
                     ComboBox2.SelectedIndex = 0
@@ -1079,6 +1085,9 @@ Public Class Frm_DetailEntretienAjoutModif
                 mConn2.Close()
             Catch ex As Exception
                 Txt_Feuille4.Text = Format(0, "currency")
+            Finally
+                If Dr_coût IsNot Nothing Then Dr_coût.Close()
+                mConn2.Close()
             End Try
 
         ElseIf RadioButton10_4.Checked Then
@@ -1091,6 +1100,9 @@ Public Class Frm_DetailEntretienAjoutModif
                 mConn2.Close()
             Catch ex As Exception
                 Txt_Feuille4.Text = Format(0, "currency")
+            Finally
+                If Dr_coût IsNot Nothing Then Dr_coût.Close()
+                mConn2.Close()
             End Try
 
 
@@ -1104,6 +1116,9 @@ Public Class Frm_DetailEntretienAjoutModif
                 mConn2.Close()
             Catch ex As Exception
                 Txt_Feuille4.Text = Format(0, "currency")
+            Finally
+                If Dr_coût IsNot Nothing Then Dr_coût.Close()
+                mConn2.Close()
             End Try
 
         ElseIf RadioButton10_3.Checked = True Then
