@@ -101,7 +101,7 @@ Public Class Frm_EntretienAjoutModif
                 NoSelEnregEnCours = Frm_Main.NoSeqEnCoursEntretien
             End If
             LectureFBReader(FBReader, RetQuerySelonNoSeq(NoSelEnregEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef))
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             For i = 0 To NB_ChampsEditable - 1 'Attrape les données des controles standards (c'est à dire tous sauf les DataGridView)
                 If sChampsEditable(i) = gChampsAModifier Then
                     IsTrouve = True
@@ -518,11 +518,17 @@ Public Class Frm_EntretienAjoutModif
         If gbOKPressed Then
             ComboBox1.Items.Clear()
             SqlQuery = "SELECT " + sChampsComboBox(0, 0) + " FROM " + sTableComboBox(0, 0)
+            If gActionEntretienEnCours = 2 Then
+                SqlQuery = SqlQuery + " WHERE coInactif = 0 AND coIsTechnicien = 1"
+            Else
+                SqlQuery = SqlQuery + " WHERE coIsTechnicien = 1"
+            End If
+            SqlQuery = SqlQuery + AjoutOrderByComboBox(sTableComboBox(0, 0))
+            ComboBox1.Items.Add(New ValueDescriptionPair(0, ml_string(631, "N/D")))
             LectureFBReader(FBReader, SqlQuery)
             While FBReader.Read()
                 ComboBox1.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
             End While
-            ComboBox1.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox1.Items.Count > 0 Then
                 ComboBox1.SelectedIndex = 0
             End If
