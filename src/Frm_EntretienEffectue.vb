@@ -108,8 +108,8 @@ Public Class Frm_EntretienEffectue
                             Else
                                 sql = "SELECT " & sChampsComboBox(I, 0) & " FROM " & sTableComboBox(I, 0)
                             End If
-                            ' Only this initial fill appends the ORDER BY clause; the
-                            ' refreshes after an add do not.
+                            ' Only this fill and the technicians' refresh after an add
+                            ' append the ORDER BY clause; the suppliers' refresh does not.
                             sql &= AjoutOrderByComboBox(sTableComboBox(I, 0))
                         End If
                     Next
@@ -122,6 +122,7 @@ Public Class Frm_EntretienEffectue
                     While rsComboBox.Read
                         ComboBox.Items.Add(New ValueDescriptionPair(rsComboBox.GetValue(1), rsComboBox.GetString(0)))
                     End While
+                    rsComboBox.Close()
                     If ComboBox.Items.Count > 0 Then ComboBox.SelectedIndex = 0
                 End If
             Next
@@ -254,12 +255,12 @@ Public Class Frm_EntretienEffectue
         If gbOKPressed Then
             'Rafraichissement de la combo box contenant la liste des conducteurs
             ComboBox0.Items.Clear()
-            sql = "SELECT " & sChampsComboBox(0, 0) & " FROM " & sTableComboBox(0, 0) & " WHERE coIsTechnicien = 1"
+            sql = "SELECT " & sChampsComboBox(0, 0) & " FROM " & sTableComboBox(0, 0) & " WHERE coIsTechnicien = 1 AND coInactif = 0" & AjoutOrderByComboBox(sTableComboBox(0, 0))
+            ComboBox0.Items.Add(New ValueDescriptionPair(0, "N/D"))
             LectureFBReader(rs, sql, Nothing)
             While rs.Read
                 ComboBox0.Items.Add(New ValueDescriptionPair(CInt(rs.GetValue(1)), rs.GetString(0)))
             End While
-            ComboBox0.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox0.Items.Count > 0 Then ComboBox0.SelectedIndex = 0
 
             'Sélectionner la dernière entrée saisie
