@@ -50,8 +50,13 @@ Public Class Frm_Entretiens
     Private Sub Frm_Entretiens_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Slots 58, 59 and 134 of gTablFichier hold this window's size and state. The whole
         ' configuration file is rewritten on every close.
-        g58LargFenetreEntretiens = Me.Width
-        g59HautFenetreEntretiens = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g58LargFenetreEntretiens = Me.Width
+            g59HautFenetreEntretiens = Me.Height
+        Else
+            g58LargFenetreEntretiens = Me.RestoreBounds.Width
+            g59HautFenetreEntretiens = Me.RestoreBounds.Height
+        End If
         If Me.WindowState = FormWindowState.Maximized Then
             g134EtatFenetreEntretiens = 1
         Else
@@ -69,8 +74,8 @@ Public Class Frm_Entretiens
 
     Private Sub Frm_KeyPressAjoutModif_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so Return pressed in any child control reaches this handler and runs
-        ' OK.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then
+        ' OK in selection mode.
+        If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) AndAlso bAsFenetreSelection Then
             OK()
         End If
     End Sub
@@ -461,7 +466,7 @@ Public Class Frm_Entretiens
             Next
             ' With more than one row, the same row position is pointed again after the refresh,
             ' clamped to the last row by RefreshGrid.
-            If DataGridView1.RowCount > 1 Then
+            If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
                 RefreshGrid(, , , , DataGridView1.SelectedRows(0).Index)
             Else
                 RefreshGrid()
@@ -486,6 +491,10 @@ Public Class Frm_Entretiens
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
 
         ' Add any initialization after the InitializeComponent() call.
+    End Sub
+
+    Private Sub Frm_Entretiens_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
     End Sub
 
     Public Sub OK()
@@ -579,12 +588,12 @@ Public Class Frm_Entretiens
                 If sTypeChampsGrid(i) Like "nombre*" Then LargeurColGrid(i) = 80
                 If sTypeChampsGrid(i) = "chemin_image" Then LargeurColGrid(i) = 200
             Next
-            LargeurColGrid(0) = g55LargColonneEntretiens0
-            LargeurColGrid(1) = g56LargColonneEntretiens1
-            LargeurColGrid(2) = g57LargColonneEntretiens2
             LargeurColGrid(0) = 300
             LargeurColGrid(1) = 196           'Largeur de depart des colonnes du DataGrid
             LargeurColGrid(2) = 302
+            LargeurColGrid(0) = g55LargColonneEntretiens0
+            LargeurColGrid(1) = g56LargColonneEntretiens1
+            LargeurColGrid(2) = g57LargColonneEntretiens2
 
             If g58LargFenetreEntretiens > 0 Then Me.Width = g58LargFenetreEntretiens
             If g59HautFenetreEntretiens > 0 Then Me.Height = g59HautFenetreEntretiens
