@@ -408,7 +408,7 @@ Public Class Frm_EntretiensEffectuesListeGlobale
             If bPointeSurEnregModifie Then
                 .ClearSelection()
                 For iNum = 0 To NB_SelectedRowsEnCoursEntretien - 1
-                    .Rows(sTablSelectedRowsEntretien(0, iNum)).Selected = True
+                    If CInt(sTablSelectedRowsEntretien(0, iNum)) < .Rows.Count Then .Rows(sTablSelectedRowsEntretien(0, iNum)).Selected = True
                 Next
             End If
             If bPointeSurDernierEnreg Then
@@ -686,7 +686,7 @@ Public Class Frm_EntretiensEffectuesListeGlobale
             If bPointeSurEnregModifie Then
                 .ClearSelection()
                 For iNum = 0 To NB_SelectedRowsEnCoursDetailEntretien - 1
-                    .Rows(sTablSelectedRowsDetailEntretien(0, iNum)).Selected = True
+                    If CInt(sTablSelectedRowsDetailEntretien(0, iNum)) < .Rows.Count Then .Rows(sTablSelectedRowsDetailEntretien(0, iNum)).Selected = True
                 Next
             End If
             If bPointeSurDernierEnreg Then
@@ -758,13 +758,17 @@ Public Class Frm_EntretiensEffectuesListeGlobale
 
     ''' <summary>
     ''' Window size goes to slots 327 and 328, and the maximized flag to 329 (1 maximized, 0
-    ''' otherwise). While maximized, Width and Height return the maximized size, so that is the size
-    ''' a later Normal restore gets.
+    ''' otherwise). A maximized or minimized window keeps its normal size.
     ''' </summary>
     Private Sub Frm_ProgrammeEntretien_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        g327LargFenetreEntretiensGlobal = Me.Width
-        g328HautFenetreEntretiensGlobal = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g327LargFenetreEntretiensGlobal = Me.Width
+            g328HautFenetreEntretiensGlobal = Me.Height
+        Else
+            g327LargFenetreEntretiensGlobal = Me.RestoreBounds.Width
+            g328HautFenetreEntretiensGlobal = Me.RestoreBounds.Height
+        End If
         If Me.WindowState = FormWindowState.Maximized Then
             g329EtatFenetreEntretiensGlobal = 1
         Else
@@ -935,8 +939,8 @@ Public Class Frm_EntretiensEffectuesListeGlobale
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub btnModifierDetailEntretien_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModifierDetailEntretien.Click
@@ -999,9 +1003,9 @@ Public Class Frm_EntretiensEffectuesListeGlobale
         Dim s As String
 
         iNumNoLigne = 0
-        ReDim t(500, 1)
 
         RemplirTabl_sTablSelectedRowsEntretien()
+        ReDim t(NB_SelectedRowsEnCoursEntretien, 1)
 
         If NB_SelectedRowsEnCoursEntretien > 0 Then
             s = MsgBox(ml_string(164, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
@@ -1033,14 +1037,13 @@ Public Class Frm_EntretiensEffectuesListeGlobale
         Next
 
         ' Odometer and alert updates run once per recorded vehicle, after all deletes, so they see
-        ' only the jobs that remain. The scan stops at the first empty slot of t, which holds up
-        ' to 501 entries.
-        For iNum = 0 To 500
+        ' only the jobs that remain. The scan stops at the first empty slot of t.
+        For iNum = 0 To t.GetUpperBound(0)
             If t(iNum, 0) = "" Then
                 Exit For
             Else
                 'Mettre à jour les NoSeq de relevés et les odo.
-                UpdateAjoutReleveOdo(3, "RE", sTablSelectedRowsEntretien(1, iNum), Nothing, 0, CInt(t(iNum, 0)))
+                UpdateAjoutReleveOdo(3, "RE", CInt(t(iNum, 1)), Nothing, 0, CInt(t(iNum, 0)))
                 UpdateAlertes(CInt(t(iNum, 0)), 0, True, False, True)
             End If
         Next
