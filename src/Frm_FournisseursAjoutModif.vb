@@ -128,7 +128,7 @@ Public Class Frm_FournisseursAjoutModif
             '
             '*** load des données ***
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Fournisseurs.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             '
             For n = 0 To NB_ChampsEditable - 1
                 If sChampsEditable(n) = gChampsAModifier Then
@@ -441,6 +441,7 @@ Public Class Frm_FournisseursAjoutModif
             If gNA_CONFIG_Fournisseurs = 1 Then
                 MsgBox(MLString.ml_string(231, "Accès refusé"), MsgBoxStyle.Exclamation, MLString.ml_string(1747, "Attention!")).ToString()
                 Me.Close()
+                Exit Sub
             End If
             '
             sQuery = ""
