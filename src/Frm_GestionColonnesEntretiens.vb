@@ -86,7 +86,7 @@ Public Class Frm_GestionColonnesEntretiens
         gTablFichier(77) = g77ColonneEntretien4
         gTablFichier(78) = g78ColonneEntretien5
         gTablFichier(79) = g79ColonneEntretien6
-        gTablFichier(80) = 0
+        gTablFichier(80) = g80ColonneEntretien7
         gTablFichier(81) = g81ColonneEntretien8
 
         ' The whole gTablFichier array is passed, so its other slots must already hold their
