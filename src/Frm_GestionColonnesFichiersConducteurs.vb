@@ -55,6 +55,7 @@ Public Class Frm_GestionColonnesFichiersConducteurs
     ''' Only a stored 1 checks a box. Any other value leaves it unchecked, and saving then writes 0.
     ''' </summary>
     Private Sub Frm_Personnaliser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.KeyPreview = True
         If g234ColonneFichiersConducteurs0 = 1 Then
             chkColonne0.Checked = True
         Else
