@@ -91,6 +91,9 @@ Public Class Frm_GestionColonnesPersonnel
     ''' </summary>
     Private Sub Frm_Personnaliser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' Le formulaire reçoit les touches avant ses contrôles, pour que Entrée enregistre
+        Me.KeyPreview = True
+
         If g254ColonnePersonnel0 = 1 Then
             chkColonne0.Checked = True
         Else
