@@ -136,6 +136,7 @@ Public Class Frm_GestionColonnesRevenusListeGlobale
     ''' current choices.
     ''' </summary>
     Private Sub Frm_Personnaliser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.KeyPreview = True
 
         ' Only a stored value of exactly 1 ticks a box. Any other value shows it unticked, and a
         ' later save turns it into 0.
