@@ -61,6 +61,8 @@ Public Class Frm_GestionColonnesVehiculesConduits
     ''' </summary>
     Private Sub Frm_Personnaliser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
+        Me.KeyPreview = True
+
         '_______________Personnalisation des colonnes V - C
         If g214ColonneVehiculesConduits0 = 1 Then
             chkColonne0.Checked = True
