@@ -530,7 +530,7 @@ Public Class Frm_GestionGroupesVE
 
         ' The first selected row's index is passed as NoRowAPointer so the cursor stays near the
         ' deleted records. RefreshGrid moves it to the last row if it is now past the end.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(, , , , DataGridView1.SelectedRows(0).Index)    '18
         Else
             RefreshGrid()
@@ -551,6 +551,10 @@ Public Class Frm_GestionGroupesVE
 
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
+    End Sub
+
+    Private Sub Frm_GestionGroupesVE_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
@@ -654,6 +658,8 @@ Public Class Frm_GestionGroupesVE
     End Sub
 
     Sub AjouterVehicule()
+
+        If NoSeqEnCours = 0 Then Exit Sub ' Aucun groupe selectionne
 
         gNoVehiculeSelEnCours = 9999999
         gsNoVehiculeMultiSelEnCours = ""
