@@ -124,7 +124,7 @@ Public Class Frm_GestionGroupesVEAjoutModif
             'ATTENTION - à customiser selon les besoins
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_GestionGroupesVE.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             'Affichage des valeurs retournées par la requête
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             For K = 0 To NB_ChampsEditable - 1
 
@@ -291,6 +291,10 @@ Public Class Frm_GestionGroupesVEAjoutModif
         Me.Close()
         Me.Dispose()
 
+    End Sub
+
+    Private Sub Frm_GestionGroupesVEAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        FeuilleAppelante.Dispose() ' its LanguageChanged handler is released with it
     End Sub
 
     Public Function RetQueryINSERTINTO() As String
