@@ -327,7 +327,7 @@ Public Class Frm_ImportExcel
                 FbReader_FD2.Close()
                 mConn5.Close()
 
-                If CheckApos(Me.sValChampsPourInsert(1)) <> "" Then
+                If CheckApos(Me.sValChampsPourInsert(1)) <> "" OrElse DataGridView1.Rows(1).Tag = MLString.ml_string(2272, "obligatoire") Then
                     If Not IsDate(Me.sValChampsPourInsert(1)) Or Me.sValChampsPourInsert(1) = "err" Then
                         bDonneesContiennentDesErreurs = True
                         sChampComboTemp = CType(DataGridView1.Rows(1).Cells(1).Value, String)
@@ -571,6 +571,14 @@ Public Class Frm_ImportExcel
         End If
 
 FinValidation:
+        If FbReader_FD2 IsNot Nothing AndAlso Not FbReader_FD2.IsClosed Then
+            FbReader_FD2.Close()
+            If sTypeImportation = "PE" Then
+                mConn5.Close()
+            Else
+                FbConn5.Close()
+            End If
+        End If
         FbReader_FD.Close()
         mConn3.Close()
 
