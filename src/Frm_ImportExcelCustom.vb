@@ -167,24 +167,24 @@ Public Class Frm_ImportExcelCustom
                             Reponse = MsgBox(MLString.ml_string(2283, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(i + 1).ToString & indLigneExcel.ToString & MLString.ml_string(2284, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                             Select Case Reponse
                                 Case MsgBoxResult.No.ToString
-                                    Exit Sub
+                                    GoTo reprFTV
                                 Case MsgBoxResult.Cancel.ToString
-                                    Exit Sub
+                                    GoTo reprFTV
                             End Select
                         End If
                     End If
                 End If
                 'verifie que le contenu est numerique
-                If (RetLettreSelonChiffre((i + 1)) = "S" Or RetLettreSelonChiffre((i + 1)) = "U" Or RetLettreSelonChiffre((i + 1)) = "AM") Then
+                If (RetLettreSelonChiffre((i + 1)) = "S" Or RetLettreSelonChiffre((i + 1)) = "U" Or RetLettreSelonChiffre((i + 1)) = "AL") Then
                     If LignePasEntree(i) = "" Then LignePasEntree(i) = "0"
                     If Not IsNumeric(LignePasEntree(i)) Or LignePasEntree(i) = "err" Then
                         IdExisteDeja = True
                         Reponse = MsgBox(MLString.ml_string(2288, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(i + 1).ToString & indLigneExcel.ToString & MLString.ml_string(2289, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case Reponse
                             Case MsgBoxResult.No.ToString
-                                Exit Sub
+                                GoTo reprFTV
                             Case MsgBoxResult.Cancel.ToString
-                                Exit Sub
+                                GoTo reprFTV
                         End Select
                     End If
                 End If
@@ -198,9 +198,9 @@ Public Class Frm_ImportExcelCustom
                     Reponse = MsgBox(MLString.ml_string(2568, "Le fournisseur inscrit (") & CheckApos(LignePasEntree(19)) & MLString.ml_string(2569, ") dans la cellule ") & RetLettreSelonChiffre(20).ToString & indLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case Reponse
                         Case MsgBoxResult.No.ToString
-                            Exit Sub
+                            GoTo reprFTV
                         Case MsgBoxResult.Cancel.ToString
-                            Exit Sub
+                            GoTo reprFTV
                     End Select
                 End If
             End If
@@ -212,9 +212,9 @@ Public Class Frm_ImportExcelCustom
                     Reponse = MsgBox(MLString.ml_string(2570, "Le type de véhicule (") & CheckApos(LignePasEntree(6)) & MLString.ml_string(2571, ") inscrit dans la cellule ") & RetLettreSelonChiffre(7).ToString & indLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case Reponse
                         Case MsgBoxResult.No.ToString
-                            Exit Sub
+                            GoTo reprFTV
                         Case MsgBoxResult.Cancel.ToString
-                            Exit Sub
+                            GoTo reprFTV
                     End Select
                 End If
             End If
@@ -225,9 +225,9 @@ Public Class Frm_ImportExcelCustom
                     Reponse = MsgBox(MLString.ml_string(2572, "Le type de carburant (") & CheckApos(LignePasEntree(7)) & MLString.ml_string(2571, ") inscrit dans la cellule ") & RetLettreSelonChiffre(8).ToString & indLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case Reponse
                         Case MsgBoxResult.No.ToString
-                            Exit Sub
+                            GoTo reprFTV
                         Case MsgBoxResult.Cancel.ToString
-                            Exit Sub
+                            GoTo reprFTV
                     End Select
                 End If
             End If
@@ -242,9 +242,9 @@ Public Class Frm_ImportExcelCustom
                     Reponse = MsgBox(MLString.ml_string(2573, "Le groupe de véhicule (") & CheckApos(LignePasEntree(9)) & MLString.ml_string(2571, ") inscrit dans la cellule ") & RetLettreSelonChiffre(10).ToString & indLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case Reponse
                         Case MsgBoxResult.No.ToString
-                            Exit Sub
+                            GoTo reprFTV
                         Case MsgBoxResult.Cancel.ToString
-                            Exit Sub
+                            GoTo reprFTV
                     End Select
                 End If
             End If
@@ -255,9 +255,9 @@ Public Class Frm_ImportExcelCustom
                     Reponse = MsgBox(MLString.ml_string(2574, "Le département (") & CheckApos(LignePasEntree(10)) & MLString.ml_string(2571, ") inscrit dans la cellule ") & RetLettreSelonChiffre(11).ToString & indLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case Reponse
                         Case MsgBoxResult.No.ToString
-                            Exit Sub
+                            GoTo reprFTV
                         Case MsgBoxResult.Cancel.ToString
-                            Exit Sub
+                            GoTo reprFTV
                     End Select
                 End If
             End If
@@ -268,18 +268,17 @@ Public Class Frm_ImportExcelCustom
                     Reponse = MsgBox(MLString.ml_string(2575, "Le numéro de conducteur (") & CheckApos(LignePasEntree(12)) & MLString.ml_string(2571, ") inscrit dans la cellule ") & RetLettreSelonChiffre(13).ToString & indLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case Reponse
                         Case MsgBoxResult.No.ToString
-                            Exit Sub
+                            GoTo reprFTV
                         Case MsgBoxResult.Cancel.ToString
-                            Exit Sub
+                            GoTo reprFTV
                     End Select
                 End If
             End If
 
         End While
 
-        ReaderLecture.Close()
-
     reprFTV:
+        ReaderLecture.Close()
         indLigneExcel = 2
         If IdExisteDeja = False Then
 
@@ -379,6 +378,8 @@ Public Class Frm_ImportExcelCustom
                     LigneATraiter(8) = "2"
                 ElseIf UCase(CheckApos(LignePasEntree(8))) = "HRS" Or UCase(CheckApos(LignePasEntree(8))) = "HRES" Or UCase(CheckApos(LignePasEntree(8))) = "HORAS" Then
                     LigneATraiter(8) = "3"
+                Else
+                    LigneATraiter(8) = "1"
                 End If
                 'si groupe de vehicule vide, mettre 0 sinon aller chercher no seq
                 If CheckApos(LignePasEntree(9)) = "" Then
@@ -434,6 +435,8 @@ Public Class Frm_ImportExcelCustom
 
             MsgBox(indEnregistrementEnvoye.ToString & MLString.ml_string(2292, " enregistrements ont été importés avec succès! "), MsgBoxStyle.OkOnly, "Vehicle Fleet Manager").ToString()
             Button2.Enabled = False
+        Else
+            oconConnexion.Close()
         End If
 
     End Sub
@@ -542,9 +545,9 @@ Public Class Frm_ImportExcelCustom
                             Reponse = MsgBox(MLString.ml_string(2283, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(i + 1).ToString & indLigneExcel.ToString & MLString.ml_string(2284, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                             Select Case Reponse
                                 Case MsgBoxResult.No.ToString
-                                    Exit Sub
+                                    GoTo reprFTV
                                 Case MsgBoxResult.Cancel.ToString
-                                    Exit Sub
+                                    GoTo reprFTV
                             End Select
                         End If
                     End If
@@ -557,9 +560,9 @@ Public Class Frm_ImportExcelCustom
                         Reponse = MsgBox(MLString.ml_string(2288, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(i + 1).ToString & indLigneExcel.ToString & MLString.ml_string(2289, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case Reponse
                             Case MsgBoxResult.No.ToString
-                                Exit Sub
+                                GoTo reprFTV
                             Case MsgBoxResult.Cancel.ToString
-                                Exit Sub
+                                GoTo reprFTV
                         End Select
                     End If
                 End If
@@ -571,17 +574,16 @@ Public Class Frm_ImportExcelCustom
                     Reponse = MsgBox(MLString.ml_string(2574, "Le département (") & CheckApos(LignePasEntree(indDecalageColonnes + 3)) & MLString.ml_string(2571, ") inscrit dans la cellule ") & RetLettreSelonChiffre(indDecalageColonnes + 3 + 1).ToString & indLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case Reponse
                         Case MsgBoxResult.No.ToString
-                            Exit Sub
+                            GoTo reprFTV
                         Case MsgBoxResult.Cancel.ToString
-                            Exit Sub
+                            GoTo reprFTV
                     End Select
                 End If
             End If
         End While
 
-        ReaderLecture.Close()
-
     reprFTV:
+        ReaderLecture.Close()
         indLigneExcel = 2
         If IdExisteDeja = False Then
 
@@ -698,6 +700,8 @@ Public Class Frm_ImportExcelCustom
 
             btnImportEmpl.Enabled = False
 
+        Else
+            oconConnexion.Close()
         End If
     End Sub
 
@@ -796,17 +800,16 @@ Public Class Frm_ImportExcelCustom
                     Reponse = MsgBox(MLString.ml_string(2576, "Le type de fournisseur (") & CheckApos(LignePasEntree(indDecalageColonnes + 1)) & MLString.ml_string(2571, ") inscrit dans la cellule ") & RetLettreSelonChiffre(indDecalageColonnes + 1 + 1).ToString & indLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case Reponse
                         Case MsgBoxResult.No.ToString
-                            Exit Sub
+                            GoTo reprFTV
                         Case MsgBoxResult.Cancel.ToString
-                            Exit Sub
+                            GoTo reprFTV
                     End Select
                 End If
             End If
         End While
 
-        ReaderLecture.Close()
-
     reprFTV:
+        ReaderLecture.Close()
         indLigneExcel = 2
         If IdExisteDeja = False Then
 
@@ -899,6 +902,8 @@ Public Class Frm_ImportExcelCustom
 
             btnImportFournisseurs.Enabled = False
 
+        Else
+            oconConnexion.Close()
         End If
     End Sub
 End Class
