@@ -74,7 +74,7 @@ Public Class Frm_ImportRO
         Else
             Txt_Feuille2.Text = sNomFichier
             ChargerFichier()
-            Button2.Enabled = True
+            Button2.Enabled = Not bChargementFichierEnCours AndAlso oSheets.Count > 0
         End If
     End Sub
     Private Sub Frm_ImportRO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -109,6 +109,7 @@ Public Class Frm_ImportRO
             MsgBox(ml_string(2271, "Le fichier excel n'a pas pu être ouvert. S'il est ouvert en mode exclusif, fermez-le et réessayez."), MsgBoxStyle.OkOnly, "Vehicle Fleet Manager").ToString()
             Exit Sub
         End Try
+        Try
 
         LectureFBReader(DR, "SELECT * FROM [" & oSheets(0).ToString & "]", oCOLConexcel)
 
@@ -134,7 +135,7 @@ Public Class Frm_ImportRO
 
             ' A duplicate has the same date, vehicle and odometer. Yes inserts it again. No stops
             ' the import, and rows already inserted stay in the database.
-            If RetUneValeurDBase("COUNT(roNoSeq)", "ReleveOdometre", "WHERE roDate = '" & dateReleve & "' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = '" & Replace(CStr(DR.GetValue(0)), "'", "''") & "') AND roOdometre = " & FormatValMoneyDBase(DR.GetValue(1)), "String", False) > 0 Then
+            If RetUneValeurDBase("COUNT(roNoSeq)", "ReleveOdometre", "WHERE roDate = '" & dateReleve & "' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = '" & Replace(CStr(DR.GetValue(0)), "'", "''") & "') AND roOdometre = " & FormatValMoneyDBase(DR.GetValue(1).ToString), "String", False) > 0 Then
                 Select Case MsgBox("La base de données contient déjà un enregistrement identique à celui que vous êtes sur le point d'ajouter. Êtes-vous certain de vouloir continuer? Si vous répondez oui, l'enregistrement sera enregistré en double, si vous répondez non, l'importation se terminera.", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Attention!")
                     Case MsgBoxResult.Yes
                     Case MsgBoxResult.No
@@ -148,7 +149,7 @@ Public Class Frm_ImportRO
                 MsgBox("Le numéro de véhicule " & CStr(DR.GetValue(0)) & " n'existe pas dans la base de données. Le relevé comportant ce numéro de véhicule sera ignoré.", MsgBoxStyle.Exclamation, "Attention!")
             Else
                 ' An empty or non-numeric odometer is stored as 0.
-                If CStr(DR.GetValue(1)) = "" Then
+                If DR.GetValue(1) Is DBNull.Value OrElse CStr(DR.GetValue(1)) = "" Then
                     valeurFormatee = 0
                 Else
                     If Not IsNumeric(CStr(DR.GetValue(1))) Then
@@ -165,5 +166,9 @@ Public Class Frm_ImportRO
 
         DR.Close()
         MsgBox("Importation terminée!", MsgBoxStyle.Information, "")
+        Finally
+            If DR IsNot Nothing Then DR.Close()
+            oCOLConexcel.Close()
+        End Try
     End Sub
 End Class
