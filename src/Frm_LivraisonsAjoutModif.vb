@@ -172,7 +172,7 @@ Public Class Frm_LivraisonsAjoutModif
 
             '----------------
             'Remplissage des champs
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             ' The reader is read by position NoColChamp, so the SELECT must list its columns in
             ' the same order as sChampsEditable.
             For NoColChamp = 0 To NB_ChampsEditable - 1
@@ -703,7 +703,7 @@ SuiteCasesTextePourcentage:
             n = 0
             For x = 0 To NB_ChampsEditable - 1
                 If sTypeChampsEditable(x) Like "option*" Then
-                    sListeGroupeOptions(n, 1) = Val(Mid(sTypeChampsEditable(x), 7, 2)).ToString
+                    sListeGroupeOptions(n, 1) = Val(Mid(sTypeChampsEditable(x), 8, 2)).ToString
                     sListeGroupeOptions(n, 2) = "GroupBox" + x.ToString
                     n = n + 1
                 End If
@@ -785,9 +785,9 @@ SuiteCasesTextePourcentage:
         ' The combo is refilled only when gbOKPressed is True after the dialog closes.
         If gbOKPressed = True Then
             ComboBox1.Items.Clear()
-            ' This refill applies neither the coInactif filter nor AjoutOrderByComboBox, so its
-            ' order and content can differ from the first fill.
             sLocal = "SELECT " + sChampsComboBox(1, 0) & " FROM " + sTableComboBox(1, 0)
+            If gActionLivraisonsEnCours = 2 Then sLocal = sLocal & " WHERE coInactif = 0"
+            sLocal = sLocal & AjoutOrderByComboBox(sTableComboBox(1, 0))
 
             'Ajout valeur vide
             ComboBox1.Items.Add(New ValueDescriptionPair(0, ml_string(631, "N/D")))
@@ -800,7 +800,6 @@ SuiteCasesTextePourcentage:
                 ComboBox1.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), _
                                                              FBReader.GetString(0)))
             End While
-            ComboBox1.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox1.Items.Count > 0 Then
                 ComboBox1.SelectedIndex = 0
             End If
@@ -866,6 +865,8 @@ SuiteCasesTextePourcentage:
         If gbOKPressed = True Then
             ComboBox2.Items.Clear()
             sLocal = "SELECT " + sChampsComboBox(2, 0) & " FROM " + sTableComboBox(2, 0)
+            If gActionLivraisonsEnCours = 2 Then sLocal = sLocal & " WHERE coInactif = 0"
+            sLocal = sLocal & AjoutOrderByComboBox(sTableComboBox(2, 0))
 
             'Ajout valeur vide
             ComboBox2.Items.Add(New ValueDescriptionPair(0, ml_string(631, "N/D")))
@@ -878,7 +879,6 @@ SuiteCasesTextePourcentage:
                 ComboBox2.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), _
                                                              FBReader.GetString(0)))
             End While
-            ComboBox2.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox2.Items.Count > 0 Then
                 ComboBox2.SelectedIndex = 0
             End If
@@ -940,6 +940,8 @@ SuiteCasesTextePourcentage:
         If gbOKPressed = True Then
             ComboBox3.Items.Clear()
             sLocal = "SELECT " + sChampsComboBox(3, 0) & " FROM " + sTableComboBox(3, 0)
+            If gActionLivraisonsEnCours = 2 Then sLocal = sLocal & " WHERE coInactif = 0"
+            sLocal = sLocal & AjoutOrderByComboBox(sTableComboBox(3, 0))
 
             'Ajout valeur vide
             ComboBox3.Items.Add(New ValueDescriptionPair(0, ml_string(631, "N/D")))
@@ -952,7 +954,6 @@ SuiteCasesTextePourcentage:
                 ComboBox3.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), _
                                                              FBReader.GetString(0)))
             End While
-            ComboBox3.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox3.Items.Count > 0 Then
                 ComboBox3.SelectedIndex = 0
             End If
@@ -1014,6 +1015,8 @@ SuiteCasesTextePourcentage:
         If gbOKPressed = True Then
             ComboBox4.Items.Clear()
             sLocal = "SELECT " + sChampsComboBox(4, 0) & " FROM " + sTableComboBox(4, 0)
+            If gActionLivraisonsEnCours = 2 Then sLocal = sLocal & " WHERE coInactif = 0"
+            sLocal = sLocal & AjoutOrderByComboBox(sTableComboBox(4, 0))
 
             'Ajout valeur vide
             ComboBox4.Items.Add(New ValueDescriptionPair(0, ml_string(631, "N/D")))
@@ -1026,7 +1029,6 @@ SuiteCasesTextePourcentage:
                 ComboBox4.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), _
                                                              FBReader.GetString(0)))
             End While
-            ComboBox4.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox4.Items.Count > 0 Then
                 ComboBox4.SelectedIndex = 0
             End If
