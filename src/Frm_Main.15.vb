@@ -144,7 +144,7 @@ Partial Public Class Frm_Main
       If bPointeSurEnregModifie Then
         .ClearSelection()
         For i = 0 To NB_SelectedRowsEnCoursFichiersVehicules - 1
-          .Rows(sTablSelectedRowsFichiersVehicules(0, i)).Selected = True
+          If CInt(sTablSelectedRowsFichiersVehicules(0, i)) < .Rows.Count Then .Rows(sTablSelectedRowsFichiersVehicules(0, i)).Selected = True
         Next
       End If
       If bPointeSurDernierEnreg Then
@@ -673,6 +673,7 @@ Partial Public Class Frm_Main
     'Finally, we should Dispose of our brushes.
     FillBrush.Dispose()
     TextBrush.Dispose()
+    sf.Dispose()
   End Sub
 #End Region
 
