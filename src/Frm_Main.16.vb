@@ -602,6 +602,8 @@ Partial Public Class Frm_Main
             ' server not being local.
             If Err.Number = 76 Or Err.Number = 53 Then
                 MsgBox(ml_string(658, "Le serveur de données configuré actuellement n'est pas ''(local)''.  Pour effectuer une sauvegarde de la base de données sur le serveur, vous devez le faire à partir de celui-ci."))
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Vehicle Fleet Manager")
             End If
         End Try
 
