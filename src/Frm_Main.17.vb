@@ -15,10 +15,12 @@ Partial Public Class Frm_Main
             OuvrirAdresse(strLink)
         Catch ex As Exception
             ' The link is checked only after OuvrirAdresse fails. The notice and contact page
-            ' appear only if the link also fails that check; otherwise the failure is silent.
+            ' appear only if the link also fails that check; otherwise the error message is shown.
             If IsURLValid(strLink) = False Then
                 MsgBox(ml_string(2350, "Le fichier d'aide de cette application est présentement en construction! Il sera disponible très bientôt. En attendant, n'hésitez pas à nous contacter pour toutes questions ou commentaires. Vous allez maintenant être redirigé vers le site de ZalteLin."), MsgBoxStyle.Exclamation, ml_string(2351, "En construction!"))
                 GotoContactPage()
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End If
         End Try
     End Sub
