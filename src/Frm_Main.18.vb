@@ -95,7 +95,7 @@ Partial Public Class Frm_Main
         'Importation de données
         If gNA_CONFIG_ImportationDonnees = 1 Then
             ImportationDeDonnéesToolStripMenuItem.Enabled = False
-        ElseIf gNA_CONFIG_ImportationDonnees > 1 Then
+        ElseIf gNA_CONFIG_ImportationDonnees > 2 Then
             ImportationDeDonnéesToolStripMenuItem.Enabled = True
         End If
 
@@ -549,7 +549,7 @@ Partial Public Class Frm_Main
             End Try
 
             With bReaderOdometre
-
+              Try
                 While .Read
 
                     j = 1
@@ -602,8 +602,10 @@ Partial Public Class Frm_Main
                         Next k
                     End If
                 End While
+              Finally
                 .Close()
                 mConnResTransacLoc.Close()
+              End Try
             End With
 
             ' On a first opening the stored date is left as it was, so the next run repeats the
