@@ -46,6 +46,7 @@ Partial Public Class Frm_Main
                 End If
             End Try
 
+          Try
             While Reader.Read
 
                 ' A zero interval is skipped. Without this check, the occurrence count below would
@@ -112,8 +113,10 @@ Partial Public Class Frm_Main
 
             End While
 
+          Finally
             Reader.Close()
             mConnResTransacLoc.Close()
+          End Try
 
             ' On first opening the last-update date is left unchanged, so the next call the same
             ' day runs the pass again.
@@ -231,39 +234,39 @@ Partial Public Class Frm_Main
 
             FBReader.Read()
 
-            ' This adds one frequency period to the current due date, and the odometer frequency
-            ' to the current due odometer. For example, type 3 with svFreqNB 6 moves the date six
-            ' months forward. A svFreqType outside 1 to 4 leaves the date as set by the previous
-            ' row, or Date's default value on the first row.
+            ' This removes one frequency period from the current due date, and the odometer
+            ' frequency from the current due odometer. For example, type 3 with svFreqNB 6 moves
+            ' the date six months back. A svFreqType outside 1 to 4 leaves the date as set by the
+            ' previous row, or Date's default value on the first row.
             If CInt(FBReader.GetValue(1)) = 1 Then
                 ' Jour
-                dtEcheanceEventuelle = DateAdd(DateInterval.Day, FBReader.GetValue(0), FBReader.GetDateTime(4))
+                dtEcheanceEventuelle = DateAdd(DateInterval.Day, -CDbl(FBReader.GetValue(0)), FBReader.GetDateTime(4))
 
             ElseIf CInt(FBReader.GetValue(1)) = 2 Then
                 ' Semaine
-                dtEcheanceEventuelle = DateAdd(DateInterval.WeekOfYear, FBReader.GetValue(0), FBReader.GetDateTime(4))
+                dtEcheanceEventuelle = DateAdd(DateInterval.WeekOfYear, -CDbl(FBReader.GetValue(0)), FBReader.GetDateTime(4))
 
             ElseIf CInt(FBReader.GetValue(1)) = 3 Then
                 ' Mois
-                dtEcheanceEventuelle = DateAdd(DateInterval.Month, FBReader.GetValue(0), FBReader.GetDateTime(4))
+                dtEcheanceEventuelle = DateAdd(DateInterval.Month, -CDbl(FBReader.GetValue(0)), FBReader.GetDateTime(4))
 
             ElseIf CInt(FBReader.GetValue(1)) = 4 Then
                 ' Année
-                dtEcheanceEventuelle = DateAdd(DateInterval.Year, FBReader.GetValue(0), FBReader.GetDateTime(4))
+                dtEcheanceEventuelle = DateAdd(DateInterval.Year, -CDbl(FBReader.GetValue(0)), FBReader.GetDateTime(4))
 
             End If
 
-            iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + CType(FBReader.GetValue(5), Long)
+            iODOEcheanceEventuelle = CType(FBReader.GetValue(5), Long) - CType(FBReader.GetValue(2), Long)
             sDescService = FBReader.GetString(3)
 
             FBReader.Close()
             mConn2.Close()
 
-            ExecuteQuery("UPDATE ServicesVehicules SET svNextDueDate = " + FormatDateDBase(dtEcheanceEventuelle, "d") + ", svNextDueODO = " + iODOEcheanceEventuelle.ToString + "  WHERE svNoSeq = " & sTablSelectedRowsProgrammeEntretien(1, iBoucle))
-
             If dtEcheanceEventuelle < CType("1801-01-01", Date) Then
-                dtEcheanceEventuelle = "asdf"
+                Exit For
             End If
+
+            ExecuteQuery("UPDATE ServicesVehicules SET svNextDueDate = " + FormatDateDBase(dtEcheanceEventuelle, "d") + ", svNextDueODO = " + iODOEcheanceEventuelle.ToString + "  WHERE svNoSeq = " & sTablSelectedRowsProgrammeEntretien(1, iBoucle))
 
         Next
 
@@ -323,9 +326,13 @@ Partial Public Class Frm_Main
                     dtEcheanceEventuelle = DateAdd(DateInterval.Year, FBReader.GetValue(0), Frm_EntretienEffectue.DateEntretien)
                 End If
                 ' The next due odometer is the reading entered in the dialog plus the odometer
-                ' frequency. For example, 120000 + 5000 = 125000. A reading of 0 leaves just the
-                ' frequency.
-                iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + Frm_EntretienEffectue.lLectureOdometre
+                ' frequency. For example, 120000 + 5000 = 125000. A reading of 0 uses the
+                ' vehicle's last odometer reading instead.
+                If Frm_EntretienEffectue.lLectureOdometre > 0 Then
+                    iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + Frm_EntretienEffectue.lLectureOdometre
+                Else
+                    iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + CType(LastOdometerReading(NoSeqEnCours, 1), Long)
+                End If
             End If
 
             sDescService = FBReader.GetString(3)
@@ -333,14 +340,14 @@ Partial Public Class Frm_Main
             FBReader.Close()
             mConn2.Close()
 
-            ExecuteQuery("UPDATE ServicesVehicules SET svLastPerformed = " + FormatDateDBase(Frm_EntretienEffectue.DateEntretien, "d") + ", svNextDueDate = " + FormatDateDBase(dtEcheanceEventuelle, "d") + ", svNextDueODO = " + iODOEcheanceEventuelle.ToString + "  WHERE svNoSeq = " & sTablSelectedRowsProgrammeEntretien(1, iValLoop))
-
             If dtEcheanceEventuelle < CType("1801-01-01", Date) Then
-                dtEcheanceEventuelle = "asdf"
+                Exit For
             End If
             If Frm_EntretienEffectue.DateEntretien < CType("1801-01-01", Date) Then
-                dtEcheanceEventuelle = "qwer"
+                Exit For
             End If
+
+            ExecuteQuery("UPDATE ServicesVehicules SET svLastPerformed = " + FormatDateDBase(Frm_EntretienEffectue.DateEntretien, "d") + ", svNextDueDate = " + FormatDateDBase(dtEcheanceEventuelle, "d") + ", svNextDueODO = " + iODOEcheanceEventuelle.ToString + "  WHERE svNoSeq = " & sTablSelectedRowsProgrammeEntretien(1, iValLoop))
             If Frm_EntretienEffectue.lLectureOdometre > 0 Then
                 OdometerUpdatedout = True
             End If
@@ -353,6 +360,7 @@ Partial Public Class Frm_Main
             LectureFBReader(Me.FBReader, "SELECT MAX(entNoSeq) FROM Entretiens", Nothing)
             Me.FBReader.Read()
             NoEntretienDB = Me.FBReader.GetValue(0)
+            Me.FBReader.Close()
 
             UpdateAjoutReleveOdo(2, "RE", NoEntretienDB, Frm_EntretienEffectue.DateEntretien, Frm_EntretienEffectue.lLectureOdometre, NoSeqEnCours)
         Next
