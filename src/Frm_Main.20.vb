@@ -230,9 +230,9 @@ Partial Public Class Frm_Main
         For i = 0 To NB_SelectedRowsEnCoursAlertes - 1
             ExecuteQuery("UPDATE Alertes SET alLu = 1 WHERE alNoSeq = " & sTablSelectedRowsAlertes(1, i))
         Next
-        ' With more than one row, the refresh keeps the first selected row's index, which requires
-        ' a selection. Otherwise it returns to row 0.
-        If dgvAlertes.RowCount > 1 Then
+        ' With more than one row and a selection, the refresh keeps the first selected row's
+        ' index. Otherwise it returns to row 0.
+        If dgvAlertes.RowCount > 1 AndAlso dgvAlertes.SelectedRows.Count > 0 Then
             RefreshDatagridAlertes(NoSeqEnCours, False, False, False, False, dgvAlertes.SelectedRows(0).Index, 0)
         Else
             RefreshDatagridAlertes(NoSeqEnCours, False, False, False, False, 0, 0)
@@ -247,7 +247,7 @@ Partial Public Class Frm_Main
         For i = 0 To NB_SelectedRowsEnCoursAlertes - 1
             ExecuteQuery("UPDATE Alertes SET alLu = 0 WHERE alNoSeq = " & sTablSelectedRowsAlertes(1, i))
         Next
-        If dgvAlertes.RowCount > 1 Then
+        If dgvAlertes.RowCount > 1 AndAlso dgvAlertes.SelectedRows.Count > 0 Then
             RefreshDatagridAlertes(NoSeqEnCours, False, False, False, False, dgvAlertes.SelectedRows(0).Index, 0)
         Else
             RefreshDatagridAlertes(NoSeqEnCours, False, False, False, False, 0, 0)
@@ -280,9 +280,8 @@ Partial Public Class Frm_Main
                     lNoVehicule = NoSeqEnCours
                     gbOKPressed = False
                     Frm_EntretienEffectue.ShowDialog()
-                    ' Cancelling leaves here, which also skips the reset of pNoSeqAPointer at the
-                    ' end.
-                    If gbOKPressed = False Then Exit Sub
+                    ' Cancelling resets pNoSeqAPointer and leaves here.
+                    If gbOKPressed = False Then pNoSeqAPointer = 0 : Exit Sub
 
                     LectureFBReader(SR_Entretien, "SELECT svFreqNB, svFreqType, svFreqODO, SVDESCRSERVICE, svNextDueDate, svNextDueOdo, svNoVehicule FROM ServicesVehicules WHERE svNoSeq = " & pNoSeqAPointer.ToString, mConn2)
                     SR_Entretien.Read()
@@ -300,23 +299,27 @@ Partial Public Class Frm_Main
                         dNextDueDate = DateAdd(DateInterval.Year, SR_Entretien.GetValue(0), Frm_EntretienEffectue.DateEntretien)
                     End If
                     ' The next due odometer is the new reading plus svFreqODO. A reading of 120000
-                    ' with a frequency of 5000 gives 125000. A reading of 0 gives the frequency
-                    ' alone.
-                    lNextDueOdo = CLng(SR_Entretien.GetValue(2)) + Frm_EntretienEffectue.lLectureOdometre
+                    ' with a frequency of 5000 gives 125000. A reading of 0 uses the vehicle's last
+                    ' odometer reading instead.
+                    If Frm_EntretienEffectue.lLectureOdometre > 0 Then
+                        lNextDueOdo = CLng(SR_Entretien.GetValue(2)) + Frm_EntretienEffectue.lLectureOdometre
+                    Else
+                        lNextDueOdo = CLng(SR_Entretien.GetValue(2)) + LastOdometerReading(lNoVehicule, 1)
+                    End If
                     sDescriptionService = SR_Entretien.GetString(3)
                     ' The vehicle number comes from the service row and replaces NoSeqEnCours for
                     ' the insert and odometer steps.
                     lNoVehicule = SR_Entretien.GetInt32(6)
                     SR_Entretien.Close()
                     mConn2.Close()
+                    If dNextDueDate < CDate("1801-01-01") Then pNoSeqAPointer = 0 : Exit Sub
+                    If Frm_EntretienEffectue.DateEntretien < CDate("1801-01-01") Then pNoSeqAPointer = 0 : Exit Sub 'si date vide alors année inf 1801 alors pas de changement odo
                     ExecuteQuery("UPDATE ServicesVehicules SET svLastPerformed = " & FormatDateDBase(Frm_EntretienEffectue.DateEntretien, "d") & _
                                  ", svNextDueDate = " & FormatDateDBase(dNextDueDate, "d") & _
                                  ", svNextDueODO = " & lNextDueOdo.ToString & _
                                  "  WHERE svNoSeq = " & pNoSeqAPointer.ToString)
                     ' Everything needed from the service row is copied into locals first, because
                     ' the reader and mConn2 are closed before the update and insert below.
-                    If dNextDueDate < CDate("1801-01-01") Then dNextDueDate = CDate("asdf")
-                    If Frm_EntretienEffectue.DateEntretien < CDate("1801-01-01") Then dNextDueDate = CDate("qwer") 'si date vide alors année inf 1801 alors pas de changement odo
                     ' A reading is stored in ReleveOdometre only when the form returned a positive
                     ' odometer value.
                     If Frm_EntretienEffectue.lLectureOdometre > 0 Then bKilometrageMaJ = True
