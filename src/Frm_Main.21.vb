@@ -246,7 +246,7 @@ Partial Public Class Frm_Main
         End If
 
         mDataReader.Close()
-        mConn.Close()
+        mConn5.Close()
 
 
     End Sub
@@ -436,7 +436,7 @@ Partial Public Class Frm_Main
 
         ' The import is refused for an inactive vehicle. The first selected row of the vehicle
         ' grid decides.
-        If DataGridView1.SelectedRows(0).Cells("veInactif").Value = 1 Then
+        If DataGridView1.SelectedRows.Count > 0 AndAlso DataGridView1.SelectedRows(0).Cells("veInactif").Value = 1 Then
             MsgBox(ml_string(2299, "Ce véhicule est inactif! Cette action est annulée."), MsgBoxStyle.Exclamation, ml_string(1747, "Attention!")).ToString()
             Exit Sub
         End If
@@ -585,10 +585,11 @@ Partial Public Class Frm_Main
     Private Sub VérifierLesMisesÀJourToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VérifierLesMisesÀJourToolStripMenuItem.Click
         Try
 
-            ' Any failure to start the update client is caught and ignored, with no message shown.
+            ' Any failure to start the update client is caught and its message is shown.
             System.Diagnostics.Process.Start(sCheminApp & "\vfm_updateclient.exe")
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, ml_string(2357, "Erreur"))
 
         End Try
 
