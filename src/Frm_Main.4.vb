@@ -93,6 +93,10 @@ Partial Public Class Frm_Main
             btnAjouterDetailPannes.Enabled = False
             btnSupprimerDetailPannes.Enabled = False
             btnModifierDetailPannes.Enabled = False
+            btnSupprimerWorkOrders.Enabled = False
+            btnModifierWorkOrders.Enabled = False
+            btnSupprimerRevenus.Enabled = False
+            btnModifierRevenus.Enabled = False
         ElseIf RetrieveEtatVehicule(NoSeqEnCours) = 0 Then
             If NoSeqEnCoursVehiculesConduits > 0 Then
                 If gNA_VE_Conducteurs = 3 Then
@@ -666,7 +670,7 @@ Partial Public Class Frm_Main
             If bPointeSurEnregModifie Then
                 .ClearSelection()
                 For i = 0 To NB_SelectedRowsEnCoursPannes - 1
-                    .Rows(sTablSelectedRowsPannes(0, i)).Selected = True
+                    If CInt(sTablSelectedRowsPannes(0, i)) < .Rows.Count Then .Rows(sTablSelectedRowsPannes(0, i)).Selected = True
                 Next i
             End If
 
