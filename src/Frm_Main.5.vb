@@ -340,7 +340,7 @@ Partial Public Class Frm_Main
             If NoPiece > 0 Then
                 ' Returns the used quantity to stock. Example: 3 units of part 12 deleted,
                 ' piQteEnMain 5 becomes 8.
-                ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & Qte.ToString & " WHERE piNoSeq = " & NoPiece.ToString)
+                ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & Qte.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE piNoSeq = " & NoPiece.ToString)
             End If
             ExecuteQuery("DELETE FROM DetailEntretiens WHERE deLieAUnePanne = 1 AND deNoSeq = " & sTablSelectedRowsDetailPannes(1, I))
         Next
