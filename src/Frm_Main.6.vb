@@ -180,7 +180,7 @@ Partial Public Class Frm_Main
                 .ClearSelection()
                 Dim j As Integer
                 For j = 0 To NB_SelectedRowsEnCoursWorkOrders - 1
-                    .Rows(sTablSelectedRowsWorkOrders(0, j)).Selected = True
+                    If CInt(sTablSelectedRowsWorkOrders(0, j)) < .Rows.Count Then .Rows(sTablSelectedRowsWorkOrders(0, j)).Selected = True
                 Next
             End If
             If bPointeSurDernierEnreg Then
@@ -562,7 +562,7 @@ Partial Public Class Frm_Main
             ' A part number of 0 means the line has no part, as with labor or other costs, so
             ' stock does not change.
             If NoPiece > 0 Then
-                ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & Qte.ToString & " WHERE piNoSeq = " & NoPiece.ToString)
+                ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & Qte.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE piNoSeq = " & NoPiece.ToString)
             End If
             ExecuteQuery("DELETE FROM DetailEntretiens WHERE deLieAUnWorkOrder = 1 AND deNoSeq = " & sTablSelectedRowsDetailWorkOrders(1, i))
         Next
