@@ -240,7 +240,7 @@ Partial Public Class Frm_Main
             If bPointeSurEnregModifie = True Then
                 .ClearSelection()
                 For NoRow = 0 To NB_SelectedRowsEnCoursEntretien - 1
-                    .Rows(sTablSelectedRowsEntretien(0, NoRow)).Selected = True
+                    If CInt(sTablSelectedRowsEntretien(0, NoRow)) < .Rows.Count Then .Rows(sTablSelectedRowsEntretien(0, NoRow)).Selected = True
                 Next
             End If
 
@@ -649,7 +649,7 @@ Partial Public Class Frm_Main
             If NoPiece > 0 Then
                 ' The stock update runs before the DELETE below and is a separate statement, so
                 ' the two are not applied as one unit.
-                ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & lQte.ToString & _
+                ExecuteQuery("UPDATE Pieces SET piQteEnMain = piQteEnMain + " & lQte.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                              " WHERE piNoSeq = " & NoPiece.ToString)
             End If
 
