@@ -498,15 +498,15 @@ Partial Public Class Frm_Main
         ' vehicle; otherwise it is NULL. UNION takes its column names from the first SELECT, whose
         ' last-use column has no alias, so columns are addressed by position and renamed below.
         FillDataGrid(dataTable, "SELECT piNumero, piDescription, piManufacturier, foNom, piCout, " & _
-            "(SELECT MAX((CASE WHEN deLieAUnePanne = 0 THEN (entDate) WHEN deLieAUnePanne = 1 THEN (panDateDebut) WHEN deLieAUnWorkOrder = 1 THEN (WODATEDEMANDE) " & _
+            "(SELECT MAX((CASE WHEN (deLieAUnePanne = 0 AND deLieAUnWorkOrder = 0) THEN (entDate) WHEN deLieAUnePanne = 1 THEN (panDateDebut) WHEN deLieAUnWorkOrder = 1 THEN (WODATEDEMANDE) " & _
             "END)) FROM  DetailEntretiens" & _
             " LEFT JOIN Pannes ON panNoSeq = deNoEntretien AND deLieAUnePanne = 1 LEFT JOIN WorkOrders ON woNoSeq = deNoEntretien AND deLieAUnWorkOrder = 1 LEFT JOIN " & _
             "Entretiens ON entNoSeq = deNoEntretien AND deLieAUnWorkOrder = 0 AND deLieAUnePanne = 0 " & _
-            "  WHERE (entNoVehicule = " & NoVehicule.ToString & " or panNoVehicule = " & NoVehicule.ToString & ")  AND deNoPiece = piNoSeq) " & _
+            "  WHERE (entNoVehicule = " & NoVehicule.ToString & " or panNoVehicule = " & NoVehicule.ToString & " or woNoVehicule = " & NoVehicule.ToString & ")  AND deNoPiece = piNoSeq) " & _
             ",(SELECT MAX(DEDATEEXPIRATIONGARANTIE) FROM  DetailEntretiens" & _
             " LEFT JOIN Entretiens ON entNoSeq = deNoEntretien  AND deLieAUnePanne = 0" & _
             " LEFT JOIN WorkOrders ON woNoSeq = deNoEntretien AND deLieAUnWorkOrder = 1 LEFT JOIN Pannes ON panNoSeq = deNoEntretien AND deLieAUnePanne = 1 " & _
-            " WHERE DEPIECEGARANTIE = 1 AND (entNoVehicule = " & NoVehicule.ToString & " or panNoVehicule = " & NoVehicule.ToString & ") AND deNoPiece = piNoSeq) AS DateExpireGarantie " & _
+            " WHERE DEPIECEGARANTIE = 1 AND (entNoVehicule = " & NoVehicule.ToString & " or panNoVehicule = " & NoVehicule.ToString & " or woNoVehicule = " & NoVehicule.ToString & ") AND deNoPiece = piNoSeq) AS DateExpireGarantie " & _
             ", dpvNoSeq, piNoSeq FROM DetailPiecesVE  " & _
             " JOIN Pieces ON dpvNoPieces = piNoSeq LEFT JOIN Fournisseurs ON foNoSeq = piNoFourn WHERE dpvNoVE = " & NoVehicule.ToString & _
             " UNION SELECT  piNumero, piDescription, piManufacturier, foNom, piCout, " & _
@@ -647,7 +647,7 @@ Partial Public Class Frm_Main
                 .ClearSelection()
                 Dim i As Integer
                 For i = 0 To NB_SelectedRowsEnCoursPieces - 1
-                    .Rows(sTablSelectedRowsPieces(0, i)).Selected = True
+                    If CInt(sTablSelectedRowsPieces(0, i)) < .Rows.Count Then .Rows(sTablSelectedRowsPieces(0, i)).Selected = True
                 Next
             End If
 
