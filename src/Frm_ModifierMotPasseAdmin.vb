@@ -46,19 +46,19 @@ Public Class Frm_ModifierMotPasseAdmin
 
     Private Sub Txt_AncMotPasse_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_AncMotPasse.KeyPress
         If e.KeyChar = ChrW(13) Then
-            btnAnnuler_Click(Nothing, Nothing)
+            Enregistrer()
         End If
     End Sub
 
     Private Sub Txt_Confirmation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_Confirmation.KeyPress
         If e.KeyChar = ChrW(13) Then
-            btnAnnuler_Click(Nothing, Nothing)
+            Enregistrer()
         End If
     End Sub
 
     Private Sub Txt_NouvMotPasse_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Txt_NouvMotPasse.KeyPress
         If e.KeyChar = ChrW(13) Then
-            btnAnnuler_Click(Nothing, Nothing)
+            Enregistrer()
         End If
     End Sub
 
@@ -78,6 +78,7 @@ Public Class Frm_ModifierMotPasseAdmin
     Private Sub Frm_KeyPressAjoutModif_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(13) Then
             Enregistrer()
+            e.Handled = True ' With KeyPreview the text box's own KeyPress would otherwise save a second time.
         End If
     End Sub
 End Class
