@@ -1028,7 +1028,7 @@ Public Class Frm_NiveauxAcces
         ' RowCount and the selected index are still the values from before the deletion. The old
         ' position is passed so the selection lands near the deleted row, or on the last row if it
         ' now falls past the end. An index of 0 means no pointing.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows.Item(0).Index)
         Else
             RefreshGrid(False, False, False, False)
@@ -1196,6 +1196,10 @@ Public Class Frm_NiveauxAcces
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
+    End Sub
+
+    Private Sub Frm_NiveauxAcces_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
