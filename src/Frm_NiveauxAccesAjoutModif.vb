@@ -432,7 +432,7 @@ Public Class Frm_NiveauxAccesAjoutModif
             '1. on remplit les variables de formulaire
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_NiveauxAcces.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
 
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             'MODIF ML. MLAjoute
             For id = 0 To NB_ChampsEditable - 1
                 If sChampsEditable(id) = gChampsAModifier Then
@@ -676,11 +676,11 @@ Public Class Frm_NiveauxAccesAjoutModif
     End Sub
 
     Private Sub Txt_Feuille0_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille30.Validated
-        FormatString(Txt_Feuille30, sTypeChampsEditable(0))
+        FormatString(Txt_Feuille30, sTypeChampsEditable(30))
     End Sub
 
     Private Sub Txt_Feuille1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Txt_Feuille31.Validated
-        FormatString(Txt_Feuille31, sTypeChampsEditable(1))
+        FormatString(Txt_Feuille31, sTypeChampsEditable(31))
     End Sub
 
     Private Sub GroupBox10_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox10.Enter
@@ -699,6 +699,11 @@ Public Class Frm_NiveauxAccesAjoutModif
     End Sub
 
     Private Sub ml_UpdateControls()
+    End Sub
+
+    Private Sub Frm_NiveauxAccesAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+        FeuilleAppelante.Dispose() ' its LanguageChanged handler is released with it
     End Sub
 
     Dim FeuilleAppelante As New Frm_NiveauxAcces
