@@ -13,7 +13,7 @@ Public Class Frm_OptionsSecurite
             Cmb_Verouillage.Items.Add(i)
         Next i
 
-        If g5DureeTimerAvantVerouillageParDefaut >= 1 Then
+        If g5DureeTimerAvantVerouillageParDefaut >= 1 And g5DureeTimerAvantVerouillageParDefaut <= Cmb_Verouillage.Items.Count Then
             ' Items hold 1 to 120 at indexes 0 to 119, so a stored delay of 15 selects index 14.
             Cmb_Verouillage.SelectedIndex = CInt(g5DureeTimerAvantVerouillageParDefaut) - 1
         Else
@@ -77,7 +77,7 @@ Public Class Frm_OptionsSecurite
         If Opt_Verouillage1.Checked Then
             g5DureeTimerAvantVerouillageParDefaut = "0"
         Else
-            g5DureeTimerAvantVerouillageParDefaut = Cmb_Verouillage.Text
+            g5DureeTimerAvantVerouillageParDefaut = Val(Cmb_Verouillage.Text)
         End If
 
         If Chk_Activer.Checked Then
