@@ -106,7 +106,7 @@ Public Class Frm_PannesAjoutModif
         If gActionPannesEnCours = 1 Then
 
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursPannes, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             Dim bIsChampEnCours, bIsDateEnCours As Boolean
             Dim i As Integer
 
@@ -309,6 +309,7 @@ Public Class Frm_PannesAjoutModif
         LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTableSeule, Nothing)
         FBReader.Read()
         NouvNoSeq = FBReader.GetValue(0)
+        FBReader.Close()
 
         Return sQuery
     End Function
