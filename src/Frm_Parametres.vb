@@ -167,10 +167,10 @@ Public Class Frm_Parametres
         txtMailServer.Text = ReaderService.GetString(1)
         txtLabelTaxe1.Text = ReaderService.GetString(2)
         txtLabelTaxe2.Text = ReaderService.GetString(3)
-        ' Rates are shown with one decimal, for example 9.975 becomes "10.0" in an English
-        ' culture.
-        txtTaxe1.Text = Format(ReaderService.GetValue(4), "n1").ToString
-        txtTaxe2.Text = Format(ReaderService.GetValue(5), "n1").ToString
+        ' Rates are shown with the four decimals that the column keeps, for example 9.975 becomes
+        ' "9.9750" in an English culture.
+        txtTaxe1.Text = Format(ReaderService.GetValue(4), "n4").ToString
+        txtTaxe2.Text = Format(ReaderService.GetValue(5), "n4").ToString
         ' 0 selects the first mode. Any other value selects the second.
         If ReaderService.GetValue(6) = 0 Then
             radbtnModeCalculTaxe1.Checked = True
@@ -213,7 +213,7 @@ Public Class Frm_Parametres
     End Sub
 
     Private Sub txtTaxe1_lostfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTaxe1.LostFocus
-        FormatString(txtTaxe1, "nombre1")
+        FormatString(txtTaxe1, "nombre4")
     End Sub
 
     Private Sub txtNbreJourAvantRappel_lostfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNbreJourAvantRappel.LostFocus
@@ -221,7 +221,7 @@ Public Class Frm_Parametres
     End Sub
 
     Private Sub txtTaxe2_lostfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTaxe2.LostFocus
-        FormatString(txtTaxe2, "nombre1")
+        FormatString(txtTaxe2, "nombre4")
     End Sub
 
     Private Sub txtLabelTaxe1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLabelTaxe1.TextChanged
