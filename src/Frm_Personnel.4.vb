@@ -124,6 +124,7 @@ suite:
                         ' characters 11-12 give it. A path that fails to load leaves the picture
                         ' empty instead of raising an error.
                         If Mid(TblPicControls.Name, 11, 2) = i.ToString Then
+                            If TblPicControls.Image IsNot Nothing Then TblPicControls.Image.Dispose()
                             Try
                                 TblPicControls.Image = Image.FromFile(FBReader.GetString(i))
                             Catch
@@ -420,7 +421,7 @@ suite:
 
         ' With more than one row left, the grid keeps the position of the first selected row.
         ' Otherwise it restarts at row 0.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             Call RefreshGrid(False, False, False, False, CInt(DataGridView1.SelectedRows.Item(0).Index), 0)  'Rafraichir le datagrid et garder position.
         Else
             Call RefreshGrid(False, False, False, False, 0, 0)  'Rafraichir le datagrid.
@@ -509,6 +510,10 @@ suite:
     Public Sub New()
         InitializeComponent()
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
+    Private Sub Frm_Personnel_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 #End Region
 
