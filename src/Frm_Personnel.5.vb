@@ -14,6 +14,7 @@ Partial Public Class Frm_Personnel
             If gNA_EMPL_General = 1 Then 'Aucun accès
                 MsgBox(ml_string(231, "Accès refusé"), MsgBoxStyle.Exclamation, ml_string(1747, "Attention!")).ToString()
                 Me.Close()
+                Exit Sub
             End If
 
             ' This stays False until every control below has been set, and becomes True again at
@@ -46,7 +47,7 @@ Partial Public Class Frm_Personnel
             sChampsGrid(0) = "coNumero"
             ' For example, coNom "Tremblay" and coPrenom "Luc" show as "TREMBLAY, Luc".
             sChampsGrid(1) = "(UPPER(coNom) || ', ' || coPrenom)"
-            sChampsGrid(2) = "(CASE sdeDescription WHEN NULL THEN 'N/D' ELSE sdeDescription END)"
+            sChampsGrid(2) = "(CASE WHEN sdeDescription IS NULL THEN 'N/D' ELSE sdeDescription END)"
             ' The whole SQL CASE expression goes through ml_string, so the role labels come out in
             ' the user's language; a translation must stay a valid SQL expression.
             sChampsGrid(3) = ml_string(2256, "(CASE coIsConducteur WHEN 1 THEN (CASE coIsTechnicien WHEN 1 THEN 'Conducteur et technicien' WHEN 0 THEN 'Conducteur' END)  WHEN 0 THEN (CASE coIsTechnicien WHEN 1 THEN 'Technicien' WHEN 0 THEN 'N/D' END) END)")
@@ -328,6 +329,7 @@ Partial Public Class Frm_Personnel
 
             ' There are 26 entries, from the current year back 25 years; index 0 is the current
             ' year.
+            cmbPerAnnee.Items.Clear()
             For i = 0 To 25
                 cmbPerAnnee.Items.Add((CInt(Date.Today.Date.Year) - i).ToString)
             Next
@@ -589,7 +591,7 @@ Partial Public Class Frm_Personnel
             Exit Sub
         End If
 
-        If Me.DataGridView1.SelectedRows(0).Cells("coInactif").Value = 1 Then
+        If Me.DataGridView1.SelectedRows.Count > 0 AndAlso Me.DataGridView1.SelectedRows(0).Cells("coInactif").Value = 1 Then
             MsgBox(ml_string(2371, "Cet employé est inactif! Cette action est annulée."), MsgBoxStyle.Exclamation, ml_string(1747, "Attention!")).ToString()
             Exit Sub
         End If
