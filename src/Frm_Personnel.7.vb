@@ -23,9 +23,8 @@ Partial Public Class Frm_Personnel
             MsgBox(ml_string(2702, "Votre niveau d'accès ne permet pas la suppression."), MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")
             Exit Sub
         End If
-        ' This needs an employee row to be selected in DataGridView1. Inactive employees can't
-        ' have their entries deleted.
-        If DataGridView1.SelectedRows(0).Cells("coInactif").Value = 1 Then
+        ' Inactive employees can't have their entries deleted.
+        If DataGridView1.SelectedRows.Count > 0 AndAlso DataGridView1.SelectedRows(0).Cells("coInactif").Value = 1 Then
             MsgBox(ml_string(2371, "Cet employé est inactif! Cette action est annulée."), MsgBoxStyle.Exclamation, ml_string(1747, "Attention!")).ToString()
             Exit Sub
         End If
@@ -225,7 +224,7 @@ Partial Public Class Frm_Personnel
             If bPointeSurEnregModifie = True Then
                 .ClearSelection()
                 For N = 0 To NB_SelectedRowsEnCoursVehiculesConduits - 1
-                    .Rows(sTablSelectedRowsVehiculesConduits(0, N)).Selected = True
+                    If CInt(sTablSelectedRowsVehiculesConduits(0, N)) < .Rows.Count Then .Rows(sTablSelectedRowsVehiculesConduits(0, N)).Selected = True
                 Next
             End If
 
