@@ -154,7 +154,7 @@ Partial Public Class Frm_Personnel
                 ' must keep the same column aliases. The LEFT JOIN keeps employees who have no
                 ' department.
                 FillDataGrid(dt, ml_string(2374, "SELECT (coNumero || ' - ' || UPPER(coNom) || ', ' || coPrenom) AS Employe, (CASE coIsConducteur WHEN 1 THEN (CASE coIsTechnicien WHEN 1 THEN 'Conducteur et technicien' WHEN 0 THEN 'Conducteur' END) " _
-                             & " WHEN 0 THEN (CASE coIsTechnicien WHEN 1 THEN 'Technicien' WHEN 0 THEN 'N/D' END) END) AS Fonction, (CASE sdeDescription WHEN NULL THEN 'N/D' ELSE sdeDescription END) AS Departement,coNoPermis,CODATEEXPIREPERMIS" _
+                             & " WHEN 0 THEN (CASE coIsTechnicien WHEN 1 THEN 'Technicien' WHEN 0 THEN 'N/D' END) END) AS Fonction, (CASE WHEN sdeDescription IS NULL THEN 'N/D' ELSE sdeDescription END) AS Departement,coNoPermis,CODATEEXPIREPERMIS" _
                              & " FROM Conducteurs" _
                              & " LEFT JOIN SF_Departement ON sdeNoSeq = coNoSF_Departement " _
                              & " ") _
@@ -221,7 +221,7 @@ Partial Public Class Frm_Personnel
                 orCC.lblFooter.Text = sNomCIE
 
                 FillDataGrid(dt, ml_string(2375, "SELECT Conducteurs.*, (coNumero || ' - ' || UPPER(coNom) || ', ' || coPrenom) AS Employe, (CASE coIsConducteur WHEN 1 THEN (CASE coIsTechnicien WHEN 1 THEN 'Conducteur et technicien' WHEN 0 THEN 'Conducteur' END) " _
-                             & " WHEN 0 THEN (CASE coIsTechnicien WHEN 1 THEN 'Technicien' WHEN 0 THEN 'N/D' END) END) AS Fonction, (CASE sdeDescription WHEN NULL THEN 'N/D' ELSE sdeDescription END) AS Departement" _
+                             & " WHEN 0 THEN (CASE coIsTechnicien WHEN 1 THEN 'Technicien' WHEN 0 THEN 'N/D' END) END) AS Fonction, (CASE WHEN sdeDescription IS NULL THEN 'N/D' ELSE sdeDescription END) AS Departement" _
                              & " FROM Conducteurs" _
                              & " LEFT JOIN SF_Departement ON sdeNoSeq = coNoSF_Departement " _
                              & " ") _
