@@ -212,6 +212,8 @@ Partial Public Class Frm_Personnel
         End If
         If glblUDF8_CON = "" Then
             Lbl_Feuille34.Text = ""
+            Lbl_Feuille42.Text = ""
+            Lbl_Feuille50.Text = ""
         End If
 
     End Sub
