@@ -1099,6 +1099,7 @@ Public Class Frm_PersonnelAjoutModif
         End If
     End Sub
     Private Sub Txt_Feuille28_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_Feuille28.TextChanged
+        If Me.PictureBox22.Image IsNot Nothing Then Me.PictureBox22.Image.Dispose()
         Try
             ' Any failure, including an empty path, clears the picture. Image.FromFile keeps the
             ' file locked while the image is in use.
@@ -1140,6 +1141,7 @@ Public Class Frm_PersonnelAjoutModif
         ' This is cleared before the dialog, so the label is written only if gbOKPressed is True
         ' again after the dialog closes and the text has changed. Clearing the text to "" is
         ' accepted and disables that UDF.
+        Dim bOKPressedAvant As Boolean = gbOKPressed
         gbOKPressed = False
         'Sélectionner le groupboxUDF pour modifier son appellation.
         Frm_InputBoxSpecial.lblMessage.Text = MLString.ml_string(3004, "Inscrivez le nom du champs pré-défini :")
@@ -1150,6 +1152,7 @@ Public Class Frm_PersonnelAjoutModif
             'Appliquer la modif :
             ExecuteQuery("UPDATE REGLESCOMPIL SET rcLabelUDF" & NoUDF.ToString & "_CON = '" & CheckApos(sReponse) & "'")
         End If
+        gbOKPressed = bOKPressedAvant
         ' The label is re-read from the database even when nothing was written, so the global and
         ' the caption always match what is stored.
         sNouveauLabelUDF = RetUneValeurDBase("rcLabelUDF" & NoUDF.ToString & "_CON", "REGLESCOMPIL", "", "String", False)
