@@ -624,8 +624,13 @@ Public Class Frm_PleinsEssenceListeGlobale
 
     Private Sub Frm_ProgrammePleinsEssence_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        g376LargFenetrePleinsEssenceGlobal = Me.Width
-        g377HautFenetrePleinsEssenceGlobal = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g376LargFenetrePleinsEssenceGlobal = Me.Width
+            g377HautFenetrePleinsEssenceGlobal = Me.Height
+        Else
+            g376LargFenetrePleinsEssenceGlobal = Me.RestoreBounds.Width
+            g377HautFenetrePleinsEssenceGlobal = Me.RestoreBounds.Height
+        End If
 
 
 
@@ -784,6 +789,7 @@ Public Class Frm_PleinsEssenceListeGlobale
                                    FBReader.GetString(0)))
 
                         Loop
+                        FBReader.Close()
 
                         If ComboBox.Items.Count > 0 Then ComboBox.SelectedIndex = 0
                     End If
@@ -832,8 +838,8 @@ Public Class Frm_PleinsEssenceListeGlobale
 
     End Sub
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
     Private Sub btnAjouterPleinsEssence_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjouterPleinsEssence.Click
@@ -859,8 +865,6 @@ Public Class Frm_PleinsEssenceListeGlobale
 
         Dim lNoRech As Long, lPrecNoVehicule As Long = 0, lNoVehicule As Long = 0
 
-        ReDim sTablIDRech(500, 1)
-
         If gPasSuppressionEtEditionPourCeNA = True Then
             MsgBox(MLString.ml_string(2702, "Votre niveau d'accès ne permet pas la suppression."), MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")
             Exit Sub
@@ -869,6 +873,7 @@ Public Class Frm_PleinsEssenceListeGlobale
         '*************
 
         RemplirTabl_sTablSelectedRowsPleinsEssence()
+        ReDim sTablIDRech(NB_SelectedRowsEnCoursPleinsEssence, 1)
         ' With no selected row there is no prompt, and the delete loop below does nothing.
         If NB_SelectedRowsEnCoursPleinsEssence > 0 Then
 
@@ -914,12 +919,12 @@ Public Class Frm_PleinsEssenceListeGlobale
 
         ' Odometer readings and alerts are updated once per recorded vehicle, after every delete
         ' is done; the first empty slot ends the list.
-        For i = 0 To 500
+        For i = 0 To sTablIDRech.GetUpperBound(0)
             If sTablIDRech(i, 0) = "" Then
                 Exit For
             End If
 
-            UpdateAjoutReleveOdo(3, "PE", sTablSelectedRowsPleinsEssence(1, i), Nothing, Nothing, sTablIDRech(i, 0))
+            UpdateAjoutReleveOdo(3, "PE", sTablIDRech(i, 1), Nothing, Nothing, sTablIDRech(i, 0))
             UpdateAlertes(sTablIDRech(i, 0), 0, True, False, True)
         Next i
 
@@ -939,6 +944,7 @@ Public Class Frm_PleinsEssenceListeGlobale
     End Sub
     Private Sub AffichercacherDesColonnesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AffichercacherDesColonnesToolStripMenuItem.Click
         Frm_GestionColonnesPleinsEssenceListeGlobale.ShowDialog()
+        RemplirTabl_sTablSelectedRowsPleinsEssence()
         ' Reloads with formatting so the visibility chosen in the dialog is applied, keeping the
         ' current selection.
         RefreshDatagridPleinsEssence(True, , , True)
