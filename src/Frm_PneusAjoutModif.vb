@@ -101,7 +101,7 @@ Public Class Frm_PneusAjoutModif
             Else
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursPneus, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             End If
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             For i = 0 To NB_ChampsEditable - 1
                 ' The field named by gChampsAModifier gets the focus, with its text selected.
@@ -564,7 +564,6 @@ Public Class Frm_PneusAjoutModif
             While FBReader.Read
                 ComboBox2.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
             End While
-            ComboBox2.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox2.Items.Count > 0 Then ComboBox2.SelectedIndex = 0
 
             'selection du fournisseur s'il y a lieu
