@@ -502,10 +502,15 @@ Public Class Frm_PneusListeGlobale
     Private Sub Frm_ProgrammePneus_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         'Mémorise les dimensions en cours de la fenêtre
-        g409LargFenetrePneusGlobal = Me.Width
-        ' When the window is maximized, these are the maximized dimensions. Width, height and
-        ' state go to config slots 409, 410 and 411.
-        g410HautFenetrePneusGlobal = Me.Height
+        ' A maximized or minimized window keeps its normal size. Width, height and state go to
+        ' config slots 409, 410 and 411.
+        If Me.WindowState = FormWindowState.Normal Then
+            g409LargFenetrePneusGlobal = Me.Width
+            g410HautFenetrePneusGlobal = Me.Height
+        Else
+            g409LargFenetrePneusGlobal = Me.RestoreBounds.Width
+            g410HautFenetrePneusGlobal = Me.RestoreBounds.Height
+        End If
 
         If Me.WindowState = FormWindowState.Maximized Then
             g411EtatFenetrePneusGlobal = 1
@@ -650,6 +655,7 @@ Public Class Frm_PneusListeGlobale
                             ComboBox.Items().Add(New ValueDescriptionPair(FBReader.GetValue(1), FBReader.GetString(0)))
 
                         End While
+                        FBReader.Close()
 
                         'Sélection d'un élément dans la combobox
                         If ComboBox.Items.Count > 0 Then ComboBox.SelectedIndex = 0
@@ -699,8 +705,8 @@ Public Class Frm_PneusListeGlobale
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
     Private Sub btnAjouterPneus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAjouterPneus.Click
@@ -718,8 +724,7 @@ Public Class Frm_PneusListeGlobale
         Dim NoVehiculeEnCours As Long = 0
         Dim NoVehiculeTemp As Long = 0
         Dim iIndexDansT As Long = 0
-        ' Holds up to 501 pairs of vehicle number and purchase NoSeq. A 502nd vehicle change in
-        ' one deletion would exceed the bounds.
+        ' Holds pairs of vehicle number and purchase NoSeq.
         Dim T(500, 1) As String
 
         'Seulement si le niveau d'accès le permet
@@ -729,6 +734,7 @@ Public Class Frm_PneusListeGlobale
         End If
 
         RemplirTabl_sTablSelectedRowsPneus()
+        ReDim T(NB_SelectedRowsEnCoursPneus, 1)
 
         ' With nothing selected there is no confirmation. The delete loop then does nothing and
         ' the grid is simply reloaded.
@@ -779,14 +785,14 @@ Public Class Frm_PneusListeGlobale
         Next
 
         'Tant qu'une valeur est pas vide dans T
-        For i = 0 To 500
+        For i = 0 To T.GetUpperBound(0)
 
             ' Stops at the first empty slot. Odometer and alert updates run only after every
             ' selected row has been deleted.
             If T(i, 0) = "" Then Exit For
 
             'mise à jour de la table avec le dernier odomètre utilisé pour ce véhicule
-            UpdateAjoutReleveOdo(3, "PA", sTablSelectedRowsPneus(1, i), Nothing, 0, CInt(T(i, 0)))
+            UpdateAjoutReleveOdo(3, "PA", CInt(T(i, 1)), Nothing, 0, CInt(T(i, 0)))
 
             'Mettre à jour les alertes pour remplir les champs KmRestantSuggere, MoisRestantSuggere, HeureRestantSuggere, KmDepuisEntretien, MoisDepuisEntretien, HeuresDepuisEntretien.
             UpdateAlertes(CInt(T(i, 0)), 0, True, False, True)
