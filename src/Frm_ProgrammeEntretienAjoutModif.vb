@@ -137,7 +137,7 @@ Public Class Frm_ProgrammeEntretienAjoutModif
                                            sChampsRef), _
                         Nothing)
       End If
-      FBReader.Read()
+      If Not FBReader.Read() Then Exit Sub
 
       For i = 0 To NB_ChampsEditable - 1
 
