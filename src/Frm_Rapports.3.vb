@@ -126,10 +126,15 @@ Partial Public Class Frm_Rapports
         ' file must keep the same numbering.
         gTablFichier(446) = g446CaseACocherVehiculeInactifFrm_Rapports.ToString
 
-        ' Size is saved even when the window is maximized; the state flag records the maximized
-        ' case separately.
-        g454LargFenetreRapports = Me.Width
-        g455HautFenetreRapports = Me.Height
+        ' A maximized or minimized window keeps its normal size; the state flag records the
+        ' maximized case separately.
+        If Me.WindowState = FormWindowState.Normal Then
+            g454LargFenetreRapports = Me.Width
+            g455HautFenetreRapports = Me.Height
+        Else
+            g454LargFenetreRapports = Me.RestoreBounds.Width
+            g455HautFenetreRapports = Me.RestoreBounds.Height
+        End If
         If Me.WindowState = FormWindowState.Maximized Then g456EtatFenetreRapports = 1 Else g456EtatFenetreRapports = 0
 
         gTablFichier(456) = g456EtatFenetreRapports.ToString
