@@ -371,6 +371,7 @@ Partial Public Class Frm_Rapports
             vTemp = Date.Today
             ' The year count reuses this report index constant: it lists that many years plus one,
             ' descending from the current year at index 0.
+            cmbPerAnnee.Items.Clear()
             For iCnt = 0 To iRappFicheDetailVehicule_GroupeGroupe
                 cmbPerAnnee.Items.Add((Date.Today.Year - iCnt).ToString)
             Next
@@ -398,6 +399,7 @@ Partial Public Class Frm_Rapports
             dtpPerFinCK.Value = Date.Today
 
             vTemp = Date.Today
+            cmbPerAnneeCK.Items.Clear()
             For iCnt = 0 To iRappFicheDetailVehicule_GroupeGroupe
                 cmbPerAnneeCK.Items.Add((Date.Today.Year - iCnt).ToString)
             Next
@@ -421,6 +423,7 @@ Partial Public Class Frm_Rapports
             dtpPerFinCKG.Value = Date.Today
 
             vTemp = Date.Today
+            cmbPerAnneeCKG.Items.Clear()
             For iCnt = 0 To iRappFicheDetailVehicule_GroupeGroupe
                 cmbPerAnneeCKG.Items.Add((Date.Today.Year - iCnt).ToString)
             Next
@@ -460,6 +463,7 @@ Partial Public Class Frm_Rapports
             ' Insert throws ArgumentOutOfRangeException when the index exceeds Count, so every
             ' index constant used here must equal its position in this sequence.
             ' RefreshGroupBoxDivers also relies on these positions (0-3, 9-11, 29).
+            ListBox1.Items.Clear()
             ListBox1.Items.Insert(0, sTitreRappDepenses_GroupeVehicule)
             ListBox1.Items.Insert(1, sTitreRappDepenses_GroupeTypeDepense)
             ListBox1.Items.Insert(2, sTitreRappDepenses_GroupeDepartement)
