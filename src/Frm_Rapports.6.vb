@@ -213,7 +213,11 @@ Partial Public Class Frm_Rapports
         ' gives 8.00 per 100 units.
         oXrRapp.lblConsomm1.Text = String.Format("{0:n2}", (dQteLitres * 100 / iDistParcourue)) & " " & gsUniteVol & "/100 " & sAffUnitesOdoVehic
         ' Distance per volume unit, e.g. 3,500 over 280 gives 12.500.
-        oXrRapp.lblConsomm2.Text = String.Format("{0:n3}", (iDistParcourue / dQteLitres)) & " " & sAffUnitesOdoVehic & "/" & gsUniteVol
+        If dQteLitres = 0 Then
+            oXrRapp.lblConsomm2.Text = "N/A"
+        Else
+            oXrRapp.lblConsomm2.Text = String.Format("{0:n3}", (iDistParcourue / dQteLitres)) & " " & sAffUnitesOdoVehic & "/" & gsUniteVol
+        End If
 
 
         ' The sheet is either printed, opened in its own preview, or embedded in PrintControl2.
