@@ -264,7 +264,11 @@ Partial Public Class Frm_Rapports
         xtraRpt.lblConsomm1.Text = String.Format("{0:n2}", dQteConsomm * 100 / iQteLivreTotKg) & " " & gsUniteVol & "/100 Kg"
         ' Kilograms per unit of volume, rounded to whole numbers. For example, 30 000 / 450 =
         ' 66.67 is shown as 67.
-        xtraRpt.lblConsomm2.Text = String.Format("{0:n0}", iQteLivreTotKg / dQteConsomm) & " Kg/" & gsUniteVol
+        If dQteConsomm = 0 Then
+            xtraRpt.lblConsomm2.Text = "N/A"
+        Else
+            xtraRpt.lblConsomm2.Text = String.Format("{0:n0}", iQteLivreTotKg / dQteConsomm) & " Kg/" & gsUniteVol
+        End If
         ' The embedded preview is filled in place. Otherwise bShowOnly picks the separate preview
         ' window over the print dialog.
         If bAffPreviewFeuilleSeulement = False Then
