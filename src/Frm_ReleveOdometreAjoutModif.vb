@@ -153,7 +153,7 @@ Public Class Frm_ReleveOdometreAjoutModif
             Else
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursReleveOdometre, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef))
             End If
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             'Chargement des champs avec la valeur
             For P = 0 To NB_ChampsEditable - 1
@@ -387,7 +387,7 @@ Public Class Frm_ReleveOdometreAjoutModif
                 SetValOdometreIncoherent(Frm_Main.NoSeqEnCours)
                 Call Frm_Main.RefreshDatagridReleveOdometre(Frm_Main.NoSeqEnCours, False, False, False, False, 0, NouvNoSeq)
             End If
-            UpdateAlertes(Frm_Main.NoSeqEnCours, 0, True, False, False)
+            UpdateAlertes(NoVehiculeEnCours, 0, True, False, False)
 
         ElseIf gActionReleveOdometreEnCours = 1 Then 'Cas de modif
             RetQueryUPDATE()
