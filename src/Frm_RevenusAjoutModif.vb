@@ -163,7 +163,7 @@ Public Class Frm_RevenusAjoutModif
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursRevenus, NB_ChampsEditable, sChampsEditable, Me.sTable, Me.sChampsRef), Nothing)
             End If
 
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             For i = 0 To 16
 
@@ -708,7 +708,7 @@ Public Class Frm_RevenusAjoutModif
             K = 0
             For i = 0 To 16
                 If sTypeChampsEditable(i) Like "option*" Then
-                    sListeGroupeOptions(K, 1) = Val(Microsoft.VisualBasic.Mid(sTypeChampsEditable(i), 7, 2)).ToString
+                    sListeGroupeOptions(K, 1) = Val(Microsoft.VisualBasic.Mid(sTypeChampsEditable(i), 8, 2)).ToString
                     sListeGroupeOptions(K, 2) = "GroupBox" & i.ToString
                     K = K + 1
                 End If
@@ -811,7 +811,6 @@ Public Class Frm_RevenusAjoutModif
             While FBReader.Read
                 ComboBox1.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
             End While
-            ComboBox1.Items.Add(New ValueDescriptionPair(0, "N/D"))
 
             If ComboBox1.Items.Count > 0 Then ComboBox1.SelectedIndex = 0
 
