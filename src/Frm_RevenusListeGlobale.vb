@@ -398,7 +398,7 @@ Public Class Frm_RevenusListeGlobale
 
                 For I = 0 To NB_SelectedRowsEnCoursRevenus - 1
 
-                    .Rows(sTablSelectedRowsRevenus(0, I)).Selected = True
+                    If CInt(sTablSelectedRowsRevenus(0, I)) < .Rows.Count Then .Rows(sTablSelectedRowsRevenus(0, I)).Selected = True
 
                 Next I
 
@@ -494,8 +494,13 @@ Public Class Frm_RevenusListeGlobale
 
     Private Sub Frm_ProgrammeRevenus_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        g510LargFenetreRevenusGlobal = Me.Width
-        g511HautFenetreRevenusGlobal = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g510LargFenetreRevenusGlobal = Me.Width
+            g511HautFenetreRevenusGlobal = Me.Height
+        Else
+            g510LargFenetreRevenusGlobal = Me.RestoreBounds.Width
+            g511HautFenetreRevenusGlobal = Me.RestoreBounds.Height
+        End If
         If Me.WindowState = FormWindowState.Maximized Then
             g512EtatFenetreRevenusGlobal = 1
         Else
@@ -604,6 +609,7 @@ Public Class Frm_RevenusListeGlobale
                             Do While FBReader.Read()
                                 ComboBox.Items.Add(New Module1.ValueDescriptionPair(FBReader.GetValue(1), FBReader.GetString(0)))
                             Loop
+                            FBReader.Close()
 
                             If ComboBox.Items.Count > 0 Then
                                 ComboBox.SelectedIndex = 0
@@ -647,8 +653,8 @@ Public Class Frm_RevenusListeGlobale
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
 
     End Sub
 
@@ -679,6 +685,7 @@ Public Class Frm_RevenusListeGlobale
         End If
 
         RemplirTabl_sTablSelectedRowsRevenus()
+        ReDim sTablNoVehiculeNoSeqRevenus(NB_SelectedRowsEnCoursRevenus, 1)
 
         If NB_SelectedRowsEnCoursRevenus > 0 Then
 
@@ -716,7 +723,7 @@ Public Class Frm_RevenusListeGlobale
 
         Next
 
-        For I = 0 To 500
+        For I = 0 To sTablNoVehiculeNoSeqRevenus.GetUpperBound(0)
 
             If sTablNoVehiculeNoSeqRevenus(I, 0) = "" Then
 
