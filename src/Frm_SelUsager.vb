@@ -597,6 +597,10 @@ LabelEnregistre:
 
     End Sub
 
+    Private Sub Frm_SelUsager_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
 
         Me.Close()
