@@ -243,6 +243,7 @@ Public Class Frm_SelectionFields
           ' A scfNonSupprimable value of 1 marks a protected supplier category, which is refused
           ' before any usage check.
           If Ret.GetValue(0) = 1 Then
+            Ret.Close()
             Call MsgBox(ml_string(2421, "Impossible de supprimer cet enregistrement. Il représente le type de fournisseur 'Station d'essence' et est utilisé dans la création des pleins d'essence."))
           Else
             Ret.Close()
