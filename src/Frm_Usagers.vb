@@ -591,7 +591,7 @@ Public Class Frm_Usagers
         ' RowCount is still the count from before the deletion. The next record slides into the
         ' deleted row's index and gets selected; past the end, the selection falls back to the
         ' last row. An index of 0 gives no target.
-        If DataGridView1.RowCount > 1 Then
+        If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
             RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index, 0)
         Else
             RefreshGrid()
@@ -613,6 +613,10 @@ Public Class Frm_Usagers
         '----------------------------------------------------------------------------------------------------------------
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
 
+    End Sub
+
+    Private Sub Frm_Usagers_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
     End Sub
 
     Private FBReader As OleDbDataReader
