@@ -315,7 +315,7 @@ Public Class Frm_UsagersAjoutModif
             Call LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Usagers.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
 
             'Lecture de l'enregistrement
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             'Remplissage des valeurs des différents objets de contrôle par la valeur dans la table SQL pour le champ associé
             For j = 0 To NB_ChampsEditable - 1
@@ -534,9 +534,11 @@ Public Class Frm_UsagersAjoutModif
         Else
             ExecuteQuery(sQueryInsert)
 
-            LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTableSeule, Nothing)
-            FBReader.Read()
-            NouvNoSeq = FBReader.GetValue(0)
+            Dim mConn As New OleDb.OleDbConnection(ConnStr)
+            Dim cmd As OleDb.OleDbCommand = RetCommandeParam(mConn, "SELECT MAX(" & sChampsRef & ") FROM " & sTableSeule & " WHERE usUsername = ?", Txt_Feuille2.Text)
+            mConn.Open()
+            NouvNoSeq = cmd.ExecuteScalar()
+            mConn.Close()
         End If
 
         Return sQueryInsert
@@ -659,6 +661,11 @@ Public Class Frm_UsagersAjoutModif
     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
     Private Sub ml_UpdateControls()
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
+    End Sub
+
+    Private Sub Frm_UsagersAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
+        FeuilleAppelante.Dispose() ' its LanguageChanged handler is released with it
     End Sub
 
     Public Sub New()
