@@ -410,7 +410,7 @@ Partial Public Class Frm_VehiculesAjoutModif
             sChampsComboBox(4, 1) = 29
             ' Column 0 is a display string built with the SQL || concatenation operator and
             ' aliased NomComplet. coNoSeq stays in position 1 as the key.
-            sChampsComboBox(5, 0) = "(coNumero || ' - ' || UPPER(coNom) || ', ' || coPrenom) AS NomComplet, coNoSeq"
+            sChampsComboBox(5, 0) = "(coNumero || ' - ' || UPPER(COALESCE(coNom, '')) || ', ' || COALESCE(coPrenom, '')) AS NomComplet, coNoSeq"
             sChampsComboBox(5, 1) = 41
             sChampsComboBox(6, 0) = "gvCode, gvNoSeq"
             sChampsComboBox(6, 1) = 42
