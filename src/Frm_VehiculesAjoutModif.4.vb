@@ -28,7 +28,7 @@ Partial Public Class Frm_VehiculesAjoutModif
 
             ' Only the first row is read; the query selects a single record by its sequence
             ' number.
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             ' In modification, index a is both the reader column and the control name suffix. For
             ' example, column 17 goes to DateTimePicker17. The SELECT built from sChampsEditable
             ' must therefore keep this column order.
@@ -592,6 +592,7 @@ Partial Public Class Frm_VehiculesAjoutModif
     Private Sub Txt_Feuille19_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Txt_Feuille19.TextChanged
         Try
             ' Any path that cannot be loaded, including one still being typed, clears the preview.
+            If PictureBox45.Image IsNot Nothing Then PictureBox45.Image.Dispose()
             PictureBox45.Image = Image.FromFile(Txt_Feuille19.Text)
         Catch
             PictureBox45.Image = Nothing
