@@ -106,7 +106,7 @@ Public Class Frm_VehiculesConduitsAjoutModif
                 'fill dataset with query select so it contains database values + exec query
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Personnel.NoSeqEnCoursVehiculesConduits, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             End If
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             For i = 0 To NB_ChampsEditable - 1
                 If sChampsEditable(i) = gChampsAModifier Then
                     bChampsEnCours = True
@@ -318,6 +318,8 @@ Public Class Frm_VehiculesConduitsAjoutModif
                 ComboBox0.Focus()
                 Exit Sub
             End If
+        End If
+        If Not bProvFrm_Personnel Then
             If Not isPieceSel(ComboBox5) Then
                 MsgBox(MLString.ml_string(2368, "Vous devez sélectionner un conducteur!"))
                 ComboBox5.Focus()
@@ -407,7 +409,7 @@ Public Class Frm_VehiculesConduitsAjoutModif
 
                 sTableComboBox(1, 0) = "Conducteurs" 'nom de la database table
                 sTableComboBox(1, 1) = "5" 'numero de champs dans la feuille correspondant a ce combobox
-                sChampsComboBox(1, 0) = "(coNumero || ' - ' || UPPER(coNom) || ', ' || coPrenom) AS NomComplet, coNoSeq" 'champs database pour le combobox
+                sChampsComboBox(1, 0) = "(coNumero || ' - ' || UPPER(COALESCE(coNom, '')) || ', ' || COALESCE(coPrenom, '')) AS NomComplet, coNoSeq" 'champs database pour le combobox
                 sChampsComboBox(1, 1) = "5" 'numero de champs dans la feuille correspondant a ce combobox
 
                 For i = 0 To NB_ChampsEditable - 1
@@ -529,6 +531,7 @@ Public Class Frm_VehiculesConduitsAjoutModif
         If gbOKPressed Then
             ComboBox5.Items.Clear() 'on clear combobox de feuille
             Query_Temp = "SELECT " & sChampsComboBox(1, 0) & " FROM " & sTableComboBox(1, 0)
+            Query_Temp &= " WHERE coIsConducteur = 1 AND coInactif = 0" & AjoutOrderByComboBox(sTableComboBox(1, 0))
             ComboBox5.Items.Add(New ValueDescriptionPair(0, MLString.ml_string(631, "N/D"))) 'on ajoute l'option selection "N/D" en premier element dans ComboBox
             ComboBox5.SelectedIndex = 0
             'lecture a partir database
