@@ -178,6 +178,7 @@ Partial Module Module1
                 End If
             End If
         Catch ex As Exception
+            If readerDB IsNot Nothing AndAlso Not readerDB.IsClosed Then readerDB.Close()
             RetConsommVehicule = 0
         End Try
 
