@@ -100,7 +100,7 @@ debut:
                 sChaine = Replace(sChaine, ".", ",")
             End If
         ElseIf sng = " " And snd = "." Then
-            If InStr(sChaine, ",") < InStr(sChaine, ".") And InStr(sChaine, ".") > 0 Then
+            If InStr(sChaine, ".") < InStr(sChaine, ",") And InStr(sChaine, ".") > 0 Then
                 sChaine = Replace(sChaine, ".", "")
                 sChaine = Replace(sChaine, ",", ".")
             End If
@@ -199,14 +199,20 @@ debut:
             cmd = New OdbcCommand(sQuery, conn)
             cmd.Connection.Open()
 
-            cmd.Transaction = conn.BeginTransaction
-            ' This is set before execution, so it still holds the statement if ExecuteNonQuery
-            ' throws.
-            gsQueryEnCours = sQuery
-            cmd.ExecuteNonQuery()
-            cmd.Transaction.Commit()
-            cmd.Connection.Close()
-            conn.Close()
+            Try
+                cmd.Transaction = conn.BeginTransaction
+                ' This is set before execution, so it still holds the statement if ExecuteNonQuery
+                ' throws.
+                gsQueryEnCours = sQuery
+                cmd.ExecuteNonQuery()
+                cmd.Transaction.Commit()
+            Catch
+                If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
+                Throw
+            Finally
+                cmd.Connection.Close()
+                conn.Close()
+            End Try
 
         ElseIf ConnectType = "fb" Then
 
@@ -214,12 +220,18 @@ debut:
             Dim command_sql As New OleDbCommand(sQuery, Connection_sql)
             command_sql.Connection.Open()
 
-            command_sql.Transaction = Connection_sql.BeginTransaction
-            gsQueryEnCours = sQuery
-            command_sql.ExecuteNonQuery()
-            command_sql.Transaction.Commit()
-            command_sql.Connection.Close()
-            Connection_sql.Close()
+            Try
+                command_sql.Transaction = Connection_sql.BeginTransaction
+                gsQueryEnCours = sQuery
+                command_sql.ExecuteNonQuery()
+                command_sql.Transaction.Commit()
+            Catch
+                If command_sql.Transaction IsNot Nothing Then command_sql.Transaction.Rollback()
+                Throw
+            Finally
+                command_sql.Connection.Close()
+                Connection_sql.Close()
+            End Try
         End If
     End Sub
 
