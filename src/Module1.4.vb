@@ -193,6 +193,7 @@ Partial Module Module1
                 ReaderFB.Close()
                 Return True
             Else
+                ReaderFB.Close()
                 gNoUsagerEnCours = 0
                 Return False
             End If
