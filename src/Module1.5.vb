@@ -70,10 +70,12 @@ Partial Module Module1
 
         LectureFBReader(M4RBReader, sRequete, Nothing)
 
+        Try
+
 
         If M4RBReader.Read = True Then
 
-            If CInt(M4RBReader.GetValue(0)) = 0 Then
+            If IsNumeric(M4RBReader.GetValue(0)) AndAlso CInt(M4RBReader.GetValue(0)) = 0 Then
                 VerifSiReqRetourneEnreg = False
             Else
                 VerifSiReqRetourneEnreg = True
@@ -83,7 +85,9 @@ Partial Module Module1
             VerifSiReqRetourneEnreg = False
         End If
 
-        M4RBReader.Close()
+        Finally
+            M4RBReader.Close()
+        End Try
 
         Exit Function
     End Function
@@ -119,7 +123,7 @@ Partial Module Module1
             End If
         Next ip
 
-        If Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
+        If Len(sm_BDichampstmp) > 1 AndAlso Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
@@ -147,7 +151,7 @@ Partial Module Module1
 
 
         End If
-        If Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
+        If Len(sm_BDichampstmp) > 1 AndAlso Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
@@ -185,7 +189,7 @@ Partial Module Module1
             End If
         Next ip
 
-        If Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
+        If Len(sm_BDichampstmp) > 1 AndAlso Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
@@ -216,7 +220,7 @@ Partial Module Module1
 
 
         End If
-        If Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
+        If Len(sm_BDichampstmp) > 1 AndAlso Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
@@ -256,7 +260,7 @@ Partial Module Module1
             End If
         Next ip
 
-        If Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
+        If Len(sm_BDichampstmp) > 1 AndAlso Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
@@ -282,7 +286,7 @@ Partial Module Module1
 
 
         End If
-        If Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
+        If Len(sm_BDichampstmp) > 1 AndAlso Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
@@ -317,7 +321,7 @@ Partial Module Module1
             End If
         Next ip
 
-        If Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
+        If Len(sm_BDichampstmp) > 1 AndAlso Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
@@ -346,7 +350,7 @@ Partial Module Module1
 
 
         End If
-        If Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
+        If Len(sm_BDichampstmp) > 1 AndAlso Mid(sm_BDichampstmp, Len(sm_BDichampstmp) - 1, 1) = "," Then
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
