@@ -203,6 +203,7 @@ Partial Module Module1
 
         ' Obtenir les valeurs de DateDue et OdoDue de l'entretien
         LectureFBReader(UnDataReader, "SELECT svNextDueDate, svNextDueOdo, svRappAvantDuFreqType, svRappAvantDuFreqNB, svRappAvantDuFreqOdo, svNoVehicule FROM ServicesVehicules WHERE svNoSeq = " & NoEntretien.ToString, FbConnResRetrieveEtatEntretien)
+        Try
         UnDataReader.Read()
         DateDue = UnDataReader.GetDateTime(0)
         OdoDue = CInt(UnDataReader.GetValue(1))
@@ -234,8 +235,8 @@ Partial Module Module1
         End If
 
         ' *** L'entretien doit être effectué bientôt, ou est trop tard, car on a atteint le km, heures ou miles dû
-        If Etat = 0 Then
-            ' The odometer is checked only when the date check left the state at 0, so an overdue
+        If Etat < 2 Then
+            ' The odometer is checked only when the date check did not already give 2, so an overdue
             ' date (2) is never softened by a low reading. With OdoDue 50000 and Alerte 1000,
             ' OdoAvert is 49000; a reading of 49500 gives 1 and 50001 gives 2.
             If OdoDernier > OdoDue Then
@@ -247,9 +248,11 @@ Partial Module Module1
             End If
         End If
 
+        Finally
         UnDataReader.Close()
 
         FbConnResRetrieveEtatEntretien.Close()
+        End Try
         Return Etat
     End Function
 
