@@ -432,11 +432,17 @@ Partial Module Module1
         Dim mConn As New OleDb.OleDbConnection(ConnStr)
         Dim cmd As OleDb.OleDbCommand = RetCommandeParam(mConn, sQuery, valeurs)
         mConn.Open()
-        cmd.Transaction = mConn.BeginTransaction
-        gsQueryEnCours = sQuery
-        cmd.ExecuteNonQuery()
-        cmd.Transaction.Commit()
-        mConn.Close()
+        Try
+            cmd.Transaction = mConn.BeginTransaction
+            gsQueryEnCours = sQuery
+            cmd.ExecuteNonQuery()
+            cmd.Transaction.Commit()
+        Catch
+            If cmd.Transaction IsNot Nothing Then cmd.Transaction.Rollback()
+            Throw
+        Finally
+            mConn.Close()
+        End Try
     End Sub
 
     'Sous Mono, un dialogue qui s'élimine (Dispose) avant de se fermer laisse désactivées les fenêtres
