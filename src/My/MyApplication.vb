@@ -32,7 +32,6 @@ Namespace My
                                 + Environment.NewLine + "Version : " + VersionEnCours _
                                 + Environment.NewLine + "Date : " + DateEnCours _
                                 + Environment.NewLine + "Message : " + e.Exception.Message _
-                                + Environment.NewLine + "Connection String : " + ConnStr _
                                 + Environment.NewLine + "Query : " + gsQueryEnCours _
                                 + Environment.NewLine + "StackTrace : " & e.Exception.StackTrace
                     Frm_MessageErreur.txtMessage.Text = MessageBody
@@ -43,7 +42,7 @@ Namespace My
                     ' Any failure to launch the mail handler is ignored, so the crash handler
                     ' itself raises no second exception.
                     Try
-                        System.Diagnostics.Process.Start("mailto:" + sDevEmail + "?subject=" + Subject + "&body=" + MessageBody)
+                        System.Diagnostics.Process.Start("mailto:" + sDevEmail + "?subject=" + Uri.EscapeDataString(Subject) + "&body=" + Uri.EscapeDataString(MessageBody))
 
                     Catch ex As Exception
                     End Try
