@@ -14,6 +14,7 @@ Public Class xrPleinsEssence
     End Sub
 
     Private Sub GroupHeader1_BeforePrint(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles GroupHeader1.BeforePrint
+        TotalPE = 0
         NoSeqVE = Me.GetCurrentRow().Row("peNoVehicule").ToString()
         ' Rebuilt for each group because the distance unit depends on the vehicle in the group's
         ' current row.
