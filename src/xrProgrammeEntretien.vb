@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Public Class xrProgrammeEntretien
 
     Private Sub Detail_BeforePrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles Detail.BeforePrint
-        ' A null or non-numeric state throws, leaving the previous row's colour in place.
+        ' A null or non-numeric state throws; the label is then reset to white.
         Try
             ' Coloration de la date du prochain entretien selon l'état (champ "svEtatEntretien")
             Dim etat As Integer = Me.GetCurrentRow.Row("svEtatEntretien").ToString
@@ -18,6 +18,7 @@ Public Class xrProgrammeEntretien
                 Me.lblProchainEntretien.BackColor = Color.White
             End If
         Catch ex As Exception
+            Me.lblProchainEntretien.BackColor = Color.White
 
         End Try
     End Sub
