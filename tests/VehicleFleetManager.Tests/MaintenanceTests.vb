@@ -203,6 +203,28 @@ Public Class MaintenanceTests
         Assert.Equal(1, CInt(RetUneValeurDBase("COUNT(*)", "DetailEntretiens", "WHERE deLieAUnePanne = 1 AND deNoEntretien = " & NoPanne.ToString & " AND deNoPiece = " & NoPiece.ToString, "INT", False)))
     End Sub
 
+    ' Breakdowns tab: a cost line of 2 parts changed to another part gives the first part its 2 back.
+    <Fact>
+    Public Sub LigneDeCoutChangeeDePieceRendLAncienneAuStock()
+        Dim NoVE As Integer = VehiculeEnCours()
+        Dim NoPieceA As Integer = PieceEnStock()
+        Dim NoPieceB As Integer = PieceEnStock()
+        ExecuteQuery("INSERT INTO Pannes (panNoVehicule, panDescription) VALUES(" & NoVE.ToString & ", 'Crevaison')")
+        Dim NoPanne As Integer = RetUneValeurDBase("MAX(panNoSeq)", "Pannes", "WHERE panNoVehicule = " & NoVE.ToString, "INT", False)
+        F.Frm_Main.RefreshDatagridPannes(NoVE, False, False, False, True, 0, NoPanne)
+        LignePiece(NoPieceA, "2")
+        F.Frm_Main.AjouterDetailPannes()
+        Verifier()
+
+        F.Frm_Main.RefreshNoSeqDetailPannes()
+        LignePiece(NoPieceB, "2")
+        F.Frm_Main.ModifierDetailPannes()
+        Verifier()
+
+        Assert.Equal(10, CInt(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPieceA.ToString, "INT", False)))
+        Assert.Equal(8, CInt(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPieceB.ToString, "INT", False)))
+    End Sub
+
     ' Work orders tab: an order with a cost line (3 parts out of stock), converted to maintenance done.
     <Fact>
     Public Sub OrdreDeTravailAvecPieceConvertiEnEntretien()
