@@ -240,6 +240,11 @@ Public Class ConfigurationTests
             Assert.Equal(2, gNA_VE_General)
             Formes.Frm_Fournisseurs.Show()
             Assert.False(Formes.Frm_Fournisseurs.btnAjouter.Enabled)
+            ' In the main window the data import (level 2, read-only too) stays greyed.
+            Using frmMain As New Frm_Main
+                frmMain.CheckUserAccess()
+                Assert.False(frmMain.ImportationDeDonnéesToolStripMenuItem.Enabled)
+            End Using
         Finally
             RetrieveAccessData("admin", "") ' (les niveaux de départ : contrôle total)
             gNoUsagerEnCours = 0
