@@ -94,7 +94,7 @@ Public Class MaintenanceTests
         GetType(Frm_Main).GetMethod(sHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Frm_Main, New Object() {Nothing, EventArgs.Empty})
     End Sub
 
-    ' Programme tab: a service of the catalogue added to the vehicle, then marked done.
+    ' Programme tab: a service of the catalogue added to the vehicle, marked done, then cancelled.
     <Fact>
     Public Sub EntretienAjouteAuProgrammePuisEffectue()
         Dim NoVE As Integer = VehiculeEnCours()
@@ -118,6 +118,12 @@ Public Class MaintenanceTests
         Assert.True(NoEnt > 0)
         Assert.Equal(12000, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roProv = 'RE' AND roProvNoSeq = " & NoEnt.ToString, "INT", False)))
         Assert.Equal(17000, CInt(RetUneValeurDBase("svNextDueOdo", "ServicesVehicules", "WHERE svNoSeq = " & NoSV.ToString, "INT", False)))
+
+        ' Cancelled once confirmed, the service is due again at the reading it was done at.
+        Using New RepondeurMessages(DialogResult.Yes)
+            Cliquer("Button1_Click")
+        End Using
+        Assert.Equal(12000, CInt(RetUneValeurDBase("svNextDueOdo", "ServicesVehicules", "WHERE svNoSeq = " & NoSV.ToString, "INT", False)))
     End Sub
 
     ' Maintenance lists: a template made in its window, given a service, and applied to a vehicle.
@@ -201,6 +207,7 @@ Public Class MaintenanceTests
 
         Assert.Equal(8, CInt(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPiece.ToString, "INT", False)))
         Assert.Equal(1, CInt(RetUneValeurDBase("COUNT(*)", "DetailEntretiens", "WHERE deLieAUnePanne = 1 AND deNoEntretien = " & NoPanne.ToString & " AND deNoPiece = " & NoPiece.ToString, "INT", False)))
+
     End Sub
 
     ' Breakdowns tab: a cost line of 2 parts changed to another part gives the first part its 2 back.
