@@ -183,7 +183,8 @@ Public Class MaintenanceTests
         Assert.Equal("Filtre neuf", F.Frm_Main.dgvPieces.SelectedRows(0).Cells(1).Value)
     End Sub
 
-    ' Breakdowns tab: a breakdown, then a cost line that takes 2 parts out of stock.
+    ' Breakdowns tab: a breakdown, then a cost line that takes 2 parts out of stock; deleted, lines give
+    ' their parts back.
     <Fact>
     Public Sub LigneDeCoutDePanneSortLaPieceDuStock()
         Dim NoVE As Integer = VehiculeEnCours()
@@ -208,6 +209,21 @@ Public Class MaintenanceTests
         Assert.Equal(8, CInt(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPiece.ToString, "INT", False)))
         Assert.Equal(1, CInt(RetUneValeurDBase("COUNT(*)", "DetailEntretiens", "WHERE deLieAUnePanne = 1 AND deNoEntretien = " & NoPanne.ToString & " AND deNoPiece = " & NoPiece.ToString, "INT", False)))
 
+        ' A French user deletes the line of 2 and a line of half a part: both go back to stock.
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            LignePiece(NoPiece, "0,5")
+            F.Frm_Main.AjouterDetailPannes()
+            Verifier()
+            F.Frm_Main.dgvDetailPannes.SelectAll()
+            Using New RepondeurMessages(DialogResult.Yes)
+                Cliquer("btnSupprimerDetailPannes_Click")
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+        Assert.Equal(10D, CDec(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPiece.ToString, "DOUBLE", False)))
     End Sub
 
     ' Breakdowns tab: a cost line of 2 parts changed to another part gives the first part its 2 back.
