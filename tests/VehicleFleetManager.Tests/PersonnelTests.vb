@@ -209,6 +209,23 @@ Public Class PersonnelTests
         End Try
     End Sub
 
+    ' With two employees listed and none selected, Supprimer deletes nothing and the list stays.
+    <Fact>
+    Public Sub SupprimerSansEmployeSelectionneNeSupprimeRien()
+        NouvelleBaseEtConfig()
+        Try
+            Formes.Frm_Personnel.Show()
+            AjouterEmploye("Tremblay")
+            AjouterEmploye("Gagnon")
+            Formes.Frm_Personnel.DataGridView1.ClearSelection()
+            Formes.Frm_Personnel.btnSupprimer.PerformClick()
+            Assert.Equal("2", Valeur("SELECT COUNT(*) FROM Conducteurs"))
+            Assert.Equal(2, Formes.Frm_Personnel.DataGridView1.Rows.Count)
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
     ' From Frm_Main's tpDocuments tab, a document is attached to the current vehicle
     ' (FichiersVehicules) and listed there.
     <Fact>
