@@ -226,6 +226,33 @@ Public Class PersonnelTests
         End Try
     End Sub
 
+    ' The last of a driver's two vehicle-use rows is deleted, then the column dialog of that tab
+    ' is opened and closed: the tab lists the row left.
+    <Fact>
+    Public Sub LesColonnesDesVehiculesConduitsSuiventUneSuppression()
+        NouvelleBaseEtConfig()
+        Try
+            Dim iVehicule As Integer = AjouterVehicule("101")
+            Formes.Frm_Personnel.Show()
+            Dim iEmploye As Integer = AjouterEmploye("Tremblay")
+            ExecuteQuery("INSERT INTO VehiculesConduits (vcNoVehicule, vcNoConducteur, vcDateDebut) VALUES (" & iVehicule & ", " & iEmploye & ", '2026-03-01')")
+            ExecuteQuery("INSERT INTO VehiculesConduits (vcNoVehicule, vcNoConducteur, vcDateDebut) VALUES (" & iVehicule & ", " & iEmploye & ", '2026-04-01')")
+            Formes.Frm_Personnel.TabControl1.SelectedTab = Formes.Frm_Personnel.tpVehiculesConduits
+            Formes.Frm_Personnel.dgvVehiculesConduits.ClearSelection()
+            Formes.Frm_Personnel.dgvVehiculesConduits.Rows(1).Selected = True
+            Formes.Frm_Personnel.RefreshNoSeqVehiculesConduits()
+            Repondre("Yes")
+            Formes.Frm_Personnel.btnSupprimerVehiculesConduits.PerformClick()
+
+            Quand(Function() Formes.Frm_GestionColonnesVehiculesConduitsPersonnel.Visible, Sub() Formes.Frm_GestionColonnesVehiculesConduitsPersonnel.btnAnnuler.PerformClick())
+            Formes.Frm_Personnel.ToolStripMenuItem8.PerformClick()
+            Assert.Equal(1, Formes.Frm_Personnel.dgvVehiculesConduits.Rows.Count)
+            Assert.Equal("1", Valeur("SELECT COUNT(*) FROM VehiculesConduits"))
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
     ' From Frm_Main's tpDocuments tab, a document is attached to the current vehicle
     ' (FichiersVehicules) and listed there.
     <Fact>
