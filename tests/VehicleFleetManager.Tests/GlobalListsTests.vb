@@ -87,6 +87,32 @@ Public Class GlobalListsTests
         End Try
     End Sub
 
+    ' A fill-up is opened for editing and closed, the list is filtered down to one row, then the
+    ' column dialog is opened and closed: the list keeps that row.
+    <Fact>
+    Public Sub LesColonnesDesPleinsDEssenceSuiventLeFiltre()
+        DeuxVehicules()
+        ExecuteQuery("INSERT INTO SF_EtatProv (sepDescription) VALUES ('Québec')")
+        Dim sColonnes As String = "peDate, peQte, peCout, peCoutSelonQTE, peOdometre, peOdometreFin, peNoConducteurs, peNoFournisseur, peProvEtat"
+        Ajout("PleinsEssence", "peNoVehicule", sColonnes, "'2026-03-01', 40, 60, 1.5, 1000, 0, 0, 0, 0", "101")
+        Ajout("PleinsEssence", "peNoVehicule", sColonnes, "'2026-04-01', 50, 75, 1.5, 2000, 0, 0, 0, (SELECT MAX(sepNoSeq) FROM SF_EtatProv)", "102")
+        Dim frm As Frm_PleinsEssenceListeGlobale = Formes.Frm_PleinsEssenceListeGlobale
+        Try
+            frm.Show()
+            frm.dgvPleinsEssence.ClearSelection()
+            frm.dgvPleinsEssence.Rows(1).Selected = True
+            frm.RefreshNoSeqPleinsEssence()
+            AuAffichage(Formes.Frm_PleinsEssenceAjoutModif, Sub() Formes.Frm_PleinsEssenceAjoutModif.Close(), Sub(ex) Throw ex)
+            frm.ModifierPleinsEssence()
+            frm.ComboBox_Rech8.SelectedIndex = 1
+            AuAffichage(Formes.Frm_GestionColonnesPleinsEssenceListeGlobale, Sub() Formes.Frm_GestionColonnesPleinsEssenceListeGlobale.Close(), Sub(ex) Throw ex)
+            frm.AffichercacherDesColonnesToolStripMenuItem.PerformClick()
+            Assert.Equal(1, frm.dgvPleinsEssence.Rows.Count)
+        Finally
+            Fermer(frm)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LesAutresFraisDeTousLesVehiculesSontListesEtFiltres()
         DeuxVehicules()
