@@ -522,4 +522,28 @@ Public Class VehicleJobsTests
         End Try
     End Sub
 
+    ' From the vehicle's tpConducteurs tab, a driving period saved without a driver is refused:
+    ' VehiculesConduits stays empty.
+    <Fact>
+    Public Sub VehiculeConduitSansConducteurRefuse()
+        SurUnFil(AddressOf VehiculeConduitSansConducteurRefuseSurLeFil)
+    End Sub
+
+    Private Sub VehiculeConduitSansConducteurRefuseSurLeFil()
+        Dim Main As Frm_Main = FenetrePrincipale()
+        Try
+            AjouterVehicule(Main)
+            AuAffichage(F.Frm_VehiculesConduitsAjoutModif, Sub()
+                                                               With F.Frm_VehiculesConduitsAjoutModif
+                                                                   .btnEnregistrer.PerformClick()
+                                                                   If .Visible Then .Close()
+                                                               End With
+                                                           End Sub)
+            Main.AjouterVehiculesConduits()
+            Assert.Equal("0", Valeur("COUNT(*)", "VehiculesConduits", ""))
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
 End Class
