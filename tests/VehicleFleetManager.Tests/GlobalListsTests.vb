@@ -183,4 +183,25 @@ Public Class GlobalListsTests
         End Try
     End Sub
 
+    ' 502 revenues selected, the vehicle changing from each row to the next: Supprimer deletes
+    ' them all.
+    <Fact>
+    Public Sub LesRevenusSelectionnesSontTousSupprimes()
+        DeuxVehicules()
+        For i As Integer = 0 To 501
+            Ajout("Revenus", "rvNoVehicule", "rvTypeRevenu, rvDebutLocation, rvMontant, rvNoClient", "1, '" & #1/1/2024#.AddDays(i).ToString("yyyy-MM-dd") & "', 10, 0", If(i Mod 2 = 0, "101", "102"))
+        Next
+        Dim frm As Frm_RevenusListeGlobale = Formes.Frm_RevenusListeGlobale
+        Try
+            frm.Show()
+            frm.dgvRevenus.SelectAll()
+            Using repondeur As New RepondeurMessages(DialogResult.Yes)
+                frm.btnSupprimerRevenus.PerformClick()
+            End Using
+            Assert.Equal(0, Valeur("SELECT COUNT(*) FROM Revenus"))
+        Finally
+            Fermer(frm)
+        End Try
+    End Sub
+
 End Class
