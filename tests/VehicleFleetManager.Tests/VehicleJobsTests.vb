@@ -432,7 +432,8 @@ Public Class VehicleJobsTests
     End Sub
 
     ' Opened elsewhere than from the main window (here the odometer form, as from the alerts), a
-    ' form takes its vehicle from the picker Frm_SelVehicule.
+    ' form takes its vehicle from the picker Frm_SelVehicule; the reading raises that vehicle's
+    ' service alert.
     <Fact>
     Public Sub ChoixDuVehiculeParLeSelecteur()
         SurUnFil(AddressOf ChoixDuVehiculeParLeSelecteurSurLeFil)
@@ -444,6 +445,8 @@ Public Class VehicleJobsTests
             ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele, veAnneeFabrication) VALUES('V-01', 'Renault', 'Kangoo', '2020')")
             ExecuteQuery("INSERT INTO Vehicules (veNumero2, veFabricant, veModele, veAnneeFabrication) VALUES('V-02', 'Ford', 'Transit', '2021')")
             Dim NoVE2 As Integer = CInt(Valeur("veNoSeq", "Vehicules", "WHERE veNumero2 = 'V-02'"))
+            ' A service of V-02 due at 500 on the odometer.
+            ExecuteQuery("INSERT INTO ServicesVehicules (svNoVehicule, svDescrService, svFreqNB, svFreqType, svFreqODO, svNextDueDate, svNextDueOdo, svRappAvantDuFreqType, svRappAvantDuFreqNB, svRappAvantDuFreqOdo) VALUES (" & NoVE2 & ", 'Vidange', 1, 4, 500, " & FormatDateDBase(Today.AddYears(1), "d") & ", 500, 1, 7, 0)")
             AuAffichage(F.Frm_SelVehicule, Sub()
                                                With F.Frm_SelVehicule
                                                    .DataGridView1.ClearSelection()
@@ -465,6 +468,7 @@ Public Class VehicleJobsTests
             gActionReleveOdometreEnCours = 2
             F.Frm_ReleveOdometreAjoutModif.ShowDialog()
             Assert.Equal(NoVE2.ToString, Valeur("roNoVehicule", "ReleveOdometre", "WHERE roOdometre = 777"))
+            Assert.Equal("1", Valeur("COUNT(*)", "Alertes", "WHERE alTypeAlerte = 'ENTRET' AND alNoVehicule = " & NoVE2))
         Finally
             Fermer()
         End Try
