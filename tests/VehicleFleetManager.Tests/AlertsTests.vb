@@ -39,6 +39,20 @@ Public Class AlertsTests
         Assert.Equal("2", RetUneValeurDBase("svEtatEntretien", "ServicesVehicules", "", "Int", False))
     End Sub
 
+    ' A service due by date in three days (seven days' notice) whose due reading the odometer has
+    ' already passed is overdue (2), not only due soon.
+    <Fact>
+    Public Sub UnEntretienAuKilometrageDepasseEstEnRetard()
+        NouvelleBase()
+        Dim iNoVehicule As Integer = VehiculeAvecEcheances()
+        ExecuteQuery("UPDATE ServicesVehicules SET svNextDueDate = " & FormatDateDBase(Today.AddDays(3), "d") & ", svNextDueOdo = 10000")
+        ExecuteQuery("INSERT INTO ReleveOdometre (roNoVehicule, roDate, roOdometre, roProv, roProvNoSeq) VALUES(" & iNoVehicule & ", " & FormatDateDBase(Today, "d") & ", 12000, 'MA', 0)")
+
+        UpdateAlertes(iNoVehicule)
+
+        Assert.Equal("2", RetUneValeurDBase("svEtatEntretien", "ServicesVehicules", "", "Int", False))
+    End Sub
+
     ' Reminders list: the three alerts are listed, the plate one (inserted without a reminder
     ' count) in red, sorted too; without "other alerts" only the service one is; the "acknowledged" button,
     ' once confirmed, marks it so; the list prints through xrAlertes.
