@@ -104,6 +104,18 @@ Public Class ImportTests
 
         Assert.Equal(10500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-10' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-100')", "String", False)))
         Assert.Equal(20500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-10' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
+
+        ' A workbook whose second vehicle has an empty reading cell: it is stored as 0 and the
+        ' import goes on to its end.
+        Using frm As New Frm_ImportRO, repondeur As New RepondeurMessages(DialogResult.No, Classeur("releves-vide.xlsx"))
+            frm.Show()
+            frm.btnSelImage2.PerformClick()
+            frm.DateTimePicker1.Value = New Date(2025, 3, 11)
+            frm.Button2.PerformClick()
+            Assert.Equal({"Importation terminée!"}, repondeur.Messages)
+        End Using
+
+        Assert.Equal(0, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-11' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
     End Sub
 
     ' Sets the Excel column picked for each target field, row by row of the form's grid.
