@@ -86,6 +86,22 @@ Public Class ImportTests
         Assert.Equal(1, CInt(RetUneValeurDBase("COUNT(*)", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Int", False)))
     End Sub
 
+    ' Custom import of a vehicle whose odometer unit is written out ("Kilomètres"): it is
+    ' imported, read in km.
+    <Fact>
+    Public Sub ImportPersonnaliseDUneUniteDOdometreEnToutesLettres()
+        NouvelleBase()
+
+        Using frm As New Frm_ImportExcelCustom, repondeur As New RepondeurMessages(DialogResult.No, Classeur("custom-unite.xlsx"))
+            frm.Show()
+            frm.btnSelImage2.PerformClick()
+            frm.Button2.PerformClick()
+            Assert.Equal({"1 enregistrements ont été importés avec succès! "}, repondeur.Messages)
+        End Using
+
+        Assert.Equal(1, CInt(RetUneValeurDBase("veLectureOdometreEn", "Vehicules", "WHERE veNumero2 = 'V-500'", "Int", False)))
+    End Sub
+
     ' Odometer readings menu: column A the vehicle, column B the reading, stamped with the date
     ' picked; the first row under the header row is imported too.
     <Fact>
