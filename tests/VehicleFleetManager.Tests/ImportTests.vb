@@ -39,6 +39,26 @@ Public Class ImportTests
         Assert.Equal(10400, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roProv = 'PE' AND roNoVehicule = " & sNoV100, "String", False)))
     End Sub
 
+    ' Fuel menu: dates written as text, the second one left empty. The validation reports that
+    ' cell and leaves the import button off.
+    <Fact>
+    Public Sub ImportPleinsEssenceSansDateEstRefuse()
+        NouvelleBase()
+        ExecuteQuery("INSERT INTO Vehicules (veNumero2) VALUES ('V-100')")
+        ExecuteQuery("INSERT INTO Vehicules (veNumero2) VALUES ('V-200')")
+
+        Using frm As New Frm_ImportExcel, repondeur As New RepondeurMessages(DialogResult.No, Classeur("pleins-dates-texte.xlsx"))
+            frm.sTypeImportation = "PE"
+            frm.Show()
+            frm.btnSelImage2.PerformClick()
+            AssocierColonnes(frm, "Unite", "Date", Nothing, Nothing, "Litres", "Cout")
+            frm.Button1.PerformClick()
+            Assert.Single(repondeur.Messages)
+            Assert.Contains("cellule B3 ", repondeur.Messages(0))
+            Assert.False(frm.Button2.Enabled)
+        End Using
+    End Sub
+
     ' Parts window's import: two parts of a known supplier are validated, then imported.
     <Fact>
     Public Sub ImportPieces()
