@@ -138,6 +138,7 @@ Public Class Frm_GestionColonnesWorkOrdersListeGlobale
     ''' Frm_WorkOrdersListeGlobale here is that form's default instance.
     ''' </summary>
     Private Sub Frm_Personnaliser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.KeyPreview = True
         chkColonne0.Text = Frm_WorkOrdersListeGlobale.dgvWorkOrders.Columns.Item(0).HeaderText
         chkColonne1.Text = Frm_WorkOrdersListeGlobale.dgvWorkOrders.Columns.Item(1).HeaderText
         chkColonne2.Text = Frm_WorkOrdersListeGlobale.dgvWorkOrders.Columns.Item(2).HeaderText
