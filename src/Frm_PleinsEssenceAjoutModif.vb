@@ -136,7 +136,7 @@ Public Class Frm_PleinsEssenceAjoutModif
             Else
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursPleinsEssence, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             End If
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             ' Column i of the reader is read as field i, so the query columns must follow
             ' sChampsEditable order.
@@ -941,16 +941,18 @@ Public Class Frm_PleinsEssenceAjoutModif
             ComboBox5.Items.Clear()
             If CheckBoxCond.Checked Then
                 Feuille = "SELECT " & sChampsComboBox(3, 0) & " FROM " & sTableComboBox(3, 0) & " WHERE coIsConducteur = 1"
+                If gActionPleinsEssenceEnCours = 2 Then Feuille = Feuille & " AND coInactif = 0"
             Else
                 Feuille = "SELECT " & sChampsComboBox(3, 0) & " FROM " & sTableComboBox(3, 0)
+                If gActionPleinsEssenceEnCours = 2 Then Feuille = Feuille & " WHERE coInactif = 0"
             End If
+            Feuille = Feuille & AjoutOrderByComboBox(sTableComboBox(3, 0))
             ComboBox5.Items.Add(New ValueDescriptionPair(0, MLString.ml_string(631, "N/D")))
             ComboBox5.SelectedIndex = 0
             LectureFBReader(FBReader, Feuille, Nothing)
             While FBReader.Read()
                 ComboBox5.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
             End While
-            ComboBox5.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox5.Items.Count > 0 Then
                 ComboBox5.SelectedIndex = 0
             End If
@@ -1034,7 +1036,6 @@ Public Class Frm_PleinsEssenceAjoutModif
             While FBReader.Read()
                 ComboBox6.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
             End While
-            ComboBox6.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox6.Items.Count > 0 Then
                 ComboBox6.SelectedIndex = 0
             End If
