@@ -168,10 +168,12 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
-    ' Frm_Parametres writes ReglesCompil and the values the program keeps in memory.
+    ' Frm_Parametres writes ReglesCompil and the values the program keeps in memory; a stored
+    ' tax rate of three decimals is written back as it was.
     <Fact>
     Public Sub UnParametreGlobalEstEnregistre()
         PreparerPoste()
+        ExecuteQuery("UPDATE ReglesCompil SET rcTaxe1 = 9.975")
         Dim frm As Frm_Parametres = Formes.Frm_Parametres
         Try
             frm.Show()
@@ -180,6 +182,7 @@ Public Class ConfigurationTests
             frm.Enregistrer()
             Assert.Equal("Transports Lemieux", RetUneValeurDBase("rcCIEName", "ReglesCompil", ""))
             Assert.Equal("gal", gsUniteVol)
+            Assert.Equal(9.975, CDbl(RetUneValeurDBase("rcTaxe1", "ReglesCompil", "", "DOUBLE")))
         Finally
             frm.Dispose()
             FermetureDBase()
