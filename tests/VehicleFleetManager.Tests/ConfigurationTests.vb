@@ -286,6 +286,36 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
+    ' A lock delay typed in Frm_OptionsSecurite's box, above the list's 120 minutes, is saved and
+    ' shown again when the form reopens; an emptied box saves "never lock".
+    <Fact>
+    Public Sub UnDelaiDeVerrouillageTapeEstGardeEtRelu()
+        PreparerPoste()
+        Dim t As Timer = Repondre("OK")
+        Try
+            Formes.Frm_OptionsSecurite.Show()
+            Formes.Frm_OptionsSecurite.Chk_Activer.Checked = True
+            Formes.Frm_OptionsSecurite.Opt_Verouillage0.Checked = True
+            Formes.Frm_OptionsSecurite.Cmb_Verouillage.Text = "200"
+            Formes.Frm_OptionsSecurite.Enregistrer()
+            Assert.Equal("200", gTablFichier(5))
+            Formes.Frm_OptionsSecurite.Show()
+            Assert.Equal("200", Formes.Frm_OptionsSecurite.Cmb_Verouillage.Text)
+
+            Formes.Frm_OptionsSecurite.Cmb_Verouillage.Text = ""
+            Formes.Frm_OptionsSecurite.Enregistrer()
+            Assert.Equal("0", gTablFichier(5))
+            Formes.Frm_OptionsSecurite.Show()
+            Assert.True(Formes.Frm_OptionsSecurite.Opt_Verouillage1.Checked)
+        Finally
+            t.Stop()
+            bSecuriteActive = False
+            g5DureeTimerAvantVerouillageParDefaut = 0
+            Formes.Frm_OptionsSecurite.Dispose()
+            FermetureDBase()
+        End Try
+    End Sub
+
     ' Frm_ModifierMotPasseAdmin replaces the admin password: the login takes the new one only.
     <Fact>
     Public Sub LeMotDePasseAdministrateurEstChange()
