@@ -258,6 +258,32 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
+    ' Supprimer in the users' and the access levels' lists, with rows shown but none selected,
+    ' deletes nothing and leaves the list as it was.
+    <Fact>
+    Public Sub SupprimerSansRangeeChoisieNeSupprimeRien()
+        PreparerPoste()
+        ExecuteQuery("INSERT INTO NiveauxAcces (naDescription) VALUES ('Tous')")
+        ExecuteQuery("INSERT INTO NiveauxAcces (naDescription) VALUES ('Lecture')")
+        ExecuteQuery("INSERT INTO Usagers (usPrenom, usNom, usUsername, usPassword, usNiveauAcces) SELECT 'Luc', 'Roy', 'lroy', 'x', MAX(naNoSeq) FROM NiveauxAcces")
+        ExecuteQuery("INSERT INTO Usagers (usPrenom, usNom, usUsername, usPassword, usNiveauAcces) SELECT 'Marc', 'Roy', 'mroy', 'x', MAX(naNoSeq) FROM NiveauxAcces")
+        Try
+            Formes.Frm_Usagers.Show()
+            Formes.Frm_Usagers.DataGridView1.ClearSelection()
+            Formes.Frm_Usagers.btnSupprimer.PerformClick()
+            Assert.Equal(2, Formes.Frm_Usagers.DataGridView1.Rows.Count)
+
+            Formes.Frm_NiveauxAcces.Show()
+            Formes.Frm_NiveauxAcces.DataGridView1.ClearSelection()
+            Formes.Frm_NiveauxAcces.btnSupprimer.PerformClick()
+            Assert.Equal(2, Formes.Frm_NiveauxAcces.DataGridView1.Rows.Count)
+        Finally
+            Formes.Frm_Usagers.Dispose()
+            Formes.Frm_NiveauxAcces.Dispose()
+            FermetureDBase()
+        End Try
+    End Sub
+
     ' The user who logged in at the start locks (bProvMainLogin): the lock's login shows his name,
     ' and it can't be changed, so no other user's levels reach the running main window.
     <Fact>
