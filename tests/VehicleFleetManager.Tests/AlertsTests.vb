@@ -73,6 +73,9 @@ Public Class AlertsTests
             frm.dgvAlertes.Sort(frm.dgvAlertes.Columns(0), System.ComponentModel.ListSortDirection.Descending)
             rPlaque = frm.dgvAlertes.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("alTypeAlerte").Value.ToString = "PLAQUE")
             Assert.Equal(Drawing.Color.Tomato, rPlaque.Cells("alDateRef").Style.BackColor)
+            ' With no row selected, the menu's "acknowledged" marks none.
+            frm.dgvAlertes.ClearSelection()
+            frm.MarquerReconnues()
 
             ' A click goes through CheckState, which raises CheckStateChanged.
             frm.ChkBox_AutresAlertes.CheckState = CheckState.Unchecked
