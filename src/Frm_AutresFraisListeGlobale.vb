@@ -393,8 +393,13 @@ Public Class Frm_AutresFraisListeGlobale
     End Sub
 
     Private Sub Frm_ProgrammeAutresFrais_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        g438LargFenetreAutresFraisGlobal = Me.Width
-        g439HautFenetreAutresFraisGlobal = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g438LargFenetreAutresFraisGlobal = Me.Width
+            g439HautFenetreAutresFraisGlobal = Me.Height
+        Else
+            g438LargFenetreAutresFraisGlobal = Me.RestoreBounds.Width
+            g439HautFenetreAutresFraisGlobal = Me.RestoreBounds.Height
+        End If
         ' A maximized window is stored as 1 and any other state as 0. Width and height are saved
         ' in either case.
         If Me.WindowState = FormWindowState.Maximized Then g440EtatFenetreAutresFraisGlobal = 1 Else : g440EtatFenetreAutresFraisGlobal = 0
@@ -550,8 +555,8 @@ Public Class Frm_AutresFraisListeGlobale
     End Sub
 
     Private Sub btnQuitter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnQuitter.Click
-        Dispose()
         Close()
+        Dispose()
     End Sub
 
     Private Sub btnAjouterAutresFrais_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAjouterAutresFrais.Click
@@ -578,6 +583,7 @@ Public Class Frm_AutresFraisListeGlobale
         ' The selection is captured before the confirmation so the delete loop works on the rows
         ' selected at click time.
         RemplirTabl_sTablSelectedRowsAutresFrais()
+        ReDim sTablNoVehicule(NB_SelectedRowsEnCoursAutresFrais, 1)
 
         ' With no selected rows, no question is asked and the loops below run zero times.
         If NB_SelectedRowsEnCoursAutresFrais > 0 Then
@@ -607,7 +613,7 @@ Public Class Frm_AutresFraisListeGlobale
 
         ' Odometer and alert updates run only after all deletions, once per recorded vehicle. Slot
         ' 1 passes the afNoSeq of the first deleted row for that vehicle, which no longer exists.
-        For i = 0 To 500
+        For i = 0 To sTablNoVehicule.GetUpperBound(0)
             If sTablNoVehicule(i, 0) = "" Then Exit For 'Exit for aprés le dernier no seq pas vide
             UpdateAjoutReleveOdo(3, "AF", CInt(sTablNoVehicule(i, 1)), Nothing, 0, sTablNoVehicule(i, 0))
             UpdateAlertes(sTablNoVehicule(i, 0), Nothing, True, False, True)
