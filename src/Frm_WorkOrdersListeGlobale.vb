@@ -890,8 +890,13 @@ Public Class Frm_WorkOrdersListeGlobale
     ''' into slots 597 to 599 and 612 to 615, which VisibleChanged reads back.
     ''' </summary>
     Private Sub Frm_ProgrammeWorkOrder_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        g597LargFenetreWorkOrdersGlobal = Me.Width
-        g598HautFenetreWorkOrdersGlobal = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g597LargFenetreWorkOrdersGlobal = Me.Width
+            g598HautFenetreWorkOrdersGlobal = Me.Height
+        Else
+            g597LargFenetreWorkOrdersGlobal = Me.RestoreBounds.Width
+            g598HautFenetreWorkOrdersGlobal = Me.RestoreBounds.Height
+        End If
         If Me.WindowState = FormWindowState.Maximized Then
             g599EtatFenetreWorkOrdersGlobal = 1
         Else
@@ -1191,6 +1196,7 @@ Public Class Frm_WorkOrdersListeGlobale
             Exit Sub
         End If
         RemplirTabl_sTablSelectedRowsWorkOrder()
+        ReDim tblWO(NB_SelectedRowsEnCoursWorkOrder, 1)
 
         If NB_SelectedRowsEnCoursWorkOrder > 0 Then
             Rep = MsgBox(MLString.ml_string(164, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
@@ -1207,7 +1213,7 @@ Public Class Frm_WorkOrdersListeGlobale
             rsQuer.Read()
             ' A vehicle is recorded only when it differs from the previous selected order's
             ' vehicle. Consecutive orders of one vehicle give one entry, but the same vehicle
-            ' reached again later is recorded again. tblWO holds at most 501 entries.
+            ' reached again later is recorded again.
             If NoVehicule <> CLng(rsQuer.GetValue(0)) Then
                 tblWO(ligneWO, 0) = rsQuer.GetValue(0).ToString()
                 tblWO(ligneWO, 1) = sTablSelectedRowsWorkOrder(1, i).ToString()
@@ -1220,9 +1226,9 @@ Public Class Frm_WorkOrdersListeGlobale
 
         ' Odometer readings and alerts are recomputed per recorded vehicle only after all deletes
         ' are done. The loop stops at the first empty slot.
-        For i = 0 To 500
+        For i = 0 To tblWO.GetUpperBound(0)
             If tblWO(i, 0) = "" Then Exit For
-            UpdateAjoutReleveOdo(3, "WO", sTablSelectedRowsWorkOrder(1, i), Date.MinValue, 0, CInt(tblWO(i, 0)))
+            UpdateAjoutReleveOdo(3, "WO", CInt(tblWO(i, 1)), Date.MinValue, 0, CInt(tblWO(i, 0)))
             UpdateAlertes(CInt(tblWO(i, 0)), 0, True, False, True)
         Next i
 
