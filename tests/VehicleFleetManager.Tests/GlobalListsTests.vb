@@ -183,25 +183,35 @@ Public Class GlobalListsTests
         End Try
     End Sub
 
-    ' 502 revenues selected, the vehicle changing from each row to the next: Supprimer deletes
-    ' them all.
+    ' 502 rows selected in the global revenue and other-costs lists, the vehicle changing from
+    ' each row to the next: Supprimer deletes them all.
     <Fact>
-    Public Sub LesRevenusSelectionnesSontTousSupprimes()
+    Public Sub LesListesGlobalesSupprimentToutesLesLignesSelectionnees()
         DeuxVehicules()
         For i As Integer = 0 To 501
-            Ajout("Revenus", "rvNoVehicule", "rvTypeRevenu, rvDebutLocation, rvMontant, rvNoClient", "1, '" & #1/1/2024#.AddDays(i).ToString("yyyy-MM-dd") & "', 10, 0", If(i Mod 2 = 0, "101", "102"))
+            Dim sDate As String = "'" & #1/1/2024#.AddDays(i).ToString("yyyy-MM-dd") & "'"
+            Ajout("Revenus", "rvNoVehicule", "rvTypeRevenu, rvDebutLocation, rvMontant, rvNoClient", "1, " & sDate & ", 10, 0", If(i Mod 2 = 0, "101", "102"))
+            Ajout("AutresFrais", "afNoVehicule", "afDate, afDescription, afNoFournisseur", sDate & ", 'Lavage', 0", If(i Mod 2 = 0, "101", "102"))
         Next
-        Dim frm As Frm_RevenusListeGlobale = Formes.Frm_RevenusListeGlobale
+        Dim frmRevenus As Frm_RevenusListeGlobale = Formes.Frm_RevenusListeGlobale
+        Dim frmAutresFrais As Frm_AutresFraisListeGlobale = Formes.Frm_AutresFraisListeGlobale
         Try
-            frm.Show()
-            frm.dgvRevenus.SelectAll()
-            Using repondeur As New RepondeurMessages(DialogResult.Yes)
-                frm.btnSupprimerRevenus.PerformClick()
-            End Using
+            ToutSupprimer(frmRevenus.dgvRevenus, frmRevenus.btnSupprimerRevenus)
             Assert.Equal(0, Valeur("SELECT COUNT(*) FROM Revenus"))
+            ToutSupprimer(frmAutresFrais.dgvAutresFrais, frmAutresFrais.btnSupprimerAutresFrais)
+            Assert.Equal(0, Valeur("SELECT COUNT(*) FROM AutresFrais"))
         Finally
-            Fermer(frm)
+            frmRevenus.Dispose()
+            Fermer(frmAutresFrais)
         End Try
+    End Sub
+
+    Private Shared Sub ToutSupprimer(ByVal grille As DataGridView, ByVal bouton As Button)
+        grille.FindForm().Show()
+        grille.SelectAll()
+        Using repondeur As New RepondeurMessages(DialogResult.Yes)
+            bouton.PerformClick()
+        End Using
     End Sub
 
 End Class
