@@ -10,10 +10,14 @@ Imports MlRuntime
 Public Class Frm_Fournisseurs
 
     Private Sub Frm_Fournisseurs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' When the window is maximized, Width and Height are the maximized size, and those are the
-        ' values saved.
-        g53LargFenetreFournisseur = Me.Width 'On enregistre nos valeurs dans le fichier de configuration
-        g54HautFenetreFournisseur = Me.Height 'On enregistre nos valeurs dans le fichier de configuration
+        ' A maximized or minimized window keeps its normal size.
+        If Me.WindowState = FormWindowState.Normal Then
+            g53LargFenetreFournisseur = Me.Width 'On enregistre nos valeurs dans le fichier de configuration
+            g54HautFenetreFournisseur = Me.Height 'On enregistre nos valeurs dans le fichier de configuration
+        Else
+            g53LargFenetreFournisseur = Me.RestoreBounds.Width
+            g54HautFenetreFournisseur = Me.RestoreBounds.Height
+        End If
         If Me.WindowState = FormWindowState.Maximized Then
             g135EtatFenetreFournisseurs = 1
         Else
@@ -494,7 +498,7 @@ Public Class Frm_Fournisseurs
 
             ' This aims the refreshed grid at the old position of the first selected row.
             ' RefreshGrid clamps it if deletions made the list shorter.
-            If DataGridView1.RowCount > 1 Then
+            If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
                 RefreshGrid(, , , , DataGridView1.SelectedRows(0).Index)
             Else
                 RefreshGrid()
@@ -657,6 +661,10 @@ Public Class Frm_Fournisseurs
 
     End Sub
 
+    Private Sub Frm_Fournisseurs_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         OK()
     End Sub
@@ -768,12 +776,12 @@ Public Class Frm_Fournisseurs
 
 
         ' Setup runs every time the form becomes visible, and the arrays are reallocated each
-        ' time. Close does not leave this handler, so the code below still runs after an access
-        ' refusal.
+        ' time.
         If Me.Visible Then
             If gNA_CONFIG_Fournisseurs = 1 Then
                 MsgBox(MLString.ml_string(231, "Accès refusé"), MsgBoxStyle.Exclamation, MLString.ml_string(1747, "Attention!")).ToString()
                 Me.Close()
+                Exit Sub
             End If
             ReDim sChampsGrid(NB_ChampsGrid - 1), sTitreChampsGrid(NB_ChampsGrid - 1), sChampsTriGrid(NB_ChampsGrid - 1), sTypeChampsGrid(NB_ChampsGrid - 1), LargeurColGrid(NB_ChampsGrid - 1)
             ReDim sChampsFeuille(NB_ChampsFeuille - 1), sTitreChampsFeuille(NB_ChampsFeuille - 1), sTypeChampsFeuille(NB_ChampsFeuille - 1)
