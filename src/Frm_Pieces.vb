@@ -62,8 +62,13 @@ Public Class Frm_Pieces
     Private FbComm As New OleDbCommand()
 
     Private Sub Frm_Entretiens_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        g95LargFenetrePieces = Me.Width
-        g96HautFenetrePieces = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g95LargFenetrePieces = Me.Width
+            g96HautFenetrePieces = Me.Height
+        Else
+            g95LargFenetrePieces = Me.RestoreBounds.Width
+            g96HautFenetrePieces = Me.RestoreBounds.Height
+        End If
         ' Indices 95 and 96 hold the window width and height. The config file is written on every
         ' close and read back into the window size on load.
         gTablFichier(95) = g95LargFenetrePieces.ToString
@@ -742,7 +747,7 @@ Public Class Frm_Pieces
             ' -----------------------------------------------------
             'Repositionne l'enregistrement en cours
             ' -----------------------------------------------------
-            If DataGridView1.RowCount > 1 Then
+            If DataGridView1.RowCount > 1 AndAlso DataGridView1.SelectedRows.Count > 0 Then
                 RefreshGrid(False, False, False, False, DataGridView1.SelectedRows(0).Index, Nothing)
             Else
                 RefreshGrid()
@@ -768,6 +773,10 @@ Public Class Frm_Pieces
         InitializeComponent()
 
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
+    Private Sub Frm_Pieces_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
     Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs) Handles btnOK.Click
