@@ -116,8 +116,13 @@ Public Class Frm_SelVehicule
     Private Sub Frm_Fournisseurs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Largeur & Hauteur
-        g172LargFenetreSelVehicule = Me.Width
-        g173HautFenetreSelVehicule = Me.Height
+        If Me.WindowState = FormWindowState.Normal Then
+            g172LargFenetreSelVehicule = Me.Width
+            g173HautFenetreSelVehicule = Me.Height
+        Else
+            g172LargFenetreSelVehicule = Me.RestoreBounds.Width
+            g173HautFenetreSelVehicule = Me.RestoreBounds.Height
+        End If
 
         ' Largeur RCH Vehicule
         gTablFichier(172) = g172LargFenetreSelVehicule.ToString
@@ -638,6 +643,10 @@ Public Class Frm_SelVehicule
         ' Connect to the LanguageChanged Event
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
+    End Sub
+
+    Private Sub Frm_SelVehicule_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
     ''' <summary>
