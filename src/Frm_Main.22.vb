@@ -207,6 +207,9 @@ Partial Public Class Frm_Main
     ''' à 0 laisse à la fenêtre sa taille dessinée).
     ''' </summary>
     Private Function ValeurParDefautConfigPoste(ByVal sNomChamp As String) As String
+        If sNomChamp = "g55LargColonneEntretiens0" Then Return "300" 'largeurs de départ des colonnes de Frm_Entretiens
+        If sNomChamp = "g56LargColonneEntretiens1" Then Return "196"
+        If sNomChamp = "g57LargColonneEntretiens2" Then Return "302"
         If sNomChamp Like "g*LargColonne*" Or sNomChamp Like "g*ColonneReleveOdometre[0-3]" Or sNomChamp Like "g*ColonneAlertes*" Then Return "100" 'largeurs, malgré leur nom
         If sNomChamp Like "g*ngl*" Or sNomChamp Like "g*Colonne*" Or sNomChamp Like "g*[Cc]hk*" Then Return "1"
         Return "0"
