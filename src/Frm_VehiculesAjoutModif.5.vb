@@ -344,15 +344,15 @@ Partial Public Class Frm_VehiculesAjoutModif
         If gbOKPressed = True Then
             Dim i As Integer
             ComboBox41.Items.Clear()
-            ' Row 5 of the combo arrays is the driver list; "N/D" with value 0 is appended after
+            ' Row 5 of the combo arrays is the driver list; "N/D" with value 0 comes before
             ' it.
-            sMySQLQuery = "SELECT " + sChampsComboBox(5, 0) + " FROM " + sTableComboBox(5, 0)
+            sMySQLQuery = "SELECT " + sChampsComboBox(5, 0) + " FROM " + sTableComboBox(5, 0) + " WHERE coInactif = 0" + AjoutOrderByComboBox(sTableComboBox(5, 0))
+            ComboBox41.Items.Add(New ValueDescriptionPair(0, "N/D"))
 
             LectureFBReader(FBReader, sMySQLQuery, Nothing)
             While FBReader.Read()
                 ComboBox41.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
             End While
-            ComboBox41.Items.Add(New ValueDescriptionPair(0, "N/D"))
 
             If ComboBox41.Items.Count > 0 Then
                 ComboBox41.SelectedIndex = 0
