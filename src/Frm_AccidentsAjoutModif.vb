@@ -167,7 +167,7 @@ Public Class Frm_AccidentsAjoutModif
 
             ' The loop reads reader column Index as field Index, so the query must return its
             ' columns in the order of sChampsEditable.
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             For Index = 0 To (NB_ChampsEditable - 1)
                 ' The field named in gChampsAModifier gets its text selected and the focus.
                 If sChampsEditable(Index) = gChampsAModifier Then
@@ -708,7 +708,7 @@ Public Class Frm_AccidentsAjoutModif
         If gbOKPressed Then
             'rafraichit la liste de sélection des conducteurs
             ComboBox1.Items.Clear()
-            sConducteurs = "SELECT " & sChampsComboBox(1, 0) & " FROM " & sTableComboBox(1, 0)
+            sConducteurs = "SELECT " & sChampsComboBox(1, 0) & " FROM " & sTableComboBox(1, 0) & " WHERE coIsConducteur = 1 AND coInactif = 0" & AjoutOrderByComboBox(sTableComboBox(1, 0))
             ComboBox1.Items.Add(New ValueDescriptionPair(0, "N/D"))
             ComboBox1.SelectedIndex = 0
 
@@ -716,7 +716,6 @@ Public Class Frm_AccidentsAjoutModif
             While FBReader.Read()
                 ComboBox1.Items.Add(New ValueDescriptionPair(CInt(FBReader.GetValue(1)), FBReader.GetString(0)))
             End While
-            ComboBox1.Items.Add(New ValueDescriptionPair(0, "N/D"))
 
             If ComboBox1.Items.Count > 0 Then
                 ComboBox1.SelectedIndex = 0
