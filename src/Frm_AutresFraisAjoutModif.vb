@@ -119,7 +119,7 @@ Public Class Frm_AutresFraisAjoutModif
                     LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursAutresFrais, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
                 End If
             End If
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             For i = 0 To NB_ChampsEditable - 1
                 If sChampsEditable(i) = gChampsAModifier Then
@@ -554,6 +554,8 @@ Public Class Frm_AutresFraisAjoutModif
         If gbOKPressed Then
             ComboBox3.Items.Clear()
             sListeRequete = "SELECT " & sChampsComboBox(2, 0) & " FROM " & sTableComboBox(2, 0)
+            If gActionAutresFraisEnCours = 2 Then sListeRequete = sListeRequete & " WHERE coInactif = 0"
+            sListeRequete = sListeRequete & AjoutOrderByComboBox(sTableComboBox(2, 0))
             ComboBox3.Items.Add(New ValueDescriptionPair(0, "N/D"))
             ComboBox3.SelectedIndex = 0
             LectureFBReader(FBReader, sListeRequete, Nothing)
