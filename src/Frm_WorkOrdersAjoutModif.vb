@@ -128,7 +128,7 @@ Public Class Frm_WorkOrdersAjoutModif
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursWorkOrders, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             End If
 
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             For J = 0 To NB_ChampsEditable - 1
                 If sChampsEditable(J) = gChampsAModifier Then
                     bEstChampsModif = True
@@ -684,12 +684,12 @@ Public Class Frm_WorkOrdersAjoutModif
 
         If gbOKPressed Then
             ComboBox4.Items.Clear()
-            sQuery = "SELECT " & sChampsComboBox(2, 0) & " FROM " & sTableComboBox(2, 0) & " WHERE coIsTechnicien = 1"
+            sQuery = "SELECT " & sChampsComboBox(2, 0) & " FROM " & sTableComboBox(2, 0) & " WHERE coInactif = 0 AND coIsTechnicien = 1" & AjoutOrderByComboBox(sTableComboBox(2, 0))
+            ComboBox4.Items.Add(New ValueDescriptionPair(0, "N/D"))
             LectureFBReader(ConstReader, sQuery, Nothing)
             While ConstReader.Read
                 ComboBox4.Items.Add(New ValueDescriptionPair(CInt(ConstReader.GetValue(1)), ConstReader.GetString(0)))
             End While
-            ComboBox4.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox4.Items.Count > 0 Then
                 ComboBox4.SelectedIndex = 0
             End If
@@ -749,12 +749,12 @@ Public Class Frm_WorkOrdersAjoutModif
         If gbOKPressed Then
 
             ComboBox2.Items.Clear()
-            sQuery = "SELECT " & sChampsComboBox(1, 0) & " FROM " & sTableComboBox(1, 0)
+            sQuery = "SELECT " & sChampsComboBox(1, 0) & " FROM " & sTableComboBox(1, 0) & " WHERE coInactif = 0" & AjoutOrderByComboBox(sTableComboBox(1, 0))
+            ComboBox2.Items.Add(New ValueDescriptionPair(0, "N/D"))
             LectureFBReader(ConstReader, sQuery, Nothing)
             While ConstReader.Read
                 ComboBox2.Items.Add(New ValueDescriptionPair(CInt(ConstReader.GetValue(1)), ConstReader.GetString(0)))
             End While
-            ComboBox2.Items.Add(New ValueDescriptionPair(0, "N/D"))
             If ComboBox2.Items.Count > 0 Then
                 ComboBox2.SelectedIndex = 0
             End If
