@@ -129,7 +129,7 @@ Public Class Frm_EntretiensAjoutModif
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Entretiens.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
 
             'Déplace le curseur à la 1ère entrée
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             'Remplit les champs
             For n = 0 To NB_ChampsEditable - 1 Step 1
@@ -325,6 +325,10 @@ contchamp4:
         Me.Close()
         Me.Dispose()    'Détruit l'objet et libère la mémoire
 
+    End Sub
+
+    Private Sub Frm_EntretiensAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        FeuilleAppelante.Dispose() ' its LanguageChanged handler is released with it
     End Sub
 
 
