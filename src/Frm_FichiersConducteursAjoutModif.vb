@@ -190,9 +190,7 @@ Public Class Frm_FichiersConducteursAjoutModif
 
             ' récupère le dataset
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Personnel.NoSeqEnCoursFichiersConducteurs, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
-            ' The result of Read is not checked. With no matching row, the column reads below
-            ' raise an exception.
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
             For i = 0 To NB_ChampsEditable - 1
 
@@ -526,6 +524,10 @@ Public Class Frm_FichiersConducteursAjoutModif
         Me.Close()
         Me.Dispose() ' v 2.5.137 ' Dispose cette feuille volontairement pour libérer de la place mémoire
 
+    End Sub
+
+    Private Sub Frm_FichiersConducteursAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        FeuilleAppelante.Dispose() ' its LanguageChanged handler is released with it
     End Sub
 
 
