@@ -105,7 +105,7 @@ Public Class Frm_ListesEntretiensAjoutModif
     Sub LoadDataFeuille()
         If gActionEnCours = 1 Then
             Call LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_ListesEntretiens.NoSeqEnCours, 1, sChampsEditable, sTable, sChampsRef))
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
             For i As Integer = 0 To NB_ChampsEditable - 1
                 Dim bImpChampAModifier As Boolean
                 If sChampsEditable(i) = gChampsAModifier Then
@@ -247,6 +247,10 @@ Public Class Frm_ListesEntretiensAjoutModif
     Private Sub btnAnnuler_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnnuler.Click
         Me.Close()
         Me.Dispose()
+    End Sub
+
+    Private Sub Frm_ListesEntretiensAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        FeuilleAppelante.Dispose() ' its LanguageChanged handler is released with it
     End Sub
 
     Function RetQueryINSERTINTO() As String
