@@ -136,7 +136,7 @@ Public Class Frm_PiecesAjoutModif
             'pour lire les infos dans la BD
             '==============================================================
             LectureFBReader(FBReader, RetQuerySelonNoSeq(gNoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
-            FBReader.Read()
+            If Not FBReader.Read() Then Exit Sub
 
 
             For n = 0 To 7
@@ -360,6 +360,10 @@ Public Class Frm_PiecesAjoutModif
         Me.Close()
         Me.Dispose()
     End Sub
+    Private Sub Frm_PiecesAjoutModif_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        FeuilleAppelante.Dispose() ' its LanguageChanged handler is released with it
+    End Sub
+
     Public Function RetQueryINSERTINTO() As String
         Dim sCmdSQL As String, sValues As String
         Dim sLecteurDerniereValeurEntree, sChampsAInscrire As String
