@@ -112,7 +112,7 @@ Partial Public Class Frm_Personnel
                 .ClearSelection()
                 Dim i As Integer
                 For i = 0 To NB_SelectedRowsEnCoursFichiersConducteurs - 1
-                    .Rows(sTablSelectedRowsFichiersConducteurs(0, i)).Selected = True
+                    If CInt(sTablSelectedRowsFichiersConducteurs(0, i)) < .Rows.Count Then .Rows(sTablSelectedRowsFichiersConducteurs(0, i)).Selected = True
                 Next
             End If
 
@@ -337,7 +337,7 @@ Partial Public Class Frm_Personnel
             Exit Sub
         End If
 
-        If DataGridView1.SelectedRows(0).Cells("coInactif").Value = 1 Then
+        If DataGridView1.SelectedRows.Count > 0 AndAlso DataGridView1.SelectedRows(0).Cells("coInactif").Value = 1 Then
             MsgBox(MLString.ml_string(2371, "Cet employé est inactif! Cette action est annulée."), MsgBoxStyle.Exclamation, MLString.ml_string(1747, "Attention!")).ToString()
             Exit Sub
         End If
@@ -526,7 +526,7 @@ Partial Public Class Frm_Personnel
                 .ClearSelection()
                 Dim i As Integer
                 For i = 0 To NB_SelectedRowsEnCoursAccidents - 1
-                    .Rows(sTablSelectedRowsAccidents(0, i)).Selected = True
+                    If CInt(sTablSelectedRowsAccidents(0, i)) < .Rows.Count Then .Rows(sTablSelectedRowsAccidents(0, i)).Selected = True
                 Next
             End If
 
