@@ -120,7 +120,7 @@ Partial Public Class Frm_Main
                 .ClearSelection()
                 'Resélection des items qui étaient sélectionnés (si on est en modification d'enregistrement)
                 For iRow = 0 To NB_SelectedRowsEnCoursAccidents - 1
-                    .Rows(sTablSelectedRowsAccidents(0, iRow)).Selected = True
+                    If CInt(sTablSelectedRowsAccidents(0, iRow)) < .Rows.Count Then .Rows(sTablSelectedRowsAccidents(0, iRow)).Selected = True
                 Next
             End If
 
@@ -517,7 +517,7 @@ Partial Public Class Frm_Main
                 .ClearSelection()
                 'Resélection des items qui étaient sélectionnés (si on est en modification d'enregistrement)
                 For iRow = 0 To NB_SelectedRowsEnCoursVehiculesConduits - 1
-                    .Rows(sTablSelectedRowsVehiculesConduits(0, iRow)).Selected = True
+                    If CInt(sTablSelectedRowsVehiculesConduits(0, iRow)) < .Rows.Count Then .Rows(sTablSelectedRowsVehiculesConduits(0, iRow)).Selected = True
                 Next
             End If
 
