@@ -550,4 +550,32 @@ Public Class VehicleJobsTests
         End Try
     End Sub
 
+    ' The last of a vehicle's two driving periods is deleted from its tpConducteurs tab, then the
+    ' column dialog of that tab is opened and closed: the tab lists the period left.
+    <Fact>
+    Public Sub ColonnesDesConducteursApresUneSuppression()
+        SurUnFil(AddressOf ColonnesDesConducteursApresUneSuppressionSurLeFil)
+    End Sub
+
+    Private Sub ColonnesDesConducteursApresUneSuppressionSurLeFil()
+        Dim Main As Frm_Main = FenetrePrincipale()
+        Try
+            Dim NoVE As Integer = AjouterVehicule(Main)
+            ExecuteQuery("INSERT INTO VehiculesConduits (vcNoVehicule, vcNoConducteur, vcDateDebut) VALUES (" & NoVE & ", 0, '2026-03-01')")
+            ExecuteQuery("INSERT INTO VehiculesConduits (vcNoVehicule, vcNoConducteur, vcDateDebut) VALUES (" & NoVE & ", 0, '2026-04-01')")
+            Onglet(Main, "tpConducteurs")
+            Main.dgvVehiculesConduits.ClearSelection()
+            Main.dgvVehiculesConduits.Rows(1).Selected = True
+            Main.RefreshNoSeqVehiculesConduits()
+            Main.btnSupprimerVehiculesConduits.PerformClick()
+
+            AuAffichage(F.Frm_GestionColonnesVehiculesConduits, Sub() F.Frm_GestionColonnesVehiculesConduits.btnAnnuler.PerformClick())
+            Main.ToolStripMenuItem8.PerformClick()
+            Assert.Equal(1, Main.dgvVehiculesConduits.Rows.Count)
+            Assert.Equal("1", Valeur("COUNT(*)", "VehiculesConduits", ""))
+        Finally
+            Fermer()
+        End Try
+    End Sub
+
 End Class
