@@ -284,6 +284,34 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
+    ' Supprimer in the suppliers', clients' and vehicle groups' lists, with rows shown but none
+    ' selected, deletes nothing and leaves the list as it was.
+    <Fact>
+    Public Sub SupprimerSansRangeeChoisieDansLesListesNeSupprimeRien()
+        PreparerPoste()
+        For Each sNom As String In {"A", "B"}
+            ExecuteQuery("INSERT INTO Fournisseurs (foNom, foInactif, foType) VALUES ('" & sNom & "', 0, 1)")
+            ExecuteQuery("INSERT INTO Clients (clNom) VALUES ('" & sNom & "')")
+            ExecuteQuery("INSERT INTO GroupeVehicules (gvCode) VALUES ('" & sNom & "')")
+        Next
+        Try
+            Dim Supprimer = Sub(frm As Form, dgv As DataGridView, btn As Button)
+                                frm.Show()
+                                dgv.ClearSelection()
+                                btn.PerformClick()
+                                Assert.Equal(2, dgv.Rows.Count)
+                            End Sub
+            Supprimer(Formes.Frm_Fournisseurs, Formes.Frm_Fournisseurs.DataGridView1, Formes.Frm_Fournisseurs.btnSupprimer)
+            Supprimer(Formes.Frm_Clients, Formes.Frm_Clients.DataGridView1, Formes.Frm_Clients.btnSupprimer)
+            Supprimer(Formes.Frm_GestionGroupesVE, Formes.Frm_GestionGroupesVE.DataGridView1, Formes.Frm_GestionGroupesVE.btnSupprimerGroupe)
+        Finally
+            Formes.Frm_Fournisseurs.Dispose()
+            Formes.Frm_Clients.Dispose()
+            Formes.Frm_GestionGroupesVE.Dispose()
+            FermetureDBase()
+        End Try
+    End Sub
+
     ' The user who logged in at the start locks (bProvMainLogin): the lock's login shows his name,
     ' and it can't be changed, so no other user's levels reach the running main window.
     <Fact>
