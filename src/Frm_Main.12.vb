@@ -544,7 +544,7 @@ Partial Public Class Frm_Main
                 .ClearSelection()
                 'Traiter ici l'enregistrement qui vient d'être ajouté ou modifié
                 For x = 0 To NB_SelectedRowsEnCoursAutresFrais - 1
-                    .Rows(sTablSelectedRowsAutresFrais(0, x)).Selected = True
+                    If CInt(sTablSelectedRowsAutresFrais(0, x)) < .Rows.Count Then .Rows(sTablSelectedRowsAutresFrais(0, x)).Selected = True
                 Next
             End If
             'Pointer sur dernier enregistrement si demandé
