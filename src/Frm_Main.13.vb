@@ -334,7 +334,7 @@ Partial Public Class Frm_Main
             If bPointeSurEnregModifie = True Then
                 .ClearSelection()
                 For i = 0 To NB_SelectedRowsEnCoursPneus - 1 Step 1
-                    .Rows(sTablSelectedRowsPneus(0, i)).Selected = True
+                    If CInt(sTablSelectedRowsPneus(0, i)) < .Rows.Count Then .Rows(sTablSelectedRowsPneus(0, i)).Selected = True
                 Next
             End If
 
