@@ -168,10 +168,12 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
-    ' Frm_Parametres writes ReglesCompil and the values the program keeps in memory.
+    ' Frm_Parametres writes ReglesCompil and the values the program keeps in memory; a stored
+    ' tax rate of three decimals is written back as it was.
     <Fact>
     Public Sub UnParametreGlobalEstEnregistre()
         PreparerPoste()
+        ExecuteQuery("UPDATE ReglesCompil SET rcTaxe1 = 9.975")
         Dim frm As Frm_Parametres = Formes.Frm_Parametres
         Try
             frm.Show()
@@ -180,6 +182,7 @@ Public Class ConfigurationTests
             frm.Enregistrer()
             Assert.Equal("Transports Lemieux", RetUneValeurDBase("rcCIEName", "ReglesCompil", ""))
             Assert.Equal("gal", gsUniteVol)
+            Assert.Equal(9.975, CDbl(RetUneValeurDBase("rcTaxe1", "ReglesCompil", "", "DOUBLE")))
         Finally
             frm.Dispose()
             FermetureDBase()
@@ -240,12 +243,71 @@ Public Class ConfigurationTests
             Assert.Equal(2, gNA_VE_General)
             Formes.Frm_Fournisseurs.Show()
             Assert.False(Formes.Frm_Fournisseurs.btnAjouter.Enabled)
+            ' In the main window the data import (level 2, read-only too) stays greyed.
+            Using frmMain As New Frm_Main
+                frmMain.CheckUserAccess()
+                Assert.False(frmMain.ImportationDeDonnéesToolStripMenuItem.Enabled)
+            End Using
         Finally
             RetrieveAccessData("admin", "") ' (les niveaux de départ : contrôle total)
             gNoUsagerEnCours = 0
             Formes.Frm_Fournisseurs.Dispose()
             Formes.Frm_Usagers.Dispose()
             Formes.Frm_NiveauxAcces.Dispose()
+            FermetureDBase()
+        End Try
+    End Sub
+
+    ' Supprimer in the users' and the access levels' lists, with rows shown but none selected,
+    ' deletes nothing and leaves the list as it was.
+    <Fact>
+    Public Sub SupprimerSansRangeeChoisieNeSupprimeRien()
+        PreparerPoste()
+        ExecuteQuery("INSERT INTO NiveauxAcces (naDescription) VALUES ('Tous')")
+        ExecuteQuery("INSERT INTO NiveauxAcces (naDescription) VALUES ('Lecture')")
+        ExecuteQuery("INSERT INTO Usagers (usPrenom, usNom, usUsername, usPassword, usNiveauAcces) SELECT 'Luc', 'Roy', 'lroy', 'x', MAX(naNoSeq) FROM NiveauxAcces")
+        ExecuteQuery("INSERT INTO Usagers (usPrenom, usNom, usUsername, usPassword, usNiveauAcces) SELECT 'Marc', 'Roy', 'mroy', 'x', MAX(naNoSeq) FROM NiveauxAcces")
+        Try
+            Formes.Frm_Usagers.Show()
+            Formes.Frm_Usagers.DataGridView1.ClearSelection()
+            Formes.Frm_Usagers.btnSupprimer.PerformClick()
+            Assert.Equal(2, Formes.Frm_Usagers.DataGridView1.Rows.Count)
+
+            Formes.Frm_NiveauxAcces.Show()
+            Formes.Frm_NiveauxAcces.DataGridView1.ClearSelection()
+            Formes.Frm_NiveauxAcces.btnSupprimer.PerformClick()
+            Assert.Equal(2, Formes.Frm_NiveauxAcces.DataGridView1.Rows.Count)
+        Finally
+            Formes.Frm_Usagers.Dispose()
+            Formes.Frm_NiveauxAcces.Dispose()
+            FermetureDBase()
+        End Try
+    End Sub
+
+    ' Supprimer in the suppliers', clients' and vehicle groups' lists, with rows shown but none
+    ' selected, deletes nothing and leaves the list as it was.
+    <Fact>
+    Public Sub SupprimerSansRangeeChoisieDansLesListesNeSupprimeRien()
+        PreparerPoste()
+        For Each sNom As String In {"A", "B"}
+            ExecuteQuery("INSERT INTO Fournisseurs (foNom, foInactif, foType) VALUES ('" & sNom & "', 0, 1)")
+            ExecuteQuery("INSERT INTO Clients (clNom) VALUES ('" & sNom & "')")
+            ExecuteQuery("INSERT INTO GroupeVehicules (gvCode) VALUES ('" & sNom & "')")
+        Next
+        Try
+            Dim Supprimer = Sub(frm As Form, dgv As DataGridView, btn As Button)
+                                frm.Show()
+                                dgv.ClearSelection()
+                                btn.PerformClick()
+                                Assert.Equal(2, dgv.Rows.Count)
+                            End Sub
+            Supprimer(Formes.Frm_Fournisseurs, Formes.Frm_Fournisseurs.DataGridView1, Formes.Frm_Fournisseurs.btnSupprimer)
+            Supprimer(Formes.Frm_Clients, Formes.Frm_Clients.DataGridView1, Formes.Frm_Clients.btnSupprimer)
+            Supprimer(Formes.Frm_GestionGroupesVE, Formes.Frm_GestionGroupesVE.DataGridView1, Formes.Frm_GestionGroupesVE.btnSupprimerGroupe)
+        Finally
+            Formes.Frm_Fournisseurs.Dispose()
+            Formes.Frm_Clients.Dispose()
+            Formes.Frm_GestionGroupesVE.Dispose()
             FermetureDBase()
         End Try
     End Sub
@@ -274,6 +336,36 @@ Public Class ConfigurationTests
         Finally
             bProvMainLogin = False
             frm.Dispose()
+            FermetureDBase()
+        End Try
+    End Sub
+
+    ' A lock delay typed in Frm_OptionsSecurite's box, above the list's 120 minutes, is saved and
+    ' shown again when the form reopens; an emptied box saves "never lock".
+    <Fact>
+    Public Sub UnDelaiDeVerrouillageTapeEstGardeEtRelu()
+        PreparerPoste()
+        Dim t As Timer = Repondre("OK")
+        Try
+            Formes.Frm_OptionsSecurite.Show()
+            Formes.Frm_OptionsSecurite.Chk_Activer.Checked = True
+            Formes.Frm_OptionsSecurite.Opt_Verouillage0.Checked = True
+            Formes.Frm_OptionsSecurite.Cmb_Verouillage.Text = "200"
+            Formes.Frm_OptionsSecurite.Enregistrer()
+            Assert.Equal("200", gTablFichier(5))
+            Formes.Frm_OptionsSecurite.Show()
+            Assert.Equal("200", Formes.Frm_OptionsSecurite.Cmb_Verouillage.Text)
+
+            Formes.Frm_OptionsSecurite.Cmb_Verouillage.Text = ""
+            Formes.Frm_OptionsSecurite.Enregistrer()
+            Assert.Equal("0", gTablFichier(5))
+            Formes.Frm_OptionsSecurite.Show()
+            Assert.True(Formes.Frm_OptionsSecurite.Opt_Verouillage1.Checked)
+        Finally
+            t.Stop()
+            bSecuriteActive = False
+            g5DureeTimerAvantVerouillageParDefaut = 0
+            Formes.Frm_OptionsSecurite.Dispose()
             FermetureDBase()
         End Try
     End Sub

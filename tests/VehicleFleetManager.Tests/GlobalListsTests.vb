@@ -87,6 +87,32 @@ Public Class GlobalListsTests
         End Try
     End Sub
 
+    ' A fill-up is opened for editing and closed, the list is filtered down to one row, then the
+    ' column dialog is opened and closed: the list keeps that row.
+    <Fact>
+    Public Sub LesColonnesDesPleinsDEssenceSuiventLeFiltre()
+        DeuxVehicules()
+        ExecuteQuery("INSERT INTO SF_EtatProv (sepDescription) VALUES ('Québec')")
+        Dim sColonnes As String = "peDate, peQte, peCout, peCoutSelonQTE, peOdometre, peOdometreFin, peNoConducteurs, peNoFournisseur, peProvEtat"
+        Ajout("PleinsEssence", "peNoVehicule", sColonnes, "'2026-03-01', 40, 60, 1.5, 1000, 0, 0, 0, 0", "101")
+        Ajout("PleinsEssence", "peNoVehicule", sColonnes, "'2026-04-01', 50, 75, 1.5, 2000, 0, 0, 0, (SELECT MAX(sepNoSeq) FROM SF_EtatProv)", "102")
+        Dim frm As Frm_PleinsEssenceListeGlobale = Formes.Frm_PleinsEssenceListeGlobale
+        Try
+            frm.Show()
+            frm.dgvPleinsEssence.ClearSelection()
+            frm.dgvPleinsEssence.Rows(1).Selected = True
+            frm.RefreshNoSeqPleinsEssence()
+            AuAffichage(Formes.Frm_PleinsEssenceAjoutModif, Sub() Formes.Frm_PleinsEssenceAjoutModif.Close(), Sub(ex) Throw ex)
+            frm.ModifierPleinsEssence()
+            frm.ComboBox_Rech8.SelectedIndex = 1
+            AuAffichage(Formes.Frm_GestionColonnesPleinsEssenceListeGlobale, Sub() Formes.Frm_GestionColonnesPleinsEssenceListeGlobale.Close(), Sub(ex) Throw ex)
+            frm.AffichercacherDesColonnesToolStripMenuItem.PerformClick()
+            Assert.Equal(1, frm.dgvPleinsEssence.Rows.Count)
+        Finally
+            Fermer(frm)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LesAutresFraisDeTousLesVehiculesSontListesEtFiltres()
         DeuxVehicules()
@@ -155,6 +181,37 @@ Public Class GlobalListsTests
         Finally
             Fermer(frm)
         End Try
+    End Sub
+
+    ' 502 rows selected in the global revenue and other-costs lists, the vehicle changing from
+    ' each row to the next: Supprimer deletes them all.
+    <Fact>
+    Public Sub LesListesGlobalesSupprimentToutesLesLignesSelectionnees()
+        DeuxVehicules()
+        For i As Integer = 0 To 501
+            Dim sDate As String = "'" & #1/1/2024#.AddDays(i).ToString("yyyy-MM-dd") & "'"
+            Ajout("Revenus", "rvNoVehicule", "rvTypeRevenu, rvDebutLocation, rvMontant, rvNoClient", "1, " & sDate & ", 10, 0", If(i Mod 2 = 0, "101", "102"))
+            Ajout("AutresFrais", "afNoVehicule", "afDate, afDescription, afNoFournisseur", sDate & ", 'Lavage', 0", If(i Mod 2 = 0, "101", "102"))
+        Next
+        Dim frmRevenus As Frm_RevenusListeGlobale = Formes.Frm_RevenusListeGlobale
+        Dim frmAutresFrais As Frm_AutresFraisListeGlobale = Formes.Frm_AutresFraisListeGlobale
+        Try
+            ToutSupprimer(frmRevenus.dgvRevenus, frmRevenus.btnSupprimerRevenus)
+            Assert.Equal(0, Valeur("SELECT COUNT(*) FROM Revenus"))
+            ToutSupprimer(frmAutresFrais.dgvAutresFrais, frmAutresFrais.btnSupprimerAutresFrais)
+            Assert.Equal(0, Valeur("SELECT COUNT(*) FROM AutresFrais"))
+        Finally
+            frmRevenus.Dispose()
+            Fermer(frmAutresFrais)
+        End Try
+    End Sub
+
+    Private Shared Sub ToutSupprimer(ByVal grille As DataGridView, ByVal bouton As Button)
+        grille.FindForm().Show()
+        grille.SelectAll()
+        Using repondeur As New RepondeurMessages(DialogResult.Yes)
+            bouton.PerformClick()
+        End Using
     End Sub
 
 End Class

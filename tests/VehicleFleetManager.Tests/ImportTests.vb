@@ -39,6 +39,26 @@ Public Class ImportTests
         Assert.Equal(10400, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roProv = 'PE' AND roNoVehicule = " & sNoV100, "String", False)))
     End Sub
 
+    ' Fuel menu: dates written as text, the second one left empty. The validation reports that
+    ' cell and leaves the import button off.
+    <Fact>
+    Public Sub ImportPleinsEssenceSansDateEstRefuse()
+        NouvelleBase()
+        ExecuteQuery("INSERT INTO Vehicules (veNumero2) VALUES ('V-100')")
+        ExecuteQuery("INSERT INTO Vehicules (veNumero2) VALUES ('V-200')")
+
+        Using frm As New Frm_ImportExcel, repondeur As New RepondeurMessages(DialogResult.No, Classeur("pleins-dates-texte.xlsx"))
+            frm.sTypeImportation = "PE"
+            frm.Show()
+            frm.btnSelImage2.PerformClick()
+            AssocierColonnes(frm, "Unite", "Date", Nothing, Nothing, "Litres", "Cout")
+            frm.Button1.PerformClick()
+            Assert.Single(repondeur.Messages)
+            Assert.Contains("cellule B3 ", repondeur.Messages(0))
+            Assert.False(frm.Button2.Enabled)
+        End Using
+    End Sub
+
     ' Parts window's import: two parts of a known supplier are validated, then imported.
     <Fact>
     Public Sub ImportPieces()
@@ -86,6 +106,22 @@ Public Class ImportTests
         Assert.Equal(1, CInt(RetUneValeurDBase("COUNT(*)", "Alertes", "WHERE alTypeAlerte = 'ASSURA'", "Int", False)))
     End Sub
 
+    ' Custom import of a vehicle whose odometer unit is written out ("Kilomètres"): it is
+    ' imported, read in km.
+    <Fact>
+    Public Sub ImportPersonnaliseDUneUniteDOdometreEnToutesLettres()
+        NouvelleBase()
+
+        Using frm As New Frm_ImportExcelCustom, repondeur As New RepondeurMessages(DialogResult.No, Classeur("custom-unite.xlsx"))
+            frm.Show()
+            frm.btnSelImage2.PerformClick()
+            frm.Button2.PerformClick()
+            Assert.Equal({"1 enregistrements ont été importés avec succès! "}, repondeur.Messages)
+        End Using
+
+        Assert.Equal(1, CInt(RetUneValeurDBase("veLectureOdometreEn", "Vehicules", "WHERE veNumero2 = 'V-500'", "Int", False)))
+    End Sub
+
     ' Odometer readings menu: column A the vehicle, column B the reading, stamped with the date
     ' picked; the first row under the header row is imported too.
     <Fact>
@@ -104,6 +140,18 @@ Public Class ImportTests
 
         Assert.Equal(10500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-10' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-100')", "String", False)))
         Assert.Equal(20500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-10' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
+
+        ' A workbook whose second vehicle has an empty reading cell: it is stored as 0 and the
+        ' import goes on to its end.
+        Using frm As New Frm_ImportRO, repondeur As New RepondeurMessages(DialogResult.No, Classeur("releves-vide.xlsx"))
+            frm.Show()
+            frm.btnSelImage2.PerformClick()
+            frm.DateTimePicker1.Value = New Date(2025, 3, 11)
+            frm.Button2.PerformClick()
+            Assert.Equal({"Importation terminée!"}, repondeur.Messages)
+        End Using
+
+        Assert.Equal(0, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-11' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
     End Sub
 
     ' Sets the Excel column picked for each target field, row by row of the form's grid.

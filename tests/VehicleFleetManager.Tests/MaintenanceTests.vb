@@ -94,7 +94,7 @@ Public Class MaintenanceTests
         GetType(Frm_Main).GetMethod(sHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Frm_Main, New Object() {Nothing, EventArgs.Empty})
     End Sub
 
-    ' Programme tab: a service of the catalogue added to the vehicle, then marked done.
+    ' Programme tab: a service of the catalogue added to the vehicle, marked done, then cancelled.
     <Fact>
     Public Sub EntretienAjouteAuProgrammePuisEffectue()
         Dim NoVE As Integer = VehiculeEnCours()
@@ -118,6 +118,12 @@ Public Class MaintenanceTests
         Assert.True(NoEnt > 0)
         Assert.Equal(12000, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roProv = 'RE' AND roProvNoSeq = " & NoEnt.ToString, "INT", False)))
         Assert.Equal(17000, CInt(RetUneValeurDBase("svNextDueOdo", "ServicesVehicules", "WHERE svNoSeq = " & NoSV.ToString, "INT", False)))
+
+        ' Cancelled once confirmed, the service is due again at the reading it was done at.
+        Using New RepondeurMessages(DialogResult.Yes)
+            Cliquer("Button1_Click")
+        End Using
+        Assert.Equal(12000, CInt(RetUneValeurDBase("svNextDueOdo", "ServicesVehicules", "WHERE svNoSeq = " & NoSV.ToString, "INT", False)))
     End Sub
 
     ' Maintenance lists: a template made in its window, given a service, and applied to a vehicle.
@@ -177,7 +183,8 @@ Public Class MaintenanceTests
         Assert.Equal("Filtre neuf", F.Frm_Main.dgvPieces.SelectedRows(0).Cells(1).Value)
     End Sub
 
-    ' Breakdowns tab: a breakdown, then a cost line that takes 2 parts out of stock.
+    ' Breakdowns tab: a breakdown, then a cost line that takes 2 parts out of stock; deleted, lines give
+    ' their parts back.
     <Fact>
     Public Sub LigneDeCoutDePanneSortLaPieceDuStock()
         Dim NoVE As Integer = VehiculeEnCours()
@@ -201,6 +208,44 @@ Public Class MaintenanceTests
 
         Assert.Equal(8, CInt(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPiece.ToString, "INT", False)))
         Assert.Equal(1, CInt(RetUneValeurDBase("COUNT(*)", "DetailEntretiens", "WHERE deLieAUnePanne = 1 AND deNoEntretien = " & NoPanne.ToString & " AND deNoPiece = " & NoPiece.ToString, "INT", False)))
+
+        ' A French user deletes the line of 2 and a line of half a part: both go back to stock.
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            LignePiece(NoPiece, "0,5")
+            F.Frm_Main.AjouterDetailPannes()
+            Verifier()
+            F.Frm_Main.dgvDetailPannes.SelectAll()
+            Using New RepondeurMessages(DialogResult.Yes)
+                Cliquer("btnSupprimerDetailPannes_Click")
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+        Assert.Equal(10D, CDec(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPiece.ToString, "DOUBLE", False)))
+    End Sub
+
+    ' Breakdowns tab: a cost line of 2 parts changed to another part gives the first part its 2 back.
+    <Fact>
+    Public Sub LigneDeCoutChangeeDePieceRendLAncienneAuStock()
+        Dim NoVE As Integer = VehiculeEnCours()
+        Dim NoPieceA As Integer = PieceEnStock()
+        Dim NoPieceB As Integer = PieceEnStock()
+        ExecuteQuery("INSERT INTO Pannes (panNoVehicule, panDescription) VALUES(" & NoVE.ToString & ", 'Crevaison')")
+        Dim NoPanne As Integer = RetUneValeurDBase("MAX(panNoSeq)", "Pannes", "WHERE panNoVehicule = " & NoVE.ToString, "INT", False)
+        F.Frm_Main.RefreshDatagridPannes(NoVE, False, False, False, True, 0, NoPanne)
+        LignePiece(NoPieceA, "2")
+        F.Frm_Main.AjouterDetailPannes()
+        Verifier()
+
+        F.Frm_Main.RefreshNoSeqDetailPannes()
+        LignePiece(NoPieceB, "2")
+        F.Frm_Main.ModifierDetailPannes()
+        Verifier()
+
+        Assert.Equal(10, CInt(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPieceA.ToString, "INT", False)))
+        Assert.Equal(8, CInt(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPieceB.ToString, "INT", False)))
     End Sub
 
     ' Work orders tab: an order with a cost line (3 parts out of stock), converted to maintenance done.
