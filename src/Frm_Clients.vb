@@ -472,7 +472,7 @@ Public Class Frm_Clients
         ' Parameters go to the edit dialog through globals: key 0 with action 2 for an add, the
         ' current key with action 1 for a modify.
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         Call Frm_ClientsAjoutModif.ShowDialog()
     End Sub
@@ -497,7 +497,7 @@ Public Class Frm_Clients
         RemplirTabl_iTablSelectedRows()
 
         gNoSeqEnCours = NoSeqEnCours
-        gActionEnCours = 1
+        gActionEnCours = gModif
 
         ' NoSeqEnCours is 0 when no row is selected, and then no dialog opens.
         If gNoSeqEnCours > 0 Then

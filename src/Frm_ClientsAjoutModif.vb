@@ -84,7 +84,7 @@ Public Class Frm_ClientsAjoutModif
 
         'Sélectionne le premier champs si on est en code d'ajout ou selon la rubrique sur laquelle 
         '  on a demandé la modification s'il y a changement de champs en cours de modification
-        If gActionEnCours = 1 Then
+        If gActionEnCours = gModif Then
             For I = 0 To NB_ChampsEditable - 1
                 Dim bRubriqueEnCours As Boolean
                 If sChampsEditable(I) = gChampsAModifier Then
@@ -121,7 +121,7 @@ Public Class Frm_ClientsAjoutModif
                     Next
                 End If
             Next
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
             Txt_Feuille1.Focus()
         End If
 
@@ -184,7 +184,7 @@ Public Class Frm_ClientsAjoutModif
     Public Sub LoadDataFeuille()
 
         'Chargement des données sur la feuille en cours d'ajout ou de modification
-        If gActionEnCours = 1 Then
+        If gActionEnCours = gModif Then
 
             'Mode modification
             'Lecture de la BD
@@ -322,7 +322,7 @@ Public Class Frm_ClientsAjoutModif
 
             FBReader.Close()
 
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
 
             'Mode d'ajout
             For Each Txt In CasesTexte
@@ -437,7 +437,7 @@ Public Class Frm_ClientsAjoutModif
         Dim Requete As String
 
         gbOKPressed = True
-        If gActionEnCours = 2 Then
+        If gActionEnCours = gAjout Then
             'MODE D'AJOUT
 
             'Enregistrement des données par un INSERT
@@ -451,7 +451,7 @@ Public Class Frm_ClientsAjoutModif
                 Frm_Clients.RefreshGrid(True, False, False, False, 0, NouvNoSeq, False)
             End If
 
-        ElseIf gActionEnCours = 1 Then
+        ElseIf gActionEnCours = gModif Then
             'MODE DE MODIFICATION
             'Enregistrement des données par UN UPDATE
             Requete = RetQueryUPDATE()

@@ -412,7 +412,7 @@ Public Class Frm_Entretiens
             gNoSeqEnCours = 0
             ' gActionEnCours is 2 for an add and 1 for a modification. The dialog reads these
             ' globals, so they must be set before ShowDialog.
-            gActionEnCours = 2
+            gActionEnCours = gAjout
             Frm_EntretiensAjoutModif.ShowDialog()
         End If
     End Sub
@@ -429,7 +429,7 @@ Public Class Frm_Entretiens
 
             RemplirTabl_sTablSelectedRows()
             gNoSeqEnCours = NoSeqEnCours
-            gActionEnCours = 1
+            gActionEnCours = gModif
             ' With no current record the edit dialog is not opened.
             If gNoSeqEnCours > 0 Then
                 Frm_EntretiensAjoutModif.ShowDialog()

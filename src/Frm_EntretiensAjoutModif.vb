@@ -123,7 +123,7 @@ Public Class Frm_EntretiensAjoutModif
         '_____Chargement des données _______________________________________________
 
         '-- Si modification enregistrement existant... --
-        If gActionEnCours = 1 Then
+        If gActionEnCours = gModif Then
 
             'Lit l'enregistrement correspondant
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Entretiens.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
@@ -244,7 +244,7 @@ contchamp4:
             Next n
 
             '-- Si nouvel enregistrement... --
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
 
             'Remplit les champs avec les valeurs par défaut
             For n = 0 To NB_ChampsEditable - 1 Step 1
@@ -402,7 +402,7 @@ contchamp4:
     '---------------------------------------------------------------------------------------------------------------------
     Sub Enregistrer()
 
-        If gActionEnCours = 2 Then
+        If gActionEnCours = gAjout Then
 
             'Enregistre le nouvel enregistrement (INSERT INTO)
             RetQueryINSERTINTO()
@@ -415,7 +415,7 @@ contchamp4:
                 Frm_Entretiens.RefreshGrid(True, False, False, False, 0, NouvNoSeq)
             End If
 
-        ElseIf gActionEnCours = 1 Then
+        ElseIf gActionEnCours = gModif Then
 
             'Enregistre l'enregistrement modifié (UPDATE)
             RetQueryUPDATE()

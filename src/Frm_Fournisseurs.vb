@@ -422,7 +422,7 @@ Public Class Frm_Fournisseurs
             ' 0 with action 2 is used for adding a new supplier; ModifierEnreg passes the current
             ' key with action 1.
             gNoSeqEnCours = 0
-            gActionEnCours = 2
+            gActionEnCours = gAjout
             Frm_FournisseursAjoutModif.ShowDialog()
         End If
     End Sub
@@ -441,7 +441,7 @@ Public Class Frm_Fournisseurs
             ' passed.
             RemplirTabl_sTablSelectedRows() 'Important
             gNoSeqEnCours = NoSeqEnCours
-            gActionEnCours = 1
+            gActionEnCours = gModif
             ' This skips the dialog when no record is current (NoSeqEnCours is 0).
             If gNoSeqEnCours > 0 Then
                 Frm_FournisseursAjoutModif.ShowDialog()

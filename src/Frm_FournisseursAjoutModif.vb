@@ -123,7 +123,7 @@ Public Class Frm_FournisseursAjoutModif
         Dim bFocusEnCours As Boolean
         Dim nChoixSel As Integer
         '
-        If gActionEnCours = 1 Then
+        If gActionEnCours = gModif Then
 
             '
             '*** load des données ***
@@ -250,7 +250,7 @@ Public Class Frm_FournisseursAjoutModif
             Next n
             '*** load des données ***
 
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
 
             '
             '*** RESET champs texte ***
@@ -361,7 +361,7 @@ Public Class Frm_FournisseursAjoutModif
 
         gbOKPressed = True
 
-        If gActionEnCours = 2 Then
+        If gActionEnCours = gAjout Then
             '*** AJOUT ***
             RetQueryINSERTINTO()
 
@@ -371,7 +371,7 @@ Public Class Frm_FournisseursAjoutModif
                 Frm_Fournisseurs.RefreshGrid(True, False, False, False, 0, NouvNoSeq)
             End If
             '*** FIN AJOUT ***
-        ElseIf gActionEnCours = 1 Then
+        ElseIf gActionEnCours = gModif Then
             '*** MODIFICATION ***
             RetQueryUPDATE()
             Frm_Fournisseurs.RefreshGrid(True, True, False, False, 0, 0)

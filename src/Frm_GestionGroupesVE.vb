@@ -473,7 +473,7 @@ Public Class Frm_GestionGroupesVE
         If bAsFenetreSelection = True Then Exit Sub ' Pas de modif ds fenetre de selection
 
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         Frm_GestionGroupesVEAjoutModif.ShowDialog()
     End Sub
@@ -489,7 +489,7 @@ Public Class Frm_GestionGroupesVE
         RemplirTabl_sTablSelectedRows()
 
         gNoSeqEnCours = NoSeqEnCours
-        gActionEnCours = 1
+        gActionEnCours = gModif
 
         ' NoSeqEnCours is 0 when no group is selected, and then no dialog opens.
         If gNoSeqEnCours > 0 Then

@@ -120,7 +120,7 @@ Public Class Frm_GestionGroupesVEAjoutModif
         Dim K As Integer
 
         'Alimentation des données de la feuille dans le cas d'une modification
-        If gActionEnCours = 1 Then  'Chargement modif
+        If gActionEnCours = gModif Then  'Chargement modif
             'ATTENTION - à customiser selon les besoins
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_GestionGroupesVE.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             'Affichage des valeurs retournées par la requête
@@ -229,7 +229,7 @@ Public Class Frm_GestionGroupesVEAjoutModif
             '---------------------------------- Ajout d'un enregistrement ----------------------------
             '-----------------------------------------------------------------------------------------
 
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
 
             'Alimentation des cases textes
             For Each Txt In CasesTexte
@@ -349,10 +349,10 @@ Public Class Frm_GestionGroupesVEAjoutModif
 
     Public Sub Enregistrer()
 
-        If gActionEnCours = 2 Then
+        If gActionEnCours = gAjout Then
             Call RetQueryINSERTINTO()
             Frm_GestionGroupesVE.RefreshGrid(True, False, False, False, 0, NouvNoSeq)
-        ElseIf gActionEnCours = 1 Then
+        ElseIf gActionEnCours = gModif Then
             Call RetQueryUPDATE()
             Frm_GestionGroupesVE.RefreshGrid(True, True, False, False, 0, 0)
         End If

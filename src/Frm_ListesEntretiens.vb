@@ -711,7 +711,7 @@ Public Class Frm_ListesEntretiens
         ' Key 0 with action 2 is used for a new record. ModifierEnreg passes the current key with
         ' action 1.
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         Frm_ListesEntretiensAjoutModif.ShowDialog()
     End Sub
@@ -736,7 +736,7 @@ Public Class Frm_ListesEntretiens
         Call RemplirTabl_sTablSelectedRows()
 
         gNoSeqEnCours = NoSeqEnCours
-        gActionEnCours = 1
+        gActionEnCours = gModif
 
         If gNoSeqEnCours > 0 Then
 

@@ -103,7 +103,7 @@ Public Class Frm_ListesEntretiensAjoutModif
     End Sub
 
     Sub LoadDataFeuille()
-        If gActionEnCours = 1 Then
+        If gActionEnCours = gModif Then
             Call LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_ListesEntretiens.NoSeqEnCours, 1, sChampsEditable, sTable, sChampsRef))
             If Not FBReader.Read() Then Exit Sub
             For i As Integer = 0 To NB_ChampsEditable - 1
@@ -196,7 +196,7 @@ Public Class Frm_ListesEntretiensAjoutModif
                 End If
             Next
 
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
 
             For Each Txt In CasesTexte
                 If Txt.Name Like "Txt_Feuille*" Then
@@ -293,10 +293,10 @@ Public Class Frm_ListesEntretiensAjoutModif
     End Sub
 
     Sub Enregistrer()
-        If gActionEnCours = 2 Then
+        If gActionEnCours = gAjout Then
             Call RetQueryINSERTINTO()
             Call Frm_ListesEntretiens.RefreshGrid(True, False, False, False, 0, NouvNoSeq)
-        ElseIf gActionEnCours = 1 Then
+        ElseIf gActionEnCours = gModif Then
             Call RetQueryUPDATE()
             Call Frm_ListesEntretiens.RefreshGrid(True, True, False, False, 0, 0)
         End If

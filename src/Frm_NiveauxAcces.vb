@@ -950,7 +950,7 @@ Public Class Frm_NiveauxAcces
         gNoSeqEnCours = 0
         ' 2 means add and 1 means modify, as in the ActionEnCours legend. A sequence number of 0
         ' means there is no existing record.
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         Frm_NiveauxAccesAjoutModif.ShowDialog()
 
@@ -979,7 +979,7 @@ Public Class Frm_NiveauxAcces
         ' NoSeqEnCours is set by the last RefreshFeuille, so it is the record shown in the sheet.
         gNoSeqEnCours = NoSeqEnCours
 
-        gActionEnCours = 1
+        gActionEnCours = gModif
         If gNoSeqEnCours > 0 Then
             Frm_NiveauxAccesAjoutModif.ShowDialog()
         End If

@@ -428,7 +428,7 @@ Public Class Frm_NiveauxAccesAjoutModif
         Dim ComboId As Integer
         Dim CtlFoc As Boolean
         Dim radio_index As Integer
-        If gActionEnCours = 1 Then
+        If gActionEnCours = gModif Then
             '1. on remplit les variables de formulaire
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_NiveauxAcces.NoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
 
@@ -532,7 +532,7 @@ Public Class Frm_NiveauxAccesAjoutModif
                     Next
                 End If
             Next
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
             For id = 0 To NB_ChampsEditable - 1
                 For Each Txt In CasesTexte
                     If Txt.Name = "Txt_Feuille" & id.ToString Then
@@ -648,11 +648,11 @@ Public Class Frm_NiveauxAccesAjoutModif
         Enregistrer()
     End Sub
     Public Sub Enregistrer()
-        If gActionEnCours = 2 Then
+        If gActionEnCours = gAjout Then
             'Exécute SQL Insert et détermine nouveau ID
             RetQueryINSERTINTO()
             Frm_NiveauxAcces.RefreshGrid(True, False, False, False, 0, NouvNoSeq)
-        ElseIf gActionEnCours = 1 Then
+        ElseIf gActionEnCours = gModif Then
             RetQueryUPDATE()
             Frm_NiveauxAcces.RefreshGrid(True, True, False, False, 0, 0)
         End If

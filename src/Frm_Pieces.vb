@@ -691,7 +691,7 @@ Public Class Frm_Pieces
     Public Sub AjouterEnreg()
         If bAsFenetreSelection = False Then
             gNoSeqEnCours = Nothing
-            gActionEnCours = 2
+            gActionEnCours = gAjout
             Frm_PiecesAjoutModif.ShowDialog()
         End If
     End Sub
@@ -708,7 +708,7 @@ Public Class Frm_Pieces
             RemplirTabl_sTablSelectedRows()
 
             gNoSeqEnCours = NoSeqEnCours
-            gActionEnCours = 1
+            gActionEnCours = gModif
 
             ' Nothing is opened when no record is current.
             If gNoSeqEnCours > 0 Then

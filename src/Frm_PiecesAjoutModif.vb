@@ -130,7 +130,7 @@ Public Class Frm_PiecesAjoutModif
         Dim bASelectionnerTxtCompletement As Boolean
         Dim iGroupOption As Integer
 
-        If gActionEnCours = 1 Then
+        If gActionEnCours = gModif Then
             '==============================================================
             'Si on est en mode modification, on utilise le ReadReader
             'pour lire les infos dans la BD
@@ -262,7 +262,7 @@ Public Class Frm_PiecesAjoutModif
 
             Next n
 
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
             '==============================================================
             'Si on est en mode ajout.
             'Pas de lecture de donnée à la base de données(on les crée)
@@ -425,14 +425,14 @@ Public Class Frm_PiecesAjoutModif
             ComboBox6.Focus()
             Exit Sub
         End If
-        If gActionEnCours = 2 Then
+        If gActionEnCours = gAjout Then
             RetQueryINSERTINTO()
             If bProvFrm_VehiculesAjoutModif = True Or bProvFrm_DetailEntretienAjoutModif = True Then
                 gNoPieceSelEnCours = NouvNoSeq
             Else
                 Frm_Pieces.RefreshGrid(True, False, False, False, 0, NouvNoSeq)
             End If
-        ElseIf gActionEnCours = 1 Then
+        ElseIf gActionEnCours = gModif Then
             RetQueryUPDATE()
             If bProvFrm_Main = False Then
                 Frm_Pieces.RefreshGrid(True, True, False, False, 0, 0)
@@ -699,7 +699,7 @@ Public Class Frm_PiecesAjoutModif
         NoSeqEnCours = gNoSeqEnCours
         bProvAnnul = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_VehiculesAjoutModif = True 'Pour remettre la feuille Ajout/Modif d'entretien(cette feuille) à enable=True
         Frm_FournisseursAjoutModif.ShowDialog()
         bProvFrm_VehiculesAjoutModif = False

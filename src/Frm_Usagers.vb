@@ -530,7 +530,7 @@ Public Class Frm_Usagers
         ' Key 0 with action 2 tells the dialog to add a record; ModifierEnreg passes action 1 with
         ' the current key.
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         Frm_UsagersAjoutModif.ShowDialog()
     End Sub
@@ -550,7 +550,7 @@ Public Class Frm_Usagers
             RemplirTabl_sTablSelectedRows()
 
             gNoSeqEnCours = NoSeqEnCours
-            gActionEnCours = 1
+            gActionEnCours = gModif
 
             If gNoSeqEnCours > 0 Then
                 Frm_UsagersAjoutModif.ShowDialog()
