@@ -158,7 +158,7 @@ Public Class Frm_AccidentsAjoutModif
 
         ' Mode 1 is edit: the row is read from the list that opened the dialog. Mode 2 is add:
         ' every field gets its default.
-        If gActionAccidentsEnCours = 1 Then
+        If gActionAccidentsEnCours = gModif Then
             If bProvFrm_Main Then
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursAccidents, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             ElseIf bProvFrm_Personnel Then
@@ -300,7 +300,7 @@ Public Class Frm_AccidentsAjoutModif
             ' bThisOne set.
             Txt_Feuille3.Focus()
 
-        ElseIf gActionAccidentsEnCours = 2 Then
+        ElseIf gActionAccidentsEnCours = gAjout Then
             'ajout d'un nouveau champ
             'on donne des valeurs par défaut à modifier!
             For Index = 0 To (NB_ChampsEditable - 1)
@@ -475,7 +475,7 @@ Public Class Frm_AccidentsAjoutModif
         End If
 
         'enregistre
-        If gActionAccidentsEnCours = 2 Then
+        If gActionAccidentsEnCours = gAjout Then
             RetQueryINSERTINTO()
             If bProvFrm_Main Then
                 ' Passes the new key to the calling list's refresh; an update passes 0 instead.
@@ -484,7 +484,7 @@ Public Class Frm_AccidentsAjoutModif
                 Frm_Personnel.RefreshDatagridAccidents(NoConducteurEnCours, False, False, False, False, 0, NouvNoSeq)
             End If
 
-        ElseIf gActionAccidentsEnCours = 1 Then
+        ElseIf gActionAccidentsEnCours = gModif Then
             RetQueryUPDATE()
             If bProvFrm_Main Then
                 Frm_Main.RefreshDatagridAccidents(NoVehiculeEnCours, True, False, False, False, 0, 0)
@@ -697,7 +697,7 @@ Public Class Frm_AccidentsAjoutModif
         AnnulationSave = gAnnulation
         gNoSeqEnCours = 0
 
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_AccidentsAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
         bProvFrm_AccidentsAjoutModif = False

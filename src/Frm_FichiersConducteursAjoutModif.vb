@@ -186,7 +186,7 @@ Public Class Frm_FichiersConducteursAjoutModif
         '   ------------    MODIFICATION EN COURS DE CE CONDUCTEUR (affichage)
         '   ----------------------------------------------------------------
 
-        If gActionFichiersConducteursEnCours = 1 Then ' 1 = En cours de modification d'un conducteur => ouvre la feuille d'ajout et pré-remplit tout avec les infos liées au conducteur
+        If gActionFichiersConducteursEnCours = gModif Then ' 1 = En cours de modification d'un conducteur => ouvre la feuille d'ajout et pré-remplit tout avec les infos liées au conducteur
 
             ' récupère le dataset
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Personnel.NoSeqEnCoursFichiersConducteurs, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
@@ -324,7 +324,7 @@ Public Class Frm_FichiersConducteursAjoutModif
             '   ------------    CREATION D'UN NOUVEAU CONDUCTEUR (affichage par defaut)
             '   ----------------------------------------------------------------
 
-        ElseIf gActionFichiersConducteursEnCours = 2 Then
+        ElseIf gActionFichiersConducteursEnCours = gAjout Then
 
             For i = 0 To NB_ChampsEditable - 1
 
@@ -502,14 +502,14 @@ Public Class Frm_FichiersConducteursAjoutModif
     ''' </summary>
     Public Sub Enregistrer()
 
-        If gActionFichiersConducteursEnCours = 2 Then
+        If gActionFichiersConducteursEnCours = gAjout Then
             RetQueryINSERTINTO()
             If bProvFrm_Personnel = True Then ' v 2.0.5  (rapatrié les 3 appels sur 3 lignes)
                 With Frm_Personnel
                     .RefreshDatagridFichiersConducteurs(NoConducteurEnCours, False, False, False, False, 0, NouvNoSeq) ' v 2.5.149
                 End With
             End If
-        ElseIf gActionFichiersConducteursEnCours = 1 Then ' modifie les données
+        ElseIf gActionFichiersConducteursEnCours = gModif Then ' modifie les données
             RetQueryUPDATE()
 
             If bProvFrm_Personnel = True Then ' v 2.0.5  (rapatrié les 3 appels sur 3 lignes)

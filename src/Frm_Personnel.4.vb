@@ -308,7 +308,7 @@ suite:
         ' gNoSeqEnCours 0 with gActionEnCours 2 asks the edit form to add a record. Modify uses
         ' action 1 with the current key.
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         Frm_PersonnelAjoutModif.ShowDialog()
     End Sub
 #End Region
@@ -335,7 +335,7 @@ suite:
         RemplirTabl_sTablSelectedRows()
 
         gNoSeqEnCours = NoSeqEnCours
-        gActionEnCours = 1
+        gActionEnCours = gModif
 
         ' Editing opens only when a record is shown. bProvFrm_Personnel is true only while the
         ' modal dialog is open.

@@ -573,7 +573,7 @@ Partial Public Class Frm_Personnel
 
         ' Sequence 0 with action 2 opens the file dialog in add mode for the current driver.
         gNoSeqFichiersConducteursEnCours = 0
-        gActionFichiersConducteursEnCours = 2 'ajouter
+        gActionFichiersConducteursEnCours = gAjout 'ajouter
 
         ' This flag is True only while the modal dialog is open; it is reset as soon as ShowDialog
         ' returns.

@@ -227,7 +227,7 @@ Partial Public Class Frm_Personnel
         RemplirTabl_sTablSelectedRowsFichiersConducteurs()
 
         gNoSeqFichiersConducteursEnCours = NoSeqEnCoursFichiersConducteurs
-        gActionFichiersConducteursEnCours = 1
+        gActionFichiersConducteursEnCours = gModif
 
         ' gActionFichiersConducteursEnCours = 1 marks an edit, as opposed to 2 for an add
         ' elsewhere. The dialog is only opened for a positive sequence number.
@@ -320,7 +320,7 @@ Partial Public Class Frm_Personnel
 
         'appel du Form frm_Accidents 
         gNoSeqAccidentsEnCours = 0
-        gActionAccidentsEnCours = 2
+        gActionAccidentsEnCours = gAjout
 
         bProvFrm_Personnel = True
         Frm_AccidentsAjoutModif.NoConducteurEnCours = NoSeqEnCours
@@ -637,7 +637,7 @@ Partial Public Class Frm_Personnel
         'appel du Form frm_Accidents
         gNoSeqAccidentsEnCours = NoSeqEnCoursAccidents
         ' Action 1 opens the dialog on the existing accident gNoSeqAccidentsEnCours.
-        gActionAccidentsEnCours = 1
+        gActionAccidentsEnCours = gModif
 
         If gNoSeqAccidentsEnCours > 0 Then
 
@@ -681,7 +681,7 @@ Partial Public Class Frm_Personnel
         ' Sequence 0 with action 2 asks the dialog for a new vehicle assignment, under the same
         ' driver and active checks as accidents.
         gNoSeqVehiculesConduitsEnCours = 0
-        gActionVehiculesConduitsEnCours = 2
+        gActionVehiculesConduitsEnCours = gAjout
 
         bProvFrm_Personnel = True
         Frm_VehiculesConduitsAjoutModif.NoConducteurEnCours = NoSeqEnCours

@@ -325,7 +325,7 @@ Partial Public Class Frm_Personnel
 
         gNoSeqVehiculesConduitsEnCours = NoSeqEnCoursVehiculesConduits
         ' The value 1 marks the dialog action as a modification.
-        gActionVehiculesConduitsEnCours = 1
+        gActionVehiculesConduitsEnCours = gModif
         If gNoSeqVehiculesConduitsEnCours > 0 Then
             ' The flag is set only while the modal dialog is open.
             bProvFrm_Personnel = True

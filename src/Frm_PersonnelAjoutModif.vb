@@ -138,7 +138,7 @@ Public Class Frm_PersonnelAjoutModif
     Public Sub LoadDataFeuille()
         'La procédure ci-dessous valable seulement si on remplit les cases TEXTE et NON une GRILLE
         'Chargement des données déjà existantes lorsque existantes :
-        If gActionEnCours = 1 Then
+        If gActionEnCours = gModif Then
             ' Which key is loaded depends on the screen that opened the form: the alerts form's
             ' pointer, gNoSeqEnCours for the alert grid, or the personnel grid's current row.
             If bProvFrm_Alertes Then
@@ -273,7 +273,7 @@ Public Class Frm_PersonnelAjoutModif
                     Next ComboBox
                 End If
             Next NoChampEditableEnCours
-        ElseIf gActionEnCours = 2 Then
+        ElseIf gActionEnCours = gAjout Then
             For NoChampEditableEnCours = 0 To NB_ChampsEditable - 1
                 For Each ComboBox In ComboBoxes
                     If ComboBox.Name = "ComboBox" & NoChampEditableEnCours.ToString Then
@@ -467,7 +467,7 @@ Public Class Frm_PersonnelAjoutModif
 
         ' gActionEnCours 2 inserts a new row and 1 updates the loaded one. Any other value saves
         ' nothing but still closes the form.
-        If gActionEnCours = 2 Then
+        If gActionEnCours = gAjout Then
             RetQueryINSERTINTO()
             ' When the form was opened from another add/edit form, the new person's key is handed
             ' back through gNoConducteurSelEnCours, and the personnel grid and alerts are left
@@ -480,7 +480,7 @@ Public Class Frm_PersonnelAjoutModif
                 Frm_Personnel.RefreshGrid(True, False, False, False, 0, Me.NouvNoSeq)
                 Call UpdateAlertes(0, Me.NouvNoSeq, True, True, True)
             End If
-        ElseIf gActionEnCours = 1 Then
+        ElseIf gActionEnCours = gModif Then
             RetQueryUPDATE()
             ' The flags are tested in this order, so only the first true one decides which alerts
             ' and grid are refreshed.

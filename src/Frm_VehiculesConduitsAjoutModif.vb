@@ -98,7 +98,7 @@ Public Class Frm_VehiculesConduitsAjoutModif
         Dim iValRadButtonUtilisateur As Integer
 
         'feuille en modification
-        If gActionVehiculesConduitsEnCours = 1 Then
+        If gActionVehiculesConduitsEnCours = gModif Then
             If bProvFrm_Main Then
                 'fill dataset with query select so it contains database values + exec query
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursVehiculesConduits, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
@@ -203,7 +203,7 @@ Public Class Frm_VehiculesConduitsAjoutModif
                     Next
                 End If
             Next i
-        ElseIf gActionVehiculesConduitsEnCours = 2 Then 'feuille en ajout
+        ElseIf gActionVehiculesConduitsEnCours = gAjout Then 'feuille en ajout
             For Each Txt In CasesTexte
                 If Txt.Name Like "Txt_Feuille*" Then
                     Txt.Text = ""
@@ -327,14 +327,14 @@ Public Class Frm_VehiculesConduitsAjoutModif
             End If
         End If
         'case ajout d'une nouvelle entree
-        If gActionVehiculesConduitsEnCours = 2 Then
+        If gActionVehiculesConduitsEnCours = gAjout Then
             RetQueryINSERTINTO()
             If bProvFrm_Main Then
                 Frm_Main.RefreshDatagridVehiculesConduits(NoVehiculeEnCours, False, False, False, False, 0, NouvNoSeq)
             ElseIf bProvFrm_Personnel Then
                 Frm_Personnel.RefreshDatagridVehiculesConduits(NoConducteurEnCours, False, False, False, False, 0, NouvNoSeq)
             End If
-        ElseIf gActionVehiculesConduitsEnCours = 1 Then 'case modif d'une entree deja existante
+        ElseIf gActionVehiculesConduitsEnCours = gModif Then 'case modif d'une entree deja existante
             RetQueryUPDATE()
             If bProvFrm_Main Then
                 Frm_Main.RefreshDatagridVehiculesConduits(NoVehiculeEnCours, True, False, False, False, 0, 0)
@@ -520,7 +520,7 @@ Public Class Frm_VehiculesConduitsAjoutModif
         NoSeq_Temp = gNoSeqEnCours
         Annulation_Temp = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         bProvFrm_VehiculesConduitsAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
