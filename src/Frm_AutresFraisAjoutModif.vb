@@ -109,7 +109,7 @@ Public Class Frm_AutresFraisAjoutModif
 
         Dim i As Integer, j As Integer, CaseChampEnCours As Boolean, NoOptionMiseEnForme As Integer
 
-        If gActionAutresFraisEnCours = 1 Then
+        If gActionAutresFraisEnCours = gModif Then
             If bProvFrm_Alertes Or bProvDGV_Alertes Then
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(gNoSeqAutresFraisEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             Else
@@ -221,7 +221,7 @@ Public Class Frm_AutresFraisAjoutModif
 
             Next
             Txt_Feuille4.Focus()
-        ElseIf gActionAutresFraisEnCours = 2 Then
+        ElseIf gActionAutresFraisEnCours = gAjout Then
             For i = 0 To NB_ChampsEditable - 1
 
                 For Each ComboBox In ComboBoxes
@@ -324,7 +324,7 @@ Public Class Frm_AutresFraisAjoutModif
         Else
             NoVehiculeEnCours = CType(ComboBox0.Items(ComboBox0.SelectedIndex), ValueDescriptionPair).Value
         End If
-        If gActionAutresFraisEnCours = 2 Then
+        If gActionAutresFraisEnCours = gAjout Then
             RetQueryINSERTINTO()
             If bProvFrm_Main Then
                 Frm_Main.RefreshDatagridAutresFrais(NoVehiculeEnCours, False, False, False, False, 0, NouvNoSeq)
@@ -332,7 +332,7 @@ Public Class Frm_AutresFraisAjoutModif
                 Frm_AutresFraisListeGlobale.RefreshDatagridAutresFrais(False, False, False, False, 0, NouvNoSeq)
             End If
             UpdateAjoutReleveOdo(gActionAutresFraisEnCours, "AF", NouvNoSeq, DateTimePicker1.Value, CLng(ConvertNombreValide(Txt_Feuille7.Text)), NoVehiculeEnCours)
-        ElseIf gActionAutresFraisEnCours = 1 Then
+        ElseIf gActionAutresFraisEnCours = gModif Then
             RetQueryUPDATE()
             If bProvFrm_Main Then
                 Frm_Main.RefreshDatagridAutresFrais(NoVehiculeEnCours, True, False, False, False, 0, 0)
@@ -455,7 +455,7 @@ Public Class Frm_AutresFraisAjoutModif
                                 For j = 0 To NB_ComboBox - 1
                                     If sChampsComboBox(j, 1) = i Then
                                         sListeRequete = "SELECT " & sChampsComboBox(j, 0) & " FROM " & sTableComboBox(j, 0)
-                                        If gActionAutresFraisEnCours = 2 Then
+                                        If gActionAutresFraisEnCours = gAjout Then
                                             If sTableComboBox(j, 0) = "Vehicules" Then
                                                 sListeRequete = sListeRequete & " WHERE veInactif = 0"
                                             End If
@@ -545,7 +545,7 @@ Public Class Frm_AutresFraisAjoutModif
         TempNoSeqEnCours = gNoSeqEnCours
         TempAnnulation = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_AutresFraisAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
         bProvFrm_AutresFraisAjoutModif = False
@@ -554,7 +554,7 @@ Public Class Frm_AutresFraisAjoutModif
         If gbOKPressed Then
             ComboBox3.Items.Clear()
             sListeRequete = "SELECT " & sChampsComboBox(2, 0) & " FROM " & sTableComboBox(2, 0)
-            If gActionAutresFraisEnCours = 2 Then sListeRequete = sListeRequete & " WHERE coInactif = 0"
+            If gActionAutresFraisEnCours = gAjout Then sListeRequete = sListeRequete & " WHERE coInactif = 0"
             sListeRequete = sListeRequete & AjoutOrderByComboBox(sTableComboBox(2, 0))
             ComboBox3.Items.Add(New ValueDescriptionPair(0, "N/D"))
             ComboBox3.SelectedIndex = 0
@@ -584,7 +584,7 @@ Public Class Frm_AutresFraisAjoutModif
         TempNoSeqEnCours = gNoSeqEnCours
         TempAnnulation = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_PleinsEssenceAjoutModif = True
         Frm_FournisseursAjoutModif.ShowDialog()
         bProvFrm_PleinsEssenceAjoutModif = False

@@ -111,7 +111,7 @@ Public Class Frm_AutresFraisListeGlobale
             RemplirTabl_sTablSelectedRowsAutresFrais()
             gNoSeqAutresFraisEnCours = NoSeqEnCoursAutresFrais
             ' 1 means modify and 2 means add, as read by Frm_AutresFraisAjoutModif.
-            gActionAutresFraisEnCours = 1 'Action Modifier
+            gActionAutresFraisEnCours = gModif 'Action Modifier
             If gNoSeqAutresFraisEnCours > 0 Then
                 ' The flag is True only while the dialog is open from this list.
                 bProvFrm_AutresFraisListeGlobale = True
@@ -163,7 +163,7 @@ Public Class Frm_AutresFraisListeGlobale
 
     Public Sub AjouterAutresFrais()
         gNoSeqAutresFraisEnCours = 0
-        gActionAutresFraisEnCours = 2 'Action Ajouter
+        gActionAutresFraisEnCours = gAjout 'Action Ajouter
         bProvFrm_AutresFraisListeGlobale = True
         Frm_AutresFraisAjoutModif.ShowDialog()
         bProvFrm_AutresFraisListeGlobale = False

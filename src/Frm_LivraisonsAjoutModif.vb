@@ -164,7 +164,7 @@ Public Class Frm_LivraisonsAjoutModif
         Dim NoRadioButtonSel As Integer
 
         'En mode Modification
-        If gActionLivraisonsEnCours = 1 Then
+        If gActionLivraisonsEnCours = gModif Then
             'Lecture base de données
             Call LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursLivraisons, _
                                                     NB_ChampsEditable, sChampsEditable, _
@@ -297,7 +297,7 @@ SuiteFillComboBox:
 SuiteCasesTextePourcentage:
             Next
 
-        ElseIf gActionLivraisonsEnCours = 2 Then
+        ElseIf gActionLivraisonsEnCours = gAjout Then
             For NoColChamp = 0 To NB_ChampsEditable - 1
                 'Controle type ComboBox
                 For Each ComboBox In ComboBoxes
@@ -494,13 +494,13 @@ SuiteCasesTextePourcentage:
         ' the fill.
         NoVehiculeEnCours = CInt(CType(ComboBox0.Items.Item(ComboBox0.SelectedIndex), ValueDescriptionPair).Value)
 
-        If gActionLivraisonsEnCours = 2 Then
+        If gActionLivraisonsEnCours = gAjout Then
             RetQueryINSERTINTO()
             ' The key of the saved row is passed along with the vehicle when the main list is
             ' refreshed.
             Frm_Main.RefreshDatagridLivraisons(NoVehiculeEnCours, False, False, False, False, 0, NouvNoSeq)
         Else
-            If gActionLivraisonsEnCours = 1 Then
+            If gActionLivraisonsEnCours = gModif Then
                 RetQueryUPDATE()
                 Frm_Main.RefreshDatagridLivraisons(NoVehiculeEnCours, False, False, False, False, 0, CInt(gNoSeqLivraisonsEnCours))
             End If
@@ -663,7 +663,7 @@ SuiteCasesTextePourcentage:
                                         ' Inactive vehicles and drivers are hidden only when
                                         ' adding; when editing, the full list is loaded so a
                                         ' stored inactive one can still be matched and shown.
-                                        If gActionLivraisonsEnCours = 2 Then
+                                        If gActionLivraisonsEnCours = gAjout Then
                                             If sTableComboBox(n2, 0) = "Vehicules" Then
                                                 sLocal = sLocal & " WHERE veInactif = 0"
                                             End If
@@ -771,7 +771,7 @@ SuiteCasesTextePourcentage:
         SaveAnnulation = gAnnulation
 
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         ' The flag is set only while the dialog is open.
         bProvFrm_LivraisonsAjoutModif = True
@@ -786,7 +786,7 @@ SuiteCasesTextePourcentage:
         If gbOKPressed = True Then
             ComboBox1.Items.Clear()
             sLocal = "SELECT " + sChampsComboBox(1, 0) & " FROM " + sTableComboBox(1, 0)
-            If gActionLivraisonsEnCours = 2 Then sLocal = sLocal & " WHERE coInactif = 0"
+            If gActionLivraisonsEnCours = gAjout Then sLocal = sLocal & " WHERE coInactif = 0"
             sLocal = sLocal & AjoutOrderByComboBox(sTableComboBox(1, 0))
 
             'Ajout valeur vide
@@ -852,7 +852,7 @@ SuiteCasesTextePourcentage:
         SaveAnnulation = gAnnulation
 
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         bProvFrm_LivraisonsAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
@@ -865,7 +865,7 @@ SuiteCasesTextePourcentage:
         If gbOKPressed = True Then
             ComboBox2.Items.Clear()
             sLocal = "SELECT " + sChampsComboBox(2, 0) & " FROM " + sTableComboBox(2, 0)
-            If gActionLivraisonsEnCours = 2 Then sLocal = sLocal & " WHERE coInactif = 0"
+            If gActionLivraisonsEnCours = gAjout Then sLocal = sLocal & " WHERE coInactif = 0"
             sLocal = sLocal & AjoutOrderByComboBox(sTableComboBox(2, 0))
 
             'Ajout valeur vide
@@ -927,7 +927,7 @@ SuiteCasesTextePourcentage:
         SaveAnnulation = gAnnulation
 
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         bProvFrm_LivraisonsAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
@@ -940,7 +940,7 @@ SuiteCasesTextePourcentage:
         If gbOKPressed = True Then
             ComboBox3.Items.Clear()
             sLocal = "SELECT " + sChampsComboBox(3, 0) & " FROM " + sTableComboBox(3, 0)
-            If gActionLivraisonsEnCours = 2 Then sLocal = sLocal & " WHERE coInactif = 0"
+            If gActionLivraisonsEnCours = gAjout Then sLocal = sLocal & " WHERE coInactif = 0"
             sLocal = sLocal & AjoutOrderByComboBox(sTableComboBox(3, 0))
 
             'Ajout valeur vide
@@ -1002,7 +1002,7 @@ SuiteCasesTextePourcentage:
         SaveAnnulation = gAnnulation
 
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
 
         bProvFrm_LivraisonsAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
@@ -1015,7 +1015,7 @@ SuiteCasesTextePourcentage:
         If gbOKPressed = True Then
             ComboBox4.Items.Clear()
             sLocal = "SELECT " + sChampsComboBox(4, 0) & " FROM " + sTableComboBox(4, 0)
-            If gActionLivraisonsEnCours = 2 Then sLocal = sLocal & " WHERE coInactif = 0"
+            If gActionLivraisonsEnCours = gAjout Then sLocal = sLocal & " WHERE coInactif = 0"
             sLocal = sLocal & AjoutOrderByComboBox(sTableComboBox(4, 0))
 
             'Ajout valeur vide

@@ -279,7 +279,7 @@ Public Class Frm_PaiementAjoutModif
         Dim RadioButtonCounter As Integer
         Dim bFocusToThisField As Boolean
 
-        If gActionPaiementEnCours = 1 Then
+        If gActionPaiementEnCours = gModif Then
             ' ACTIONS SI ON N'EST PAS EN MODE AJOUT
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursPaiement, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef))
             ' Remplir le formulaire avec les valeurs en cours
@@ -404,7 +404,7 @@ Public Class Frm_PaiementAjoutModif
 
             Next
 
-        ElseIf gActionPaiementEnCours = 2 Then
+        ElseIf gActionPaiementEnCours = gAjout Then
             ' ICI ON SAIT QUE L'ON EST EN MODE AJOUT ET QUE NOTRE FORMULAIRE DOIT ÊTRE VIDE,
             ' VOIRE INITIALISÉ AVEC UNE VALEUR SPÉCIFIÉE
 
@@ -545,12 +545,12 @@ Public Class Frm_PaiementAjoutModif
         'On construise la query instert into ou update
 
         'Donc, premièrement on vérifie si l'on est dans le mode ajout ou modif
-        If gActionPaiementEnCours = 2 Then
+        If gActionPaiementEnCours = gAjout Then
             RetQueryINSERTINTO()
             'Rafraichir la fiche de la via vue qu'on a changé quelque chose dans le DBase
             Frm_Main.RefreshDatagridPaiements(Frm_Main.NoSeqEnCours, False, False, False, False, 0, NouvNoSeq)
 
-        ElseIf gActionPaiementEnCours = 1 Then
+        ElseIf gActionPaiementEnCours = gModif Then
 
             RetQueryUPDATE()
             'Rafraichir la fiche de la via vue qu'on a changé quelque chose dans le DBase

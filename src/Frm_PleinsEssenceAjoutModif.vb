@@ -130,7 +130,7 @@ Public Class Frm_PleinsEssenceAjoutModif
         Dim i, j As Integer, bMoveFocus As Boolean
         Dim iProv As Integer
 
-        If gActionPleinsEssenceEnCours = 1 Then
+        If gActionPleinsEssenceEnCours = gModif Then
             If bProvFrm_PleinsEssenceListeGlobale Then
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_PleinsEssenceListeGlobale.NoSeqEnCoursPleinsEssence, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             Else
@@ -250,7 +250,7 @@ Public Class Frm_PleinsEssenceAjoutModif
                 End If
             Next i
 
-        ElseIf gActionPleinsEssenceEnCours = 2 Then
+        ElseIf gActionPleinsEssenceEnCours = gAjout Then
             For i = 0 To NB_ChampsEditable - 1
                 'Pour Combobox
                 For Each ComboBox In ComboBoxes
@@ -398,7 +398,7 @@ Public Class Frm_PleinsEssenceAjoutModif
         'en cas de bogue suite à la sélection d'un véhicule dans l'écran principal.
         NoVehiculeEnCours = CType(ComboBox0.Items.Item(ComboBox0.SelectedIndex), ValueDescriptionPair).Value
 
-        If gActionPleinsEssenceEnCours = 2 Then
+        If gActionPleinsEssenceEnCours = gAjout Then
             'Si 139 = 0, demander
             If CDbl(ConvertNombreValide(Txt_Feuille8.Text)) > 0 Then
                 If g139NePlusDemanderOdoPE = 0 Then
@@ -432,7 +432,7 @@ Public Class Frm_PleinsEssenceAjoutModif
                 UpdateAjoutReleveOdo(gActionPleinsEssenceEnCours, "PE", NouvNoSeq, DateTimePicker4.Value, CLng(ConvertNombreValide(Txt_Feuille8.Text)), NoVehiculeEnCours)
             End If
 
-        ElseIf gActionPleinsEssenceEnCours = 1 Then
+        ElseIf gActionPleinsEssenceEnCours = gModif Then
             ' And binds tighter than Or, so this is true only when the start reading is positive
             ' and differs from the one loaded. Example: loaded 15200, entered 15300 gives an
             ' update; loaded 0, entered 0 gives none.
@@ -508,7 +508,7 @@ Public Class Frm_PleinsEssenceAjoutModif
     Public Sub RefreshLblUnitDist()
         Lbl_UniteDist.Text = RetStrLongTypeOdometre(CInt(CType(ComboBox0.Items.Item(ComboBox0.SelectedIndex), ValueDescriptionPair).Value))
         Lbl_UniteDist2.Text = Lbl_UniteDist.Text
-        If gActionPleinsEssenceEnCours = 2 And bProvFrm_PleinsEssenceListeGlobale = True Then
+        If gActionPleinsEssenceEnCours = gAjout And bProvFrm_PleinsEssenceListeGlobale = True Then
             ' From the global list, the start odometer defaults to the last reading of the newly
             ' chosen vehicle. From Frm_Main it comes from the defaults built at load.
             Txt_Feuille8.Text = LastOdometerReading(CInt(CType(ComboBox0.Items.Item(ComboBox0.SelectedIndex), ValueDescriptionPair).Value), 1).ToString
@@ -669,14 +669,14 @@ Public Class Frm_PleinsEssenceAjoutModif
                                     If sChampsComboBox(j, 1) = i Then
                                         If j = 2 And CheckBoxFourn.Checked Then
                                             sQuery = "SELECT " & sChampsComboBox(j, 0) & " FROM " & sTableComboBox(j, 0) & " JOIN SF_CategorieFournisseur ON scfNoSeq = foType WHERE scfNonSupprimable = 1"
-                                            If gActionPleinsEssenceEnCours = 2 Then
+                                            If gActionPleinsEssenceEnCours = gAjout Then
                                                 If sTableComboBox(j, 0) = "Vehicules" Then
                                                     sQuery = sQuery & " AND veInactif = 0"
                                                 End If
                                             End If
                                         ElseIf j = 3 And CheckBoxCond.Checked Then
                                             sQuery = "SELECT " & sChampsComboBox(j, 0) & " FROM " & sTableComboBox(j, 0) & " WHERE coIsConducteur = 1"
-                                            If gActionPleinsEssenceEnCours = 2 Then
+                                            If gActionPleinsEssenceEnCours = gAjout Then
                                                 If sTableComboBox(j, 0) = "Conducteurs" Then
                                                     sQuery = sQuery & " AND coInactif = 0"
                                                 End If
@@ -687,7 +687,7 @@ Public Class Frm_PleinsEssenceAjoutModif
                                             ' out. In edit mode all rows are listed, so a record
                                             ' that points to an inactive one still finds its
                                             ' entry.
-                                            If gActionPleinsEssenceEnCours = 2 Then
+                                            If gActionPleinsEssenceEnCours = gAjout Then
                                                 If sTableComboBox(j, 0) = "Vehicules" Then
                                                     sQuery = sQuery & " WHERE veInactif = 0"
                                                 End If
@@ -724,7 +724,7 @@ Public Class Frm_PleinsEssenceAjoutModif
 
         End If
 
-        If gActionPleinsEssenceEnCours = 1 Then
+        If gActionPleinsEssenceEnCours = gModif Then
             ' The start reading as loaded, compared at save to tell whether it was changed.
             lMemOdoDebutModif = CLng(ConvertNombreValide(Txt_Feuille8.Text))
         End If
@@ -931,7 +931,7 @@ Public Class Frm_PleinsEssenceAjoutModif
         NoSeqProv = gNoSeqEnCours
         AnnulProv = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_PleinsEssenceAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
         bProvFrm_PleinsEssenceAjoutModif = False
@@ -941,10 +941,10 @@ Public Class Frm_PleinsEssenceAjoutModif
             ComboBox5.Items.Clear()
             If CheckBoxCond.Checked Then
                 Feuille = "SELECT " & sChampsComboBox(3, 0) & " FROM " & sTableComboBox(3, 0) & " WHERE coIsConducteur = 1"
-                If gActionPleinsEssenceEnCours = 2 Then Feuille = Feuille & " AND coInactif = 0"
+                If gActionPleinsEssenceEnCours = gAjout Then Feuille = Feuille & " AND coInactif = 0"
             Else
                 Feuille = "SELECT " & sChampsComboBox(3, 0) & " FROM " & sTableComboBox(3, 0)
-                If gActionPleinsEssenceEnCours = 2 Then Feuille = Feuille & " WHERE coInactif = 0"
+                If gActionPleinsEssenceEnCours = gAjout Then Feuille = Feuille & " WHERE coInactif = 0"
             End If
             Feuille = Feuille & AjoutOrderByComboBox(sTableComboBox(3, 0))
             ComboBox5.Items.Add(New ValueDescriptionPair(0, MLString.ml_string(631, "N/D")))
@@ -1017,7 +1017,7 @@ Public Class Frm_PleinsEssenceAjoutModif
         NoSeqProv = gNoSeqEnCours
         AnnulProv = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_PleinsEssenceAjoutModif = True
         Frm_FournisseursAjoutModif.ShowDialog()
         bProvFrm_PleinsEssenceAjoutModif = False

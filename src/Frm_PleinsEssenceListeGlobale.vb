@@ -161,7 +161,7 @@ Public Class Frm_PleinsEssenceListeGlobale
         'Empêche d'autre instance de l'app. de modifier la valeur du no. seq.
         RemplirTabl_sTablSelectedRowsPleinsEssence()
         gNoSeqPleinsEssenceEnCours = NoSeqEnCoursPleinsEssence
-        gActionPleinsEssenceEnCours = 1 'Modification
+        gActionPleinsEssenceEnCours = gModif 'Modification
         ''*************
 
         If gNoSeqPleinsEssenceEnCours > 0 Then
@@ -252,7 +252,7 @@ Public Class Frm_PleinsEssenceListeGlobale
         '************** 08/10/2007
         'Empêche d'autre instance de l'app. de modifier la valeur du no. seq.
         gNoSeqPleinsEssenceEnCours = 0
-        gActionPleinsEssenceEnCours = 2 'Ajout
+        gActionPleinsEssenceEnCours = gAjout 'Ajout
         '*********
 
         bProvFrm_PleinsEssenceListeGlobale = True

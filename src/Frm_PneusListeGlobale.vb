@@ -134,7 +134,7 @@ Public Class Frm_PneusListeGlobale
         'Passage de paramètres
         gNoSeqPneusEnCours = NoSeqEnCoursPneus
         ' 1 marks an edit. AjouterPneus uses 2 for an add and passes 0 as the record number.
-        gActionPneusEnCours = 1
+        gActionPneusEnCours = gModif
 
         If gNoSeqPneusEnCours > 0 Then
             'TP 2981
@@ -198,7 +198,7 @@ Public Class Frm_PneusListeGlobale
     Public Sub AjouterPneus()
 
         gNoSeqPneusEnCours = 0
-        gActionPneusEnCours = 2
+        gActionPneusEnCours = gAjout
 
         'Ajout TP 2981
         bProvFrm_PneusListeGlobale = True

@@ -145,7 +145,7 @@ Public Class Frm_ReleveOdometreAjoutModif
         Dim bModifChamp As Boolean
         Dim ReponseNumerique As Integer
 
-        If gActionReleveOdometreEnCours = 1 Then 'Cas de modif
+        If gActionReleveOdometreEnCours = gModif Then 'Cas de modif
 
             'Chargement du lecteur
             If bProvFrm_Alertes Or bProvDGV_Alertes Then
@@ -250,7 +250,7 @@ Public Class Frm_ReleveOdometreAjoutModif
                 End If
             Next P
 
-        ElseIf gActionReleveOdometreEnCours = 2 Then 'Cas d'ajout
+        ElseIf gActionReleveOdometreEnCours = gAjout Then 'Cas d'ajout
 
             For P = 0 To NB_ChampsEditable - 1
                 For Each ComboBox In ComboBoxes 'Menu dropdown
@@ -381,7 +381,7 @@ Public Class Frm_ReleveOdometreAjoutModif
 
         NoVehiculeEnCours = CInt(CType(ComboBox0.Items(ComboBox0.SelectedIndex), ValueDescriptionPair).Value)
 
-        If gActionReleveOdometreEnCours = 2 Then 'Cas d'ajout
+        If gActionReleveOdometreEnCours = gAjout Then 'Cas d'ajout
             RetQueryINSERTINTO()
             If bProvFrm_Main Then
                 SetValOdometreIncoherent(Frm_Main.NoSeqEnCours)
@@ -389,7 +389,7 @@ Public Class Frm_ReleveOdometreAjoutModif
             End If
             UpdateAlertes(NoVehiculeEnCours, 0, True, False, False)
 
-        ElseIf gActionReleveOdometreEnCours = 1 Then 'Cas de modif
+        ElseIf gActionReleveOdometreEnCours = gModif Then 'Cas de modif
             RetQueryUPDATE()
             If bProvFrm_Alertes Then
                 SetValOdometreIncoherent(Frm_Alertes.lNoVehicule)
@@ -520,7 +520,7 @@ Public Class Frm_ReleveOdometreAjoutModif
                                 For S = 0 To NB_ComboBox - 1
                                     If CDbl(sChampsComboBox(S, 1)) = F Then
                                         S_Requete = "SELECT " & sChampsComboBox(S, 0) & " FROM " & sTableComboBox(S, 0)
-                                        If gActionReleveOdometreEnCours = 2 Then
+                                        If gActionReleveOdometreEnCours = gAjout Then
                                             'Cas d'ajout
                                             If sTableComboBox(S, 0) = "Vehicules" Then S_Requete &= " WHERE veInactif = 0"
                                             If sTableComboBox(S, 0) = "Conducteurs" Then S_Requete &= " WHERE coInactif = 0"

@@ -155,7 +155,7 @@ Public Class Frm_RevenusAjoutModif
         Dim iValeurRadioButton As Integer
 
 
-        If gActionRevenusEnCours = 1 Then
+        If gActionRevenusEnCours = gModif Then
 
             If bProvFrm_RevenusListeGlobale = True Then
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_RevenusListeGlobale.NoSeqEnCoursRevenus, NB_ChampsEditable, sChampsEditable, Me.sTable, Me.sChampsRef), Nothing)
@@ -296,7 +296,7 @@ Public Class Frm_RevenusAjoutModif
             End If
 
 
-        ElseIf gActionRevenusEnCours = 2 Then
+        ElseIf gActionRevenusEnCours = gAjout Then
 
             For i = 0 To 16
 
@@ -474,7 +474,7 @@ Public Class Frm_RevenusAjoutModif
         NoVehiculeEnCours = CType(ComboBox0.Items(ComboBox0.SelectedIndex), ValueDescriptionPair).Value
 
 
-        If gActionRevenusEnCours = 2 Then
+        If gActionRevenusEnCours = gAjout Then
 
             RetQueryINSERTINTO()
             If bProvFrm_Main = True Then
@@ -490,7 +490,7 @@ Public Class Frm_RevenusAjoutModif
             End If
 
 
-        ElseIf gActionRevenusEnCours = 1 Then
+        ElseIf gActionRevenusEnCours = gModif Then
 
             RetQueryUPDATE()
             If bProvFrm_Main = True Then
@@ -527,7 +527,7 @@ Public Class Frm_RevenusAjoutModif
         Lbl_UniteDist.Text = RetStrLongTypeOdometre(CType(ComboBox0.Items(ComboBox0.SelectedIndex), ValueDescriptionPair).Value)
         Lbl_UniteDist2.Text = Lbl_UniteDist.Text
 
-        If gActionRevenusEnCours = 2 And bProvFrm_RevenusListeGlobale = True Then
+        If gActionRevenusEnCours = gAjout And bProvFrm_RevenusListeGlobale = True Then
             Txt_Feuille4.Text = LastOdometerReading(CType(ComboBox0.Items(ComboBox0.SelectedIndex), ValueDescriptionPair).Value, 1).ToString()
         End If
 
@@ -674,7 +674,7 @@ Public Class Frm_RevenusAjoutModif
                                 For K = 0 To NB_ComboBox - 1
                                     If sChampsComboBox(K, 1) = i Then
                                         sValFinal = "SELECT " & sChampsComboBox(K, 0) & " FROM " & sTableComboBox(K, 0)
-                                        If gActionRevenusEnCours = 2 AndAlso sTableComboBox(K, 0) = "Vehicules" Then
+                                        If gActionRevenusEnCours = gAjout AndAlso sTableComboBox(K, 0) = "Vehicules" Then
                                             sValFinal &= " WHERE veInactif = 0"
                                         End If
                                         sValFinal &= AjoutOrderByComboBox(sTableComboBox(K, 0))
@@ -750,7 +750,7 @@ Public Class Frm_RevenusAjoutModif
 
         End If
 
-        If gActionRevenusEnCours = 1 Then
+        If gActionRevenusEnCours = gModif Then
             lMemOdoDebutModif = ConvertNombreValide(Txt_Feuille4.Text)
         End If
 
@@ -791,7 +791,7 @@ Public Class Frm_RevenusAjoutModif
         bAnnulationMem = gAnnulation
 
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_RevenusAjoutModif = True
 
         Frm_ClientsAjoutModif.ShowDialog()

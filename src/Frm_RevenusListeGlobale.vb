@@ -97,7 +97,7 @@ Public Class Frm_RevenusListeGlobale
 
         RemplirTabl_sTablSelectedRowsRevenus()
         gNoSeqRevenusEnCours = NoSeqEnCoursRevenus
-        gActionRevenusEnCours = 1
+        gActionRevenusEnCours = gModif
 
         If gNoSeqRevenusEnCours > 0 Then
             bProvFrm_RevenusListeGlobale = True
@@ -181,7 +181,7 @@ Public Class Frm_RevenusListeGlobale
     Public Sub AjouterRevenus()
 
         gNoSeqRevenusEnCours = 0
-        gActionRevenusEnCours = 2
+        gActionRevenusEnCours = gAjout
 
         bProvFrm_RevenusListeGlobale = True
         Frm_RevenusAjoutModif.ShowDialog()
