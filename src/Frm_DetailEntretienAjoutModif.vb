@@ -125,7 +125,7 @@ Public Class Frm_DetailEntretienAjoutModif
 
         Dim Nombre0 As Integer
 
-        If gActionDetailEntretienEnCours = 1 Then
+        If gActionDetailEntretienEnCours = gModif Then
 
             'CAS FEUILLE CONTENU DU DETAIL DES PANNES
             If bProvModifDetailPannes Then
@@ -264,7 +264,7 @@ Public Class Frm_DetailEntretienAjoutModif
             Next i
 
             'CAS AJOUT, ON MET LES VALEURS PAR DÉFAUT POUR CHAQUE CHAMP EDITABLE
-        ElseIf gActionDetailEntretienEnCours = 2 Then
+        ElseIf gActionDetailEntretienEnCours = gAjout Then
             'Changement de text box
             For i = 0 To NB_ChampsEditable - 1
 
@@ -538,7 +538,7 @@ Public Class Frm_DetailEntretienAjoutModif
 
         End If
 
-        If gActionDetailEntretienEnCours = 2 Then
+        If gActionDetailEntretienEnCours = gAjout Then
             UpdCoutUn()
         End If
 
@@ -547,7 +547,7 @@ Public Class Frm_DetailEntretienAjoutModif
     Public Sub Enregistrer()
 
         Dim NoSeqPieceOuMat As Integer = 0
-        If gActionDetailEntretienEnCours = 2 Then
+        If gActionDetailEntretienEnCours = gAjout Then
             If RadioButton10_1.Checked Then
                 If Not isPieceSel(ComboBox0) Then
                     MsgBox(ml_string(2249, "Vous devez sélectionner une pièce!"))
@@ -593,7 +593,7 @@ Public Class Frm_DetailEntretienAjoutModif
                 Frm_Main.RefreshDatagridDetailEntretien(Frm_Main.NoSeqEnCoursEntretien, False, False, False, False, 0, NouvNoSeq)
             End If
 
-        ElseIf gActionDetailEntretienEnCours = 1 Then
+        ElseIf gActionDetailEntretienEnCours = gModif Then
             If RadioButton10_1.Checked Then
                 If Not isPieceSel(ComboBox0) Then
                     MsgBox(ml_string(2249, "Vous devez sélectionner une pièce!"))
@@ -939,7 +939,7 @@ Public Class Frm_DetailEntretienAjoutModif
             NoSeqEnCoursTempo = gNoSeqEnCours
             ModeVisuTempo = gAnnulation
             gNoSeqEnCours = 0
-            gActionEnCours = 2
+            gActionEnCours = gAjout
             If RadioButton10_1.Checked = True Then
                 bProvModifPieceOuMateriel = 1
             Else
@@ -1007,7 +1007,7 @@ Public Class Frm_DetailEntretienAjoutModif
             NoSeqEnCoursTempo = gNoSeqEnCours
             ModeVisuTempo = gAnnulation
             gNoSeqEnCours = 0
-            gActionEnCours = 2
+            gActionEnCours = gAjout
             bProvFrm_VehiculesAjoutModif = True
             Frm_PersonnelAjoutModif.ShowDialog()
             bProvFrm_VehiculesAjoutModif = False

@@ -94,7 +94,7 @@ Public Class Frm_EntretienAjoutModif
         Dim j As Integer
         Dim IsTrouve As Boolean
 
-        If gActionEntretienEnCours = 1 Then  'modification
+        If gActionEntretienEnCours = gModif Then  'modification
             If bProvFrm_EntretiensEffectuesListeGlobale Then
                 NoSelEnregEnCours = Frm_EntretiensEffectuesListeGlobale.NoSeqEnCoursEntretien
             Else
@@ -198,7 +198,7 @@ Public Class Frm_EntretienAjoutModif
             Next
             Txt_Prix.Enabled = False
             Txt_Prix.Text = String.Format("{0:c}", CDec(RetUneValeurDBase("SUM(deCoutUn * deQte)", "DetailEntretiens", "WHERE deLieAUnePanne = 0 AND deLieAUnWorkOrder = 0 AND deNoEntretien = " & NoSelEnregEnCours.ToString, "DOUBLE")))
-        ElseIf gActionEntretienEnCours = 2 Then 'ajout
+        ElseIf gActionEntretienEnCours = gAjout Then 'ajout
             For Each Txt In CasesTexte
                 If Txt.Name Like "Txt_Feuille*" Then 'initialise toutes les cases de texte (ne fais qu'un blanking)
                     Txt.Text = ""
@@ -294,7 +294,7 @@ Public Class Frm_EntretienAjoutModif
         End If
 
         NoVehiculeEnCours = DirectCast(ComboBox7.Items(ComboBox7.SelectedIndex), ValueDescriptionPair).Value
-        If gActionEntretienEnCours = 2 Then 'ajout
+        If gActionEntretienEnCours = gAjout Then 'ajout
             RetQueryINSERTINTO()
             If CDec(ConvertNombreValide(Txt_Prix.Text)) > 0 Then
                 ExecuteQuery("INSERT INTO DetailEntretiens (deLieAUnePanne, deNoEntretien, deNoPiece, deNoTechnicien, deQte, deCoutUn, deNote, deDescrAutres, dePieceGarantie, deRefGarantie, DEDATEEXPIRATIONGARANTIE, deTypeFrais) VALUES(0, " & NouvNoSeq.ToString & ", 0, 0, 1.00, " & FormatValMoneyDBase(Txt_Prix.Text) & ", '', '', 0, '', " & FormatDateDBase(Today.Date) & ", 3)")
@@ -305,7 +305,7 @@ Public Class Frm_EntretienAjoutModif
                 Frm_EntretiensEffectuesListeGlobale.RefreshDatagridEntretien(False, , , , , NouvNoSeq)
             End If
             UpdateAjoutReleveOdo(gActionEntretienEnCours, "RE", NouvNoSeq, DateTimePicker0.Value, ConvertNombreValide(Txt_Feuille5.Text), NoVehiculeEnCours)
-        ElseIf gActionEntretienEnCours = 1 Then 'modif
+        ElseIf gActionEntretienEnCours = gModif Then 'modif
             RetQueryUPDATE()
             If bProvFrm_Main Then
                 Frm_Main.RefreshDatagridEntretien(NoVehiculeEnCours, True)
@@ -398,7 +398,7 @@ Public Class Frm_EntretienAjoutModif
                                 For j = 0 To NB_ComboBox - 1
                                     If sChampsComboBox(j, 1) = i Then
                                         SqlQuery = "SELECT " + sChampsComboBox(j, 0) + " FROM " + sTableComboBox(j, 0)
-                                        If gActionEntretienEnCours = 2 Then
+                                        If gActionEntretienEnCours = gAjout Then
                                             If sTableComboBox(j, 0) = "Vehicules" Then
                                                 SqlQuery = SqlQuery + " WHERE veInactif = 0"
                                             End If
@@ -508,7 +508,7 @@ Public Class Frm_EntretienAjoutModif
         AnnulationSauv = gAnnulation
 
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_VehiculesAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
         bProvFrm_VehiculesAjoutModif = False
@@ -518,7 +518,7 @@ Public Class Frm_EntretienAjoutModif
         If gbOKPressed Then
             ComboBox1.Items.Clear()
             SqlQuery = "SELECT " + sChampsComboBox(0, 0) + " FROM " + sTableComboBox(0, 0)
-            If gActionEntretienEnCours = 2 Then
+            If gActionEntretienEnCours = gAjout Then
                 SqlQuery = SqlQuery + " WHERE coInactif = 0 AND coIsTechnicien = 1"
             Else
                 SqlQuery = SqlQuery + " WHERE coIsTechnicien = 1"
@@ -554,7 +554,7 @@ Public Class Frm_EntretienAjoutModif
         AnnulationSauv = gAnnulation
 
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         bProvFrm_VehiculesAjoutModif = True
         Frm_FournisseursAjoutModif.ShowDialog()
         bProvFrm_VehiculesAjoutModif = False

@@ -174,7 +174,7 @@ Public Class Frm_EntretienEffectue
         Dim provgNoSeqEnCours As Long = gNoSeqEnCours
         Dim provgAnnulation As Boolean = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2 'Ajout d'un enregistrement
+        gActionEnCours = gAjout 'Ajout d'un enregistrement
         bProvFrm_VehiculesAjoutModif = True
         Frm_FournisseursAjoutModif.ShowDialog()
         bProvFrm_VehiculesAjoutModif = False
@@ -246,7 +246,7 @@ Public Class Frm_EntretienEffectue
         Dim provgNoSeqEnCours As Long = gNoSeqEnCours
         Dim provgAnnulation As Boolean = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2 'Ajout d'un enregistrement
+        gActionEnCours = gAjout 'Ajout d'un enregistrement
         bProvFrm_VehiculesAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
         bProvFrm_VehiculesAjoutModif = False

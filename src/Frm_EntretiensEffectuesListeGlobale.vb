@@ -143,7 +143,7 @@ Public Class Frm_EntretiensEffectuesListeGlobale
         Else
             RemplirTabl_sTablSelectedRowsEntretien()
             gNoSeqEntretienEnCours = NoSeqEnCoursEntretien
-            gActionEntretienEnCours = 1
+            gActionEntretienEnCours = gModif
             If gNoSeqEntretienEnCours > 0 Then
                 bProvFrm_EntretiensEffectuesListeGlobale = True
                 Frm_EntretienAjoutModif.ShowDialog()
@@ -253,7 +253,7 @@ Public Class Frm_EntretiensEffectuesListeGlobale
 
     Public Sub AjouterEntretien()
         gNoSeqEntretienEnCours = 0
-        gActionEntretienEnCours = 2
+        gActionEntretienEnCours = gAjout
         bProvFrm_EntretiensEffectuesListeGlobale = True
         Frm_EntretienAjoutModif.ShowDialog()
         bProvFrm_EntretiensEffectuesListeGlobale = False
@@ -551,7 +551,7 @@ Public Class Frm_EntretiensEffectuesListeGlobale
             MsgBox(ml_string(2254, "Vous devez sélectionner un entretien!"), MsgBoxStyle.Exclamation, ml_string(1747, "Attention!")).ToString()
         Else
             gNoSeqDetailEntretienEnCours = 0
-            gActionDetailEntretienEnCours = 2
+            gActionDetailEntretienEnCours = gAjout
             bProvFrm_EntretiensEffectuesListeGlobale = True
             Frm_DetailEntretienAjoutModif.ShowDialog()
             bProvFrm_EntretiensEffectuesListeGlobale = False
@@ -575,7 +575,7 @@ Public Class Frm_EntretiensEffectuesListeGlobale
         Else
             RemplirTabl_sTablSelectedRowsDetailEntretien()
             gNoSeqDetailEntretienEnCours = NoSeqEnCoursDetailEntretien
-            gActionDetailEntretienEnCours = 1
+            gActionDetailEntretienEnCours = gModif
             If gNoSeqDetailEntretienEnCours > 0 Then
                 bProvFrm_EntretiensEffectuesListeGlobale = True
                 Frm_DetailEntretienAjoutModif.ShowDialog()

@@ -103,7 +103,7 @@ Public Class Frm_PannesAjoutModif
 
     Public Sub LoadDataFeuille()
 
-        If gActionPannesEnCours = 1 Then
+        If gActionPannesEnCours = gModif Then
 
             LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_Main.NoSeqEnCoursPannes, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             If Not FBReader.Read() Then Exit Sub
@@ -221,7 +221,7 @@ Public Class Frm_PannesAjoutModif
 
             Next
 
-        ElseIf gActionPannesEnCours = 2 Then
+        ElseIf gActionPannesEnCours = gAjout Then
 
             For Each Txt In CasesTexte
                 If Txt.Name Like "Txt_Feuille*" Then
@@ -336,13 +336,13 @@ Public Class Frm_PannesAjoutModif
             End If
         End If
 
-        If gActionPannesEnCours = 2 Then
+        If gActionPannesEnCours = gAjout Then
             RetQueryINSERTINTO()
             If bProvFrm_Main Then
                 Frm_Main.RefreshDatagridPannes(NoVehiculeEnCours, False, False, False, False, 0, NouvNoSeq)
             End If
             UpdateAjoutReleveOdo(gActionPannesEnCours, "PAN", NouvNoSeq, Me.DateTimePicker1.Value, FormatValMoneyDBase(Me.Txt_Feuille8.Text), NoVehiculeEnCours)
-        ElseIf gActionPannesEnCours = 1 Then
+        ElseIf gActionPannesEnCours = gModif Then
             RetQueryUPDATE()
             If bProvFrm_Main Then
                 Frm_Main.RefreshDatagridPannes(NoVehiculeEnCours, True, False, False, False, 0, 0)

@@ -118,7 +118,7 @@ Public Class Frm_ProgrammeEntretienAjoutModif
 
     Dim i, j, NoCtrl As Integer
 
-    If gActionProgrammeEntretienEnCours = 1 Then
+    If gActionProgrammeEntretienEnCours = gModif Then
 
       If bProvFrm_ProgrammeEntretienListeGlobale Then
         LectureFBReader(FBReader, _
@@ -262,7 +262,7 @@ Public Class Frm_ProgrammeEntretienAjoutModif
 
       Next i
 
-    ElseIf gActionProgrammeEntretienEnCours = 2 Then
+    ElseIf gActionProgrammeEntretienEnCours = gAjout Then
 
       For i = 0 To NB_ChampsEditable - 1
         For Each ComboBox In ComboBoxes
@@ -393,7 +393,7 @@ Public Class Frm_ProgrammeEntretienAjoutModif
   End Sub
 
   Public Sub Enregistrer()
-    If gActionProgrammeEntretienEnCours = 2 Then
+    If gActionProgrammeEntretienEnCours = gAjout Then
 
       RetQueryINSERTINTO()
       If bProvFrm_ProgrammeEntretienListeGlobale Then
@@ -415,7 +415,7 @@ Public Class Frm_ProgrammeEntretienAjoutModif
                                                          0)
       End If
 
-    ElseIf gActionProgrammeEntretienEnCours = 1 Then
+    ElseIf gActionProgrammeEntretienEnCours = gModif Then
 
       RetQueryUPDATE()
       If bProvFrm_ProgrammeEntretienListeGlobale Then

@@ -126,7 +126,7 @@ Public Class Frm_ProgrammeEntretienListeGlobale
 
         NoSeqVehiculeEnCours = gNoVehiculeSelEnCours
         gNoSeqProgrammeEntretienEnCours = 0
-        gActionProgrammeEntretienEnCours = 2 'Action Ajouter
+        gActionProgrammeEntretienEnCours = gAjout 'Action Ajouter
         bProvFrm_ProgrammeEntretienListeGlobale = True
         Frm_ProgrammeEntretienAjoutModif.ShowDialog()
         bProvFrm_ProgrammeEntretienListeGlobale = False
@@ -147,7 +147,7 @@ Public Class Frm_ProgrammeEntretienListeGlobale
             End If
             RemplirTabl_sTablSelectedRowsProgrammeEntretien()
             gNoSeqProgrammeEntretienEnCours = NoSeqEnCoursProgrammeEntretien
-            gActionProgrammeEntretienEnCours = 1 'Action Modifier
+            gActionProgrammeEntretienEnCours = gModif 'Action Modifier
             bProvFrm_ProgrammeEntretienListeGlobale = True
             Frm_ProgrammeEntretienAjoutModif.ShowDialog()
             bProvFrm_ProgrammeEntretienListeGlobale = False

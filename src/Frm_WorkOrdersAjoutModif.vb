@@ -121,7 +121,7 @@ Public Class Frm_WorkOrdersAjoutModif
             Txt_Feuille7.Enabled = False
         End If
 
-        If gActionWorkOrdersEnCours = 1 Then 'Modifier
+        If gActionWorkOrdersEnCours = gModif Then 'Modifier
             If bProvFrm_WorkOrdersListeGlobale Then
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(Frm_WorkOrdersListeGlobale.NoSeqEnCoursWorkOrder, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             Else
@@ -240,7 +240,7 @@ Public Class Frm_WorkOrdersAjoutModif
                 End If
             Next
 
-        ElseIf gActionWorkOrdersEnCours = 2 Then
+        ElseIf gActionWorkOrdersEnCours = gAjout Then
 
             For Each Txt In CasesTexte
                 If Txt.Name Like "Txt_Feuille*" Then
@@ -361,7 +361,7 @@ Public Class Frm_WorkOrdersAjoutModif
             End If
         End If
 
-        If gActionWorkOrdersEnCours = 2 Then 'Ajout
+        If gActionWorkOrdersEnCours = gAjout Then 'Ajout
 
             RetQueryINSERTINTO()
             'Ajouté le 1er septembre 2008:
@@ -374,7 +374,7 @@ Public Class Frm_WorkOrdersAjoutModif
 
             'Ajouté le 15 septembre 2008:
             UpdateAjoutReleveOdo(gActionWorkOrdersEnCours, "WO", NouvNoSeq, DateTimePicker1.Value, CLng(FormatValMoneyDBase(Txt_Feuille8.Text)), NoVehiculeEnCours)
-        ElseIf gActionWorkOrdersEnCours = 1 Then 'Modifier
+        ElseIf gActionWorkOrdersEnCours = gModif Then 'Modifier
 
             RetQueryUPDATE()
             'Ajouté le 1er septembre 2008:
@@ -594,7 +594,7 @@ Public Class Frm_WorkOrdersAjoutModif
         NoSeqEnCoursTemp = gNoSeqEnCours
         AnnulationTemp = gAnnulation
         gNoSeqEnCours = 0 'Valeur ajoutée le 3 janvier 2007
-        gActionEnCours = 2 'Valeur ajoutée le 3 janvier 2007
+        gActionEnCours = gAjout 'Valeur ajoutée le 3 janvier 2007
         bProvFrm_VehiculesAjoutModif = True
         Frm_FournisseursAjoutModif.ShowDialog()
         bProvFrm_VehiculesAjoutModif = False
@@ -675,7 +675,7 @@ Public Class Frm_WorkOrdersAjoutModif
         NoSeqEnCoursTemp = gNoSeqEnCours
         AnnulationTemp = gAnnulation
         gNoSeqEnCours = 0 'Valeur ajoutée le 3 janvier 2007
-        gActionEnCours = 2 'Valeur ajoutée le 3 janvier 2007
+        gActionEnCours = gAjout 'Valeur ajoutée le 3 janvier 2007
         bProvFrm_VehiculesAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
         bProvFrm_VehiculesAjoutModif = False
@@ -738,7 +738,7 @@ Public Class Frm_WorkOrdersAjoutModif
         NoSeqEnCoursTemp = gNoSeqEnCours
         AnnulationTemp = gAnnulation
         gNoSeqEnCours = 0 'Valeur ajoutée le 3 janvier 2007
-        gActionEnCours = 2 'Valeur ajoutée le 3 janvier 2007
+        gActionEnCours = gAjout 'Valeur ajoutée le 3 janvier 2007
         bProvFrm_VehiculesAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()
         bProvFrm_VehiculesAjoutModif = False

@@ -212,7 +212,7 @@ Public Class Frm_WorkOrdersListeGlobale
         RemplirTabl_sTablSelectedRowsWorkOrder()
         gNoSeqWorkOrdersEnCours = NoSeqEnCoursWorkOrder
         ' Action 1 with a NoSeq means edit. AjouterWorkOrder uses action 2 with NoSeq 0.
-        gActionWorkOrdersEnCours = 1
+        gActionWorkOrdersEnCours = gModif
         If gNoSeqWorkOrdersEnCours > 0 Then
             ' bProvFrm_WorkOrdersListeGlobale is True only while the modal dialog is open and is
             ' reset when it returns.
@@ -334,7 +334,7 @@ Public Class Frm_WorkOrdersListeGlobale
 
     Public Sub AjouterWorkOrder()
         gNoSeqWorkOrdersEnCours = 0
-        gActionWorkOrdersEnCours = 2
+        gActionWorkOrdersEnCours = gAjout
         bProvFrm_WorkOrdersListeGlobale = True
         Frm_WorkOrdersAjoutModif.ShowDialog()
         bProvFrm_WorkOrdersListeGlobale = False
@@ -674,7 +674,7 @@ Public Class Frm_WorkOrdersListeGlobale
             Exit Sub
         End If
         gNoSeqDetailEntretienEnCours = 0
-        gActionDetailEntretienEnCours = 2
+        gActionDetailEntretienEnCours = gAjout
         bProvFrm_WorkOrdersListeGlobale = True
         Frm_DetailEntretienAjoutModif.ShowDialog()
         bProvFrm_WorkOrdersListeGlobale = False
@@ -698,7 +698,7 @@ Public Class Frm_WorkOrdersListeGlobale
 
         RemplirTabl_sTablSelectedRowsDetailWorkOrder()
         gNoSeqDetailEntretienEnCours = NoSeqEnCoursDetailWorkOrder
-        gActionDetailEntretienEnCours = 1
+        gActionDetailEntretienEnCours = gModif
         If gNoSeqDetailEntretienEnCours > 0 Then
             bProvFrm_WorkOrdersListeGlobale = True
             Frm_DetailEntretienAjoutModif.ShowDialog()
