@@ -281,7 +281,7 @@ Public Class Frm_Alertes
 
                 Case "ASSURA", "PERMVE", "INSPEC", "PLAQUE"
                     gNoSeqEnCours = pNoSeqAPointer
-                    gActionEnCours = 1
+                    gActionEnCours = gModif
                     If gNoSeqEnCours > 0 Then
                         bProvFrm_Alertes = True
                         Frm_VehiculesAjoutModif.ShowDialog()
@@ -301,7 +301,7 @@ Public Class Frm_Alertes
                     FBReader.Close()
 
                     gNoSeqReleveOdometreEnCours = pNoSeqAPointer
-                    gActionReleveOdometreEnCours = 1  'En mode modif d'un odometre incoherent 
+                    gActionReleveOdometreEnCours = gModif  'En mode modif d'un odometre incoherent 
                     If gNoSeqReleveOdometreEnCours > 0 Then
                         bProvFrm_Alertes = True
                         Frm_ReleveOdometreAjoutModif.ShowDialog()
@@ -311,7 +311,7 @@ Public Class Frm_Alertes
 
                 Case "PERMCO", "EXAMSA", "UDF1CO", "UDF2CO", "UDF3CO", "UDF4CO", "UDF5CO", "UDF6CO", "UDF7CO", "UDF8CO"
                     gNoSeqEnCours = pNoSeqAPointer
-                    gActionEnCours = 1
+                    gActionEnCours = gModif
                     If gNoSeqEnCours > 0 Then
                         'Execution du formulaire MAJ PERSONNEL
                         bProvFrm_Alertes = True

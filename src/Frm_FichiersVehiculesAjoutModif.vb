@@ -52,7 +52,7 @@ Public Class Frm_FichiersVehiculesAjoutModif
     ''' </summary>
     Public Sub LoadDataFeuille()
         Dim i As Integer
-        If gActionFichiersVehiculesEnCours = 1 Then
+        If gActionFichiersVehiculesEnCours = gModif Then
             Dim mConn As New OleDb.OleDbConnection(ConnStr)
             Dim cmd As OleDb.OleDbCommand = RetCommandeParam(mConn, "SELECT " & String.Join(", ", sChampsEditable) & " FROM " & sTable & " WHERE " & sChampsRef & " = ?", CInt(gNoSeqFichiersVehiculesEnCours))
             mConn.Open()
@@ -69,7 +69,7 @@ Public Class Frm_FichiersVehiculesAjoutModif
             End If
             FBReader.Close()
             mConn.Close()
-        ElseIf gActionFichiersVehiculesEnCours = 2 Then
+        ElseIf gActionFichiersVehiculesEnCours = gAjout Then
             For Each Txt As TextBox In CasesTexte
                 Txt.Text = ""
             Next
@@ -77,7 +77,7 @@ Public Class Frm_FichiersVehiculesAjoutModif
     End Sub
 
     Public Sub Enregistrer()
-        If gActionFichiersVehiculesEnCours = 2 Then
+        If gActionFichiersVehiculesEnCours = gAjout Then
             ExecuteQueryParam("INSERT INTO " & sTable & " (fvNoVehicule, " & String.Join(", ", sChampsEditable) & ") VALUES(?, ?, ?, ?, ?)", _
                               ValeursVideANull(NoVehiculeEnCours, Txt_Feuille0.Text, Txt_Feuille1.Text, Txt_Feuille2.Text, Txt_Feuille3.Text))
             ' The sequence of the new row is taken as the highest fvNoSeq in the table.
@@ -89,7 +89,7 @@ Public Class Frm_FichiersVehiculesAjoutModif
             If bProvFrm_Main = True Then
                 Frm_Main.RefreshDatagridFichiersVehicules(NoVehiculeEnCours, False, False, False, False, 0, NouvNoSeq)
             End If
-        ElseIf gActionFichiersVehiculesEnCours = 1 Then
+        ElseIf gActionFichiersVehiculesEnCours = gModif Then
             ExecuteQueryParam("UPDATE " & sTable & " SET " & String.Join(" = ?, ", sChampsEditable) & " = ? WHERE " & sChampsRef & " = ?", _
                               ValeursVideANull(Txt_Feuille0.Text, Txt_Feuille1.Text, Txt_Feuille2.Text, Txt_Feuille3.Text, CInt(gNoSeqFichiersVehiculesEnCours)))
             If bProvFrm_Main = True Then

@@ -539,7 +539,7 @@ Partial Public Class Frm_Main
         '*** parce que cela permet de savoir sur quel enreg
         '*** nous allons focusser si c'est un ajout de rempl par une recherche
         gNoSeqRevenusEnCours = NoSeqEnCoursRevenus
-        gActionRevenusEnCours = 1
+        gActionRevenusEnCours = gModif
         If gNoSeqRevenusEnCours > 0 Then
             ' ShowDialog blocks until the dialog closes, so bProvFrm_Main is True for the whole
             ' life of the dialog and is reset when it returns.
@@ -584,7 +584,7 @@ Partial Public Class Frm_Main
 
         ' Zero marks that there is no current delivery for the dialog.
         gNoSeqLivraisonsEnCours = 0
-        gActionLivraisonsEnCours = 2
+        gActionLivraisonsEnCours = gAjout
         bProvFrm_Main = True
 
         ' The vehicle is passed before ShowDialog, so the dialog has it when it opens.

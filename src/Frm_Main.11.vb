@@ -228,7 +228,7 @@ Partial Public Class Frm_Main
         RemplirTabl_sTablSelectedRowsLivraisons()
 
         gNoSeqLivraisonsEnCours = NoSeqEnCoursLivraisons
-        gActionLivraisonsEnCours = 1 '  1-modifier;2-ajouter
+        gActionLivraisonsEnCours = gModif '  1-modifier;2-ajouter
         If gNoSeqLivraisonsEnCours > 0 Then
             ' The flag is True only while the modal dialog is open and is reset once ShowDialog
             ' returns.
@@ -263,7 +263,7 @@ Partial Public Class Frm_Main
 
         ' Sequence 0 together with action 2 means a new reading is being added.
         gNoSeqReleveOdometreEnCours = CType(0, Int64)
-        gActionReleveOdometreEnCours = 2 '  1-modifier;2-ajouter
+        gActionReleveOdometreEnCours = gAjout '  1-modifier;2-ajouter
         bProvFrm_Main = True
         Frm_ReleveOdometreAjoutModif.NoVehiculeEnCours = NoSeqEnCours
         Frm_ReleveOdometreAjoutModif.ShowDialog()

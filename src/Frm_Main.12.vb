@@ -252,7 +252,7 @@ Partial Public Class Frm_Main
         gNoSeqReleveOdometreEnCours = Me.NoSeqEnCoursReleveOdometre
 
         'Mise à jour de la variable utilisée pour savoir quelle action il s'agit sur les relevés d'odomètres
-        gActionReleveOdometreEnCours = 1
+        gActionReleveOdometreEnCours = gModif
 
         If gNoSeqReleveOdometreEnCours > 0 Then
             ' bProvFrm_Main is True only while the modal dialog is open. ShowDialog blocks until
@@ -285,7 +285,7 @@ Partial Public Class Frm_Main
         ' Sequence 0 together with action 2 tells the dialog to create a new expense rather than
         ' load one.
         gNoSeqAutresFraisEnCours = 0
-        gActionAutresFraisEnCours = 2    '0=n/a; 1=Modifier; 2=Nouveau; 3=Nouveau ajouter fichier pre-defini
+        gActionAutresFraisEnCours = gAjout    '0=n/a; 1=Modifier; 2=Nouveau; 3=Nouveau ajouter fichier pre-defini
 
         bProvFrm_Main = True
         Frm_AutresFraisAjoutModif.NoVehiculeEnCours = NoSeqEnCours
@@ -647,7 +647,7 @@ Partial Public Class Frm_Main
         gNoSeqAutresFraisEnCours = Me.NoSeqEnCoursAutresFrais
 
         'Mise à jour de la variable utilisée pour savoir quelle action il s'agit sur les autres frais
-        gActionAutresFraisEnCours = 1
+        gActionAutresFraisEnCours = gModif
 
         If gNoSeqAutresFraisEnCours > 0 Then
             bProvFrm_Main = True

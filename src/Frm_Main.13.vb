@@ -12,7 +12,7 @@ Partial Public Class Frm_Main
             ' Key 0 with action 2 is what this form passes for adding; ModifierPneus passes the
             ' record key with action 1.
             gNoSeqPneusEnCours = 0
-            gActionPneusEnCours = 2
+            gActionPneusEnCours = gAjout
             ' ShowDialog blocks, so bProvFrm_Main is True only while the dialog is open.
             bProvFrm_Main = True
             Frm_PneusAjoutModif.NoVehiculeEnCours = NoSeqEnCours
@@ -442,7 +442,7 @@ Partial Public Class Frm_Main
             RemplirTabl_sTablSelectedRowsPneus()
 
             gNoSeqPneusEnCours = NoSeqEnCoursPneus
-            gActionPneusEnCours = 1
+            gActionPneusEnCours = gModif
 
             If gNoSeqPneusEnCours > 0 Then
                 bProvFrm_Main = True
@@ -471,7 +471,7 @@ Partial Public Class Frm_Main
             MsgBox(MLString.ml_string(2299, "Ce véhicule est inactif! Cette action est annulée."), MsgBoxStyle.Exclamation, MLString.ml_string(1747, "Attention!")).ToString()
         Else
             gNoSeqAccidentsEnCours = 0
-            gActionAccidentsEnCours = 2
+            gActionAccidentsEnCours = gAjout
             bProvFrm_Main = True
             Frm_AccidentsAjoutModif.NoVehiculeEnCours = NoSeqEnCours
             Frm_AccidentsAjoutModif.ShowDialog()

@@ -251,7 +251,7 @@ Partial Public Class Frm_Main
     RemplirTabl_sTablSelectedRowsFichiersVehicules()
 
     gNoSeqFichiersVehiculesEnCours = NoSeqEnCoursFichiersVehicules
-    gActionFichiersVehiculesEnCours = 1
+    gActionFichiersVehiculesEnCours = gModif
     If gNoSeqFichiersVehiculesEnCours > 0 Then
 
       ' The flag is set only while the modal dialog is open and is reset as soon as ShowDialog

@@ -49,7 +49,7 @@ Partial Public Class Frm_Main
             Else
                 ' Action 2 means add and 1 means modify; a payment number of 0 marks a new record.
                 gNoSeqPaiementEnCours = 0
-                gActionPaiementEnCours = 2
+                gActionPaiementEnCours = gAjout
                 Frm_PaiementAjoutModif.ShowDialog()
 
             End If
@@ -74,7 +74,7 @@ Partial Public Class Frm_Main
                 RemplirTabl_sTablSelectedRowsPaiements()
 
                 gNoSeqPaiementEnCours = Me.NoSeqEnCoursPaiement
-                gActionPaiementEnCours = 1
+                gActionPaiementEnCours = gModif
                 If gNoSeqPaiementEnCours > 0 Then
 
                     Frm_PaiementAjoutModif.ShowDialog()
@@ -448,7 +448,7 @@ Partial Public Class Frm_Main
 
         NoLigneEnCours = Me.DataGridView1.RowCount
         gNoSeqEnCours = 0    '***** 1-2 VERSION DEMO.  
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         Frm_VehiculesAjoutModif.ShowDialog()
     End Sub
 
@@ -466,7 +466,7 @@ Partial Public Class Frm_Main
         RemplirTabl_sTablSelectedRows()
 
         gNoSeqEnCours = Me.NoSeqEnCours
-        gActionEnCours = 1
+        gActionEnCours = gModif
         If gNoSeqEnCours > 0 Then
 
             ' The current tab is passed through a global so the edit form can open on it; it is

@@ -440,7 +440,7 @@ Partial Public Class Frm_Main
         RemplirTabl_sTablSelectedRowsProgrammeEntretien()
 
         gNoSeqProgrammeEntretienEnCours = NoSeqEnCoursProgrammeEntretien
-        gActionProgrammeEntretienEnCours = 1 'Modification
+        gActionProgrammeEntretienEnCours = gModif 'Modification
         ' The editor opens only when a schedule number was set.
         If gNoSeqProgrammeEntretienEnCours > 0 Then
             Frm_ProgrammeEntretienAjoutModif.ShowDialog()

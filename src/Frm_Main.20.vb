@@ -336,7 +336,7 @@ Partial Public Class Frm_Main
 
                 Case "ASSURA", "PERMVE", "INSPEC", "PLAQUE"
                     Module1.gNoSeqEnCours = pNoSeqAPointer
-                    Module1.gActionEnCours = 1
+                    Module1.gActionEnCours = gModif
                     ' A zero or negative provenance number skips the dialog.
                     If Module1.gNoSeqEnCours > 0 Then
                         Frm_VehiculesAjoutModif.ShowDialog()
@@ -351,7 +351,7 @@ Partial Public Class Frm_Main
                     pNoSeqAPointer = SR_Entretien.GetValue(0)
                     SR_Entretien.Close()
                     gNoSeqReleveOdometreEnCours = pNoSeqAPointer
-                    gActionReleveOdometreEnCours = 1
+                    gActionReleveOdometreEnCours = gModif
                     If Module1.gNoSeqReleveOdometreEnCours > 0 Then
                         ' bProvDGV_Alertes is raised only while the dialog is open, so it is set
                         ' only for calls made from the alerts grid.
@@ -364,7 +364,7 @@ Partial Public Class Frm_Main
 
                 Case "PERMCO", "EXAMSA"
                     Module1.gNoSeqEnCours = pNoSeqAPointer
-                    Module1.gActionEnCours = 1
+                    Module1.gActionEnCours = gModif
                     If Module1.gNoSeqEnCours > 0 Then
                         bProvDGV_Alertes = True
                         Frm_PersonnelAjoutModif.ShowDialog()

@@ -338,7 +338,7 @@ Partial Public Class Frm_Main
         gNoSeqPannesEnCours = NoSeqEnCoursPannes
         ' Action 1 marks an edit of gNoSeqPannesEnCours. AjouterPannes uses action 2 with sequence
         ' number 0 for a new breakdown.
-        gActionPannesEnCours = 1
+        gActionPannesEnCours = gModif
 
         If gNoSeqPannesEnCours > 0 Then
             ' bProvFrm_Main is True only while the modal dialog is open from this form.
@@ -511,7 +511,7 @@ Partial Public Class Frm_Main
 
         ' Sequence number 0 with action 2 opens the dialog for a new breakdown.
         gNoSeqPannesEnCours = 0
-        gActionPannesEnCours = 2
+        gActionPannesEnCours = gAjout
         bProvFrm_Main = True
         Frm_PannesAjoutModif.NoVehiculeEnCours = NoSeqEnCours
         Frm_PannesAjoutModif.ShowDialog()

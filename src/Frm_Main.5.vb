@@ -87,7 +87,7 @@ Partial Public Class Frm_Main
         ' Sequence 0 with action 2 opens the dialog in add mode. Modify uses action 1 with the
         ' selected sequence.
         gNoSeqDetailEntretienEnCours = 0
-        gActionDetailEntretienEnCours = 2
+        gActionDetailEntretienEnCours = gAjout
         ' The flag is True only while the modal dialog is open, which tells the dialog it was
         ' opened from breakdown details. ShowDialog blocks, so the reset runs after the dialog
         ' closes.
@@ -116,7 +116,7 @@ Partial Public Class Frm_Main
         ' rows again.
         RemplirTabl_sTablSelectedRowsDetailPannes()
         gNoSeqDetailEntretienEnCours = NoSeqEnCoursDetailPannes
-        gActionDetailEntretienEnCours = 1
+        gActionDetailEntretienEnCours = gModif
         If gNoSeqDetailEntretienEnCours > 0 Then
             bProvModifDetailPannes = True
             Frm_DetailEntretienAjoutModif.ShowDialog()
@@ -408,7 +408,7 @@ Partial Public Class Frm_Main
         End If
         RemplirTabl_sTablSelectedRowsWorkOrders()
         gNoSeqWorkOrdersEnCours = NoSeqEnCoursWorkOrders
-        gActionWorkOrdersEnCours = 1
+        gActionWorkOrdersEnCours = gModif
         If gNoSeqWorkOrdersEnCours > 0 Then
             ' The flag marks that the dialog was opened from this form, and is reset once it
             ' closes.
@@ -578,7 +578,7 @@ Partial Public Class Frm_Main
         End If
         ' Sequence 0 with action 2 opens the work order dialog in add mode.
         gNoSeqWorkOrdersEnCours = 0
-        gActionWorkOrdersEnCours = 2
+        gActionWorkOrdersEnCours = gAjout
         bProvFrm_Main = True
         'Envoyer le véhicule en cours vers la feuille pour affichage
         Frm_WorkOrdersAjoutModif.NoVehiculeEnCours = NoSeqEnCours

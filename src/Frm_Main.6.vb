@@ -326,7 +326,7 @@ Partial Public Class Frm_Main
             Exit Sub
         End If
         gNoSeqDetailEntretienEnCours = 0
-        gActionDetailEntretienEnCours = 2 'Ajouter
+        gActionDetailEntretienEnCours = gAjout 'Ajouter
         ' The flag is set only while the modal dialog is open. ShowDialog blocks, so it is cleared
         ' as soon as the dialog closes.
         bProvModifDetailWorkOrders = True
@@ -355,7 +355,7 @@ Partial Public Class Frm_Main
         RemplirTabl_sTablSelectedRowsDetailWorkOrders()
         gNoSeqDetailEntretienEnCours = Me.NoSeqEnCoursDetailWorkOrders
         ' Action 1 opens the dialog in edit mode for the current line.
-        gActionDetailEntretienEnCours = 1
+        gActionDetailEntretienEnCours = gModif
         If gNoSeqDetailEntretienEnCours > 0 Then 'Modifier
             bProvModifDetailWorkOrders = True
             Frm_DetailEntretienAjoutModif.ShowDialog()
@@ -596,7 +596,7 @@ Partial Public Class Frm_Main
         End If
         RemplirTabl_sTablSelectedRowsEntretien()
         gNoSeqEntretienEnCours = Me.NoSeqEnCoursEntretien
-        gActionEntretienEnCours = 1
+        gActionEntretienEnCours = gModif
         If gNoSeqEntretienEnCours > 0 Then 'Modifier
             bProvFrm_Main = True
             ' The vehicle is passed to the form before it opens.

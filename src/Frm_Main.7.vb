@@ -55,7 +55,7 @@ Partial Public Class Frm_Main
             Else
                 ' A service key of 0 with action 2 asks the dialog for a new service.
                 gNoSeqEntretienEnCours = 0
-                gActionEntretienEnCours = 2
+                gActionEntretienEnCours = gAjout
 
                 ' The flag is raised only while the modal dialog is open and is cleared once it
                 ' closes.
@@ -384,7 +384,7 @@ Partial Public Class Frm_Main
         End If
 
         gNoSeqDetailEntretienEnCours = 0
-        gActionDetailEntretienEnCours = 2
+        gActionDetailEntretienEnCours = gAjout
 
         Frm_DetailEntretienAjoutModif.ShowDialog()
 
@@ -415,7 +415,7 @@ Partial Public Class Frm_Main
         ' Action 1 is used for editing and 2 for adding. A NoSeq of 0 means no detail line is
         ' selected, and then no form is shown.
         gNoSeqDetailEntretienEnCours = NoSeqEnCoursDetailEntretien
-        gActionDetailEntretienEnCours = 1
+        gActionDetailEntretienEnCours = gModif
 
         If gNoSeqDetailEntretienEnCours > 0 Then
 

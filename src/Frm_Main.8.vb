@@ -251,7 +251,7 @@ Partial Public Class Frm_Main
         RemplirTabl_sTablSelectedRowsPieces()
 
         gNoSeqEnCours = piNoSeqEnCoursPieces
-        gActionEnCours = 1
+        gActionEnCours = gModif
 
         ' Only rows with a link number above 0 can be edited; history-only rows exit without a
         ' message.

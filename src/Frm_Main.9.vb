@@ -25,7 +25,7 @@ Partial Public Class Frm_Main
 
         ' Sequence 0 with action 2 sets the shared form up for a new fill-up rather than an edit.
         gNoSeqPleinsEssenceEnCours = 0
-        gActionPleinsEssenceEnCours = 2
+        gActionPleinsEssenceEnCours = gAjout
 
         'À cause de la bulle d'aide 
         bProvFrm_Main = True
@@ -559,7 +559,7 @@ Partial Public Class Frm_Main
 
         gNoSeqPleinsEssenceEnCours = NoSeqEnCoursPleinsEssence
         ' Edit uses action 1 with the selected sequence. Adding uses action 2 with sequence 0.
-        gActionPleinsEssenceEnCours = 1
+        gActionPleinsEssenceEnCours = gModif
 
         If gNoSeqPleinsEssenceEnCours > 0 Then
             bProvFrm_Main = True
@@ -600,7 +600,7 @@ Partial Public Class Frm_Main
 
         gNoSeqRevenusEnCours = 0
         ' Action 2 with sequence 0 opens the revenue form for a new entry.
-        gActionRevenusEnCours = 2
+        gActionRevenusEnCours = gAjout
 
         'À cause de la bulle d'aide 
         bProvFrm_Main = True

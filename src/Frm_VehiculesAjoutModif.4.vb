@@ -19,7 +19,7 @@ Partial Public Class Frm_VehiculesAjoutModif
         '/! Cette routine remplie les champs de cette feuille avec les données
         'provenant de la BD et ce selon le type d'opération en cours (ajout/modif) !\
 
-        If gActionEnCours = 1 Then    'Modification
+        If gActionEnCours = gModif Then    'Modification
             If bProvFrm_Alertes Then
                 LectureFBReader(FBReader, RetQuerySelonNoSeq(gNoSeqEnCours, NB_ChampsEditable, sChampsEditable, sTable, sChampsRef), Nothing)
             Else
@@ -152,7 +152,7 @@ Partial Public Class Frm_VehiculesAjoutModif
                 End If
             Next a
 
-        ElseIf gActionEnCours = 2 Then    'Ajout
+        ElseIf gActionEnCours = gAjout Then    'Ajout
 
             For a = 0 To 57
                 For Each ComboBox In ComboBoxes
@@ -339,7 +339,7 @@ Partial Public Class Frm_VehiculesAjoutModif
             End If
         End If
 
-        If gActionEnCours = 2 Then   'Ajout
+        If gActionEnCours = gAjout Then   'Ajout
             '---- On crée l'enregistrement dans la BD -------------------
             RetQueryINSERTINTO()
             '------------------------------------
@@ -364,7 +364,7 @@ Partial Public Class Frm_VehiculesAjoutModif
 
             '---------------------------------------------------------------
 
-        ElseIf gActionEnCours = 1 Then   'Modif
+        ElseIf gActionEnCours = gModif Then   'Modif
 
             ' The stored flag must be read before RetQueryUPDATE overwrites it; otherwise a newly
             ' checked flag cannot be detected.

@@ -25,7 +25,7 @@ Partial Public Class Frm_VehiculesAjoutModif
         ' the end, after the refresh test has read it.
         valAjout = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         Dim InputValue As String = InputBox(ml_string(1393, "Type de véhicule :"), "Vehicle Fleet Manager")
         ' InputBox returns an empty string when the user cancels, so an empty entry and Cancel
         ' both skip the insert and the refresh.
@@ -82,7 +82,7 @@ Partial Public Class Frm_VehiculesAjoutModif
         valNoSeq = gNoSeqEnCours
         valAjout = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         Dim InputValue As String = InputBox(ml_string(1563, "Carburant :"), "Vehicle Fleet Manager")
         If InputValue <> "" Then
             InputValue = Mid(InputValue, 1, 250)
@@ -133,7 +133,7 @@ Partial Public Class Frm_VehiculesAjoutModif
         valNoSeq = gNoSeqEnCours
         valAjout = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         Dim InputValue As String = InputBox(ml_string(1405, "Département :"), "Vehicle Fleet Manager")
         If InputValue <> "" Then
             InputValue = Mid(InputValue, 1, 250)
@@ -185,7 +185,7 @@ Partial Public Class Frm_VehiculesAjoutModif
         valNoSeq = gNoSeqEnCours
         valAjout = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         Dim InputValue As String = InputBox(ml_string(2424, "Code du groupe :"), "Vehicle Fleet Manager")
         If InputValue <> "" Then
             ' Group codes are cut to 25 characters, not 250 like the other descriptions.
@@ -239,7 +239,7 @@ Partial Public Class Frm_VehiculesAjoutModif
         valNoSeq = gNoSeqEnCours
         valAjout = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         'Chargement form dans mode ajout
         bProvFrm_VehiculesAjoutModif = True
         Frm_FournisseursAjoutModif.ShowDialog()
@@ -332,7 +332,7 @@ Partial Public Class Frm_VehiculesAjoutModif
         valNoSeq = gNoSeqEnCours
         valAjout = gAnnulation
         gNoSeqEnCours = 0
-        gActionEnCours = 2
+        gActionEnCours = gAjout
         'Chargement form dans mode ajout
         bProvFrm_VehiculesAjoutModif = True
         Frm_PersonnelAjoutModif.ShowDialog()

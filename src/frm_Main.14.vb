@@ -243,7 +243,7 @@ Partial Public Class Frm_Main
         gNoSeqAccidentsEnCours = NoSeqEnCoursAccidents  'car routine Frm_AccidentsAjoutModif ne sait pas lire à partir de cette variable
         ' Action code 1 means modification; the Ajouter routines set 2 for a new record. The
         ' dialog form reads this global together with the sequence-number global.
-        gActionAccidentsEnCours = 1
+        gActionAccidentsEnCours = gModif
 
         If gNoSeqAccidentsEnCours > 0 Then
             ' bProvFrm_Main is true only while the modal dialog is open. ShowDialog blocks, so the
@@ -283,7 +283,7 @@ Partial Public Class Frm_Main
         ' A new record has no sequence number yet, so 0 is passed; action code 2 marks an
         ' addition.
         gNoSeqVehiculesConduitsEnCours = 0
-        gActionVehiculesConduitsEnCours = 2
+        gActionVehiculesConduitsEnCours = gAjout
 
         bProvFrm_Main = True
         With Frm_VehiculesConduitsAjoutModif
@@ -621,7 +621,7 @@ Partial Public Class Frm_Main
         RemplirTabl_sTablSelectedRowsVehiculesConduits()
         ' Action code 1 means modification for the VehiculesConduits dialog.
         gNoSeqVehiculesConduitsEnCours = NoSeqEnCoursVehiculesConduits  'car routine Frm_VehiculesConduitsAjoutModif ne sait pas lire à partir de cette variable
-        gActionVehiculesConduitsEnCours = 1
+        gActionVehiculesConduitsEnCours = gModif
 
         ' The dialog opens only for an existing record, that is, a sequence number greater than 0.
         If gNoSeqVehiculesConduitsEnCours > 0 Then
@@ -658,7 +658,7 @@ Partial Public Class Frm_Main
 
         ' A new attached-file record starts with sequence number 0 and action code 2.
         gNoSeqFichiersVehiculesEnCours = 0
-        gActionFichiersVehiculesEnCours = 2
+        gActionFichiersVehiculesEnCours = gAjout
 
         bProvFrm_Main = True
         With Frm_FichiersVehiculesAjoutModif
