@@ -666,9 +666,9 @@ FinValidation:
 
                     'MAJ Odo
                     If CLng(ConvertNombreValide(sValChampsPourInsertFinal(8))) > 0 Then
-                        UpdateAjoutReleveOdo(2, "PE", iNoPleinEnCours, sValChampsPourInsert(1), ConvertNombreValide(sValChampsPourInsertFinal(8)), iNoVeh)
+                        UpdateAjoutReleveOdo(gAjout, "PE", iNoPleinEnCours, sValChampsPourInsert(1), ConvertNombreValide(sValChampsPourInsertFinal(8)), iNoVeh)
                     ElseIf Val(sValChampsPourInsert(7)) <> 0 Then
-                        UpdateAjoutReleveOdo(2, "PE", iNoPleinEnCours, sValChampsPourInsert(1), ConvertNombreValide(sValChampsPourInsertFinal(7)), iNoVeh)
+                        UpdateAjoutReleveOdo(gAjout, "PE", iNoPleinEnCours, sValChampsPourInsert(1), ConvertNombreValide(sValChampsPourInsertFinal(7)), iNoVeh)
                     End If
 
                     iNumLigne = iNumLigne + 1

@@ -362,7 +362,7 @@ Partial Public Class Frm_Main
             NoEntretienDB = Me.FBReader.GetValue(0)
             Me.FBReader.Close()
 
-            UpdateAjoutReleveOdo(2, "RE", NoEntretienDB, Frm_EntretienEffectue.DateEntretien, Frm_EntretienEffectue.lLectureOdometre, NoSeqEnCours)
+            UpdateAjoutReleveOdo(gAjout, "RE", NoEntretienDB, Frm_EntretienEffectue.DateEntretien, Frm_EntretienEffectue.lLectureOdometre, NoSeqEnCours)
         Next
         UpdateAlertes(NoSeqEnCours, 0, True, False, True)
         RefreshDatagridProgrammeEntretien(NoSeqEnCours, True, False, False, False, 0, 0)

@@ -101,7 +101,7 @@ Partial Public Class Frm_Main
             ExecuteQuery("UPDATE DetailEntretiens SET deLieAUnWorkOrder = 0, deNoEntretien = " & nNoSeqEntretienCree.ToString & " WHERE deLieAUnWorkOrder = 1 AND deNoEntretien = " & sTablSelectedRowsWorkOrders(1, nIndex))
 
             UpdateAjoutReleveOdo(3, "WO", sTablSelectedRowsWorkOrders(1, nIndex), Nothing, Nothing, NoSeqEnCours)
-            UpdateAjoutReleveOdo(2, "RE", nNoSeqEntretienCree, dDateEntretien, lOdometreNouvEntretien, NoSeqEnCours)
+            UpdateAjoutReleveOdo(gAjout, "RE", nNoSeqEntretienCree, dDateEntretien, lOdometreNouvEntretien, NoSeqEnCours)
 
         Next
 

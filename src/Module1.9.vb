@@ -223,7 +223,7 @@ Partial Module Module1
         'Pour les pleins qui deviennent livrés, on doit aller consulter le plein qui a été dupliqué et faire appel 
         'à une procédure qui actualisera les valeurs de Odomètre incohérent
 
-        If ModeAjoutModif = 1 Then
+        If ModeAjoutModif = gModif Then
             'Mode modif
 
             LectureFBReader(ReaderFB, "SELECT COUNT(*) AS Tot FROM ReleveOdometre WHERE roProv = '" & _
@@ -254,7 +254,7 @@ Partial Module Module1
             End If
             ReaderFB.Close()
             mConn3.Close()
-        ElseIf ModeAjoutModif = 2 Then
+        ElseIf ModeAjoutModif = gAjout Then
             'Mode Ajout
             If Odometre > 0 Then
                 ' DateRO defaults to Nothing, which is Date.MinValue, so callers adding a reading
@@ -301,7 +301,7 @@ Partial Module Module1
 
         ' ActionEnCours 1 focuses the field named in gChampsAModifier, and 2 focuses the default
         ' control. Any other value leaves the focus unchanged.
-        If ActionEnCours = 1 Then
+        If ActionEnCours = gModif Then
             For i = 0 To NB_ChampsEditable - 1
 
                 ' Matching is case-insensitive. Field i pairs with the control whose name ends in
@@ -355,7 +355,7 @@ Partial Module Module1
                     Next
                 End If
             Next
-        ElseIf ActionEnCours = 2 Then
+        ElseIf ActionEnCours = gAjout Then
             ControleParDefault.Focus()
         End If
 
