@@ -572,7 +572,7 @@ Partial Public Class Frm_Main
         Dim sNomFichierNBK As String
         Dim sCommandLineDosCommand As String
         Dim sCommandLineNbackup As String
-        Dim pingChannel
+        Dim oFSO
         Dim sSourceFile As String
 
         ' Month, day, hour and minute are padded to two digits so that backup names sort by time.
@@ -593,10 +593,10 @@ Partial Public Class Frm_Main
         sCommandLineNbackup = " -U SYSDBA -P " & gMotPDBase & " -L """ & sCheminData & "\GESTIONFLOTTE.fdb"""
 
         sSourceFile = Nothing
-        pingChannel = CreateObject("Scripting.FileSystemObject")
+        oFSO = CreateObject("Scripting.FileSystemObject")
         Try
             ' The database file is copied directly to the chosen path.
-            Call pingChannel.copyfile(sCheminData & "\GESTIONFLOTTE.fdb", sNomFichierNBK)
+            Call oFSO.copyfile(sCheminData & "\GESTIONFLOTTE.fdb", sNomFichierNBK)
         Catch ex As Exception
             ' Only errors 76 (path not found) and 53 (file not found) show the message about the
             ' server not being local.
