@@ -307,7 +307,7 @@ Public Class Frm_UsagersAjoutModif
     Sub LoadDataFeuille()
     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         Dim RefreshAll As Integer
-        Dim RecIsDirty As Boolean
+        Dim bChampAModifier As Boolean
         Dim j As Integer
         Dim No_RadioButton As Integer
         If gActionEnCours = Action.Modifier Then
@@ -320,9 +320,9 @@ Public Class Frm_UsagersAjoutModif
             'Remplissage des valeurs des différents objets de contrôle par la valeur dans la table SQL pour le champ associé
             For j = 0 To NB_ChampsEditable - 1
                 If sChampsEditable(j) = gChampsAModifier Then
-                    RecIsDirty = True
+                    bChampAModifier = True
                 Else
-                    RecIsDirty = False
+                    bChampAModifier = False
                 End If
 
                 'CASE_TEXTE
@@ -330,7 +330,7 @@ Public Class Frm_UsagersAjoutModif
                     For Each Txt In CasesTexte
                         If Txt.Name = "Txt_Feuille" & j.ToString Then
                             Txt.Text = FormatChampsDBase(sTypeChampsEditable(j), FBReader, j, "")
-                            If RecIsDirty Then
+                            If bChampAModifier Then
                                 Txt.SelectionLength = Txt.Text.Length
                                 Txt.SelectionStart = 0
                                 Txt.Focus()
@@ -364,7 +364,7 @@ Public Class Frm_UsagersAjoutModif
                                     DateTimePick.Format = DateTimePickerFormat.Time
                                 Case Else
                             End Select
-                            If RecIsDirty Then
+                            If bChampAModifier Then
                                 DateTimePick.Focus()
                             End If
                             Exit For
