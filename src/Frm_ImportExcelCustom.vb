@@ -12,7 +12,7 @@ Public Class Frm_ImportExcelCustom
         bChargementFichierEnCours = True
 
         Dim scmd2 As Object
-        Dim lowerOledb2 As OleDbDataAdapter
+        Dim oadpExcel As OleDbDataAdapter
         Dim ds As DataTable
         Dim oleReader As OleDbDataReader = Nothing
 
@@ -23,7 +23,7 @@ Public Class Frm_ImportExcelCustom
         oconConnexion = New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & sNomFichierExcel & ";Extended Properties=Excel 8.0")
         scmd2 = New OleDbCommand
         scmd2.connection = oconConnexion
-        lowerOledb2 = New OleDbDataAdapter(scmd2)
+        oadpExcel = New OleDbDataAdapter(scmd2)
 
         Try
             oconConnexion.Open()
