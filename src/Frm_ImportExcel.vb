@@ -247,7 +247,7 @@ Public Class Frm_ImportExcel
     Public Sub InsertionDBase(ByVal bValidationFichierSeulement As Boolean)   'Vérifie la validité du fichier, puis insère les données au besoin.
 
         Dim iNumLigne As Integer
-        Dim iCoDonneeOublieeCode As Integer
+        Dim iNoLigneExcel As Integer
         Dim bDonneesContiennentDesErreurs As Boolean
         Dim iIndexChampExcel As Integer        'Retourne l'index du champ excel choisi
         Dim sMsgBoxReturn As String            'Réponse de l'utilisateur
@@ -257,7 +257,7 @@ Public Class Frm_ImportExcel
         Dim FbReader_FD2 As OleDbDataReader = Nothing
         Dim FbReader_FD3 As OleDbDataReader = Nothing
 
-        iCoDonneeOublieeCode = 2
+        iNoLigneExcel = 2
 
         iNumLigne = 0
 
@@ -314,7 +314,7 @@ Public Class Frm_ImportExcel
                     bDonneesContiennentDesErreurs = True
                     sChampComboTemp = CType(DataGridView1.Rows(0).Cells(1).Value, String)
                     iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                    sMsgBoxReturn = MsgBox(MLString.ml_string(2281, "Le véhicule inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                    sMsgBoxReturn = MsgBox(MLString.ml_string(2281, "Le véhicule inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case sMsgBoxReturn
                         Case MsgBoxResult.No.ToString
                             GoTo FinValidation
@@ -332,7 +332,7 @@ Public Class Frm_ImportExcel
                         bDonneesContiennentDesErreurs = True
                         sChampComboTemp = CType(DataGridView1.Rows(1).Cells(1).Value, String)
                         iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                        sMsgBoxReturn = MsgBox(MLString.ml_string(2283, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2284, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                        sMsgBoxReturn = MsgBox(MLString.ml_string(2283, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2284, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case sMsgBoxReturn
                             Case MsgBoxResult.No.ToString
                                 GoTo FinValidation
@@ -353,7 +353,7 @@ Public Class Frm_ImportExcel
                         bDonneesContiennentDesErreurs = True
                         sChampComboTemp = CType(DataGridView1.Rows(2).Cells(1).Value, String)
                         iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                        sMsgBoxReturn = MsgBox(MLString.ml_string(2285, "Le fournisseur inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                        sMsgBoxReturn = MsgBox(MLString.ml_string(2285, "Le fournisseur inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case sMsgBoxReturn
                             Case MsgBoxResult.No.ToString
                                 GoTo FinValidation
@@ -376,7 +376,7 @@ Public Class Frm_ImportExcel
                         bDonneesContiennentDesErreurs = True
                         sChampComboTemp = CType(DataGridView1.Rows(3).Cells(1).Value, String)
                         iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                        sMsgBoxReturn = MsgBox(MLString.ml_string(2286, "Le conducteur inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                        sMsgBoxReturn = MsgBox(MLString.ml_string(2286, "Le conducteur inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case sMsgBoxReturn
                             Case MsgBoxResult.No.ToString
                                 GoTo FinValidation
@@ -400,7 +400,7 @@ Public Class Frm_ImportExcel
                         sChampComboTemp = CType(DataGridView1.Rows(10).Cells(1).Value, String)
 
                         iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                        sMsgBoxReturn = MsgBox(MLString.ml_string(2287, "L'état/province inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                        sMsgBoxReturn = MsgBox(MLString.ml_string(2287, "L'état/province inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case sMsgBoxReturn
                             Case MsgBoxResult.No.ToString
                                 GoTo FinValidation
@@ -422,7 +422,7 @@ Public Class Frm_ImportExcel
                         bDonneesContiennentDesErreurs = True
                         sChampComboTemp = CType(DataGridView1.Rows(i).Cells(1).Value, String)
                         iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                        sMsgBoxReturn = MsgBox(MLString.ml_string(2288, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2289, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                        sMsgBoxReturn = MsgBox(MLString.ml_string(2288, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2289, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case sMsgBoxReturn
                             Case MsgBoxResult.No.ToString
                                 GoTo FinValidation
@@ -445,7 +445,7 @@ Public Class Frm_ImportExcel
                     bDonneesContiennentDesErreurs = True
                     sChampComboTemp = CType(DataGridView1.Rows(1).Cells(1).Value, String)
                     iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                    sMsgBoxReturn = MsgBox(MLString.ml_string(2481, "La cellule associé au numéro de pièce doit être au format 'Texte'. Cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2477, ". Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                    sMsgBoxReturn = MsgBox(MLString.ml_string(2481, "La cellule associé au numéro de pièce doit être au format 'Texte'. Cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2477, ". Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case sMsgBoxReturn
                         Case MsgBoxResult.No.ToString
                             GoTo FinValidation
@@ -460,7 +460,7 @@ Public Class Frm_ImportExcel
                     sChampComboTemp = CType(DataGridView1.Rows(1).Cells(1).Value, String)
                     iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
 
-                    sMsgBoxReturn = MsgBox(MLString.ml_string(2482, "Le numéro de pièce dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2483, " est vide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                    sMsgBoxReturn = MsgBox(MLString.ml_string(2482, "Le numéro de pièce dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2483, " est vide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                     Select Case sMsgBoxReturn
                         Case MsgBoxResult.No.ToString
                             GoTo FinValidation
@@ -479,7 +479,7 @@ Public Class Frm_ImportExcel
                         bDonneesContiennentDesErreurs = True
                         sChampComboTemp = CType(DataGridView1.Rows(1).Cells(1).Value, String)
                         iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                        sMsgBoxReturn = MsgBox(MLString.ml_string(2484, "Le numéro de pièce inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2485, " du fichier excel existe déjà dans la base de données. Vous ne pouvez inscrire deux pièces avec le même numéro dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                        sMsgBoxReturn = MsgBox(MLString.ml_string(2484, "Le numéro de pièce inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2485, " du fichier excel existe déjà dans la base de données. Vous ne pouvez inscrire deux pièces avec le même numéro dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case sMsgBoxReturn
                             Case MsgBoxResult.No.ToString
                                 GoTo FinValidation
@@ -497,7 +497,7 @@ Public Class Frm_ImportExcel
                         bDonneesContiennentDesErreurs = True
                         sChampComboTemp = CType(DataGridView1.Rows(4).Cells(1).Value, String)
                         iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                        sMsgBoxReturn = MsgBox(MLString.ml_string(2283, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2284, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                        sMsgBoxReturn = MsgBox(MLString.ml_string(2283, "La date inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2284, " du fichier excel est invalide. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case sMsgBoxReturn
                             Case MsgBoxResult.No.ToString
                                 GoTo FinValidation
@@ -518,7 +518,7 @@ Public Class Frm_ImportExcel
                         bDonneesContiennentDesErreurs = True
                         sChampComboTemp = CType(DataGridView1.Rows(5).Cells(1).Value, String)
                         iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                        sMsgBoxReturn = MsgBox(MLString.ml_string(2285, "Le fournisseur inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                        sMsgBoxReturn = MsgBox(MLString.ml_string(2285, "Le fournisseur inscrit dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2282, " du fichier excel est introuvable dans la base de données. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                         Select Case sMsgBoxReturn
                             Case MsgBoxResult.No.ToString
                                 GoTo FinValidation
@@ -543,7 +543,7 @@ Public Class Frm_ImportExcel
                                 bDonneesContiennentDesErreurs = True
                                 sChampComboTemp = CType(DataGridView1.Rows(i).Cells(1).Value, String)
                                 iIndexChampExcel = RetIndexChampsExcel(sChampComboTemp)
-                                sMsgBoxReturn = MsgBox(MLString.ml_string(2288, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iCoDonneeOublieeCode.ToString & MLString.ml_string(2289, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
+                                sMsgBoxReturn = MsgBox(MLString.ml_string(2288, "La valeur inscrite dans la cellule ") & RetLettreSelonChiffre(iIndexChampExcel + 1).ToString & iNoLigneExcel.ToString & MLString.ml_string(2289, " du fichier excel doit être numérique. Voulez-vous continuer la validation du fichier?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                                 Select Case sMsgBoxReturn
                                     Case MsgBoxResult.No.ToString
                                         GoTo FinValidation
@@ -558,7 +558,7 @@ Public Class Frm_ImportExcel
 
             End If
 
-            iCoDonneeOublieeCode = iCoDonneeOublieeCode + 1
+            iNoLigneExcel = iNoLigneExcel + 1
             iNumLigne = iNumLigne + 1
 
         Loop
