@@ -318,9 +318,9 @@ Public Class Frm_FournisseursAjoutModif
         Me.Close()
     End Sub
     Function RetQueryINSERTINTO() As String
-        Dim sQuery, sValeursInsert, sListeTousChampsAInserer, sValTimeStamp As String
+        Dim sQuery, sValeursInsert, sListeTousChampsAInserer, sSuiteValuesINSERT As String
         '
-        sValTimeStamp = ""
+        sSuiteValuesINSERT = ""
         sListeTousChampsAInserer = ""
         '
         sValeursInsert = RetListeValuesINSERT(Me, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux)
@@ -331,7 +331,7 @@ Public Class Frm_FournisseursAjoutModif
         End If
 
         sQuery = "INSERT INTO " & sTableSeule & " (" & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True) & sListeTousChampsAInserer & _
-                  ") VALUES(" & sValeursInsert & sValTimeStamp & ")"
+                  ") VALUES(" & sValeursInsert & sSuiteValuesINSERT & ")"
         ExecuteQuery(sQuery)
         '
         '*** LOAD nouvNoSeq ***

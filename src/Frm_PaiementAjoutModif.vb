@@ -488,7 +488,7 @@ Public Class Frm_PaiementAjoutModif
     Public Function RetQueryINSERTINTO() As String
         ' ON CRÉER L'ENREGISTREMENT DANS LA TABLE POUR NOTRE NOUVELLE VIA
         Dim sQueryINSERTINTO, sValuesINSERT, sListeNomChampsSpeciaux As String
-        Dim sLoNoVehicule As String = ""
+        Dim sSuiteValuesINSERT As String = ""
         sListeNomChampsSpeciaux = ""
 
 
@@ -503,7 +503,7 @@ Public Class Frm_PaiementAjoutModif
             sListeNomChampsSpeciaux = ""
         End If
 
-        sQueryINSERTINTO = "INSERT INTO " & sTableSeule & " (loNoVehicule, " & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable) & sListeNomChampsSpeciaux & ") VALUES(" & Frm_Main.NoSeqEnCours & ", " & sValuesINSERT & sLoNoVehicule & ")"
+        sQueryINSERTINTO = "INSERT INTO " & sTableSeule & " (loNoVehicule, " & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable) & sListeNomChampsSpeciaux & ") VALUES(" & Frm_Main.NoSeqEnCours & ", " & sValuesINSERT & sSuiteValuesINSERT & ")"
 
         ' EXÉCUTION DE LA QUERY
         ExecuteQuery(sQueryINSERTINTO)

@@ -291,7 +291,7 @@ Public Class Frm_PannesAjoutModif
     Public Function RetQueryINSERTINTO() As String
         Dim sQuery As String
         Dim strValues, NomChampSpeciauxValeur As String
-        Dim limitEquipement As String = ""
+        Dim sSuiteValuesINSERT As String = ""
         NomChampSpeciauxValeur = ""
 
         strValues = RetListeValuesINSERT(Me, NB_ChampsEditable, NB_ChampsSpeciaux, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux)
@@ -302,7 +302,7 @@ Public Class Frm_PannesAjoutModif
             NomChampSpeciauxValeur = ""
         End If
 
-        sQuery = "INSERT INTO " & sTableSeule & " (" & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, , True) & NomChampSpeciauxValeur & ") VALUES(" & strValues & limitEquipement & ")"
+        sQuery = "INSERT INTO " & sTableSeule & " (" & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, , True) & NomChampSpeciauxValeur & ") VALUES(" & strValues & sSuiteValuesINSERT & ")"
         ExecuteQuery(sQuery)
 
         'Pour updater le No de Sequence utilisé pour cette panne!
