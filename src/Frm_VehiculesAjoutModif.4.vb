@@ -268,13 +268,13 @@ Partial Public Class Frm_VehiculesAjoutModif
     ''' </summary>
     Function RetQueryINSERTINTO() As String
         Dim sQuery As String
-        Dim sValueFrom11 As String
+        Dim sValues As String
         Dim sChampsAAjouter As String
         Dim sFinQuery As String
 
         sFinQuery = ""
         sChampsAAjouter = ""
-        sValueFrom11 = RetListeValuesINSERT(Me, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux)
+        sValues = RetListeValuesINSERT(Me, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux)
 
         ' The special-field list is prefixed with a comma only when it is not empty, so the column
         ' list never ends in a stray comma.
@@ -284,7 +284,7 @@ Partial Public Class Frm_VehiculesAjoutModif
             sChampsAAjouter = ""
         End If
 
-        sQuery = "INSERT INTO " & sTableSeule & " (" & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True) & sChampsAAjouter & ") VALUES( " & sValueFrom11 & sFinQuery & ")"
+        sQuery = "INSERT INTO " & sTableSeule & " (" & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True) & sChampsAAjouter & ") VALUES( " & sValues & sFinQuery & ")"
         ExecuteQuery(sQuery)
 
         'Récupère le NoSeq du nouvel enregistrement créé
@@ -303,10 +303,10 @@ Partial Public Class Frm_VehiculesAjoutModif
     ''' </summary>
     Function RetQueryUPDATE() As String
         Dim sQuery As String
-        Dim sValueFrom11 As String
+        Dim sValues As String
 
-        sValueFrom11 = RetListeValuesUPDATE(Me, sChampsEditable, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux, sNomChampsSpeciaux)
-        sQuery = "UPDATE " & sTableSeule & " SET " & sValueFrom11 & " WHERE " & sChampsRef & " = " & gNoSeqEnCours.ToString
+        sValues = RetListeValuesUPDATE(Me, sChampsEditable, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux, sNomChampsSpeciaux)
+        sQuery = "UPDATE " & sTableSeule & " SET " & sValues & " WHERE " & sChampsRef & " = " & gNoSeqEnCours.ToString
         ExecuteQuery(sQuery)
 
         Return sQuery
