@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Imports TenTec.Windows.iGridLib
-Imports VehicleFleetManager.MLRuntime
+Imports MlRuntime
 Imports DevExpress.XtraCharts
 
 Partial Public Class Frm_Personnel

@@ -1,4 +1,4 @@
-Imports iGrid_lib
+Imports TenTec.Windows.iGridLib
 Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraCharts
 Imports DevExpress.XtraReports.UI
