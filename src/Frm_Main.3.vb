@@ -1,4 +1,3 @@
-Imports namespace1.MyclassName
 Imports TenTec.Windows.iGridLib
 
 Partial Public Class Frm_Main
