@@ -14,69 +14,69 @@ Public Class Frm_GestionColonnesEntretiensEffectuesListeGlobale
     Public Sub Enregistrer()
 
         If chkColonne0.Checked = True Then
-            g301ColonneEntretiensGlobal0 = CType("1", Integer)
+            g301ColonneEntretiensGlobal0 = 1
         Else
-            g301ColonneEntretiensGlobal0 = CType("0", Integer)
+            g301ColonneEntretiensGlobal0 = 0
         End If
         If chkColonne1.Checked = True Then
-            g302ColonneEntretiensGlobal1 = CType("1", Integer)
+            g302ColonneEntretiensGlobal1 = 1
         Else
-            g302ColonneEntretiensGlobal1 = CType("0", Integer)
+            g302ColonneEntretiensGlobal1 = 0
         End If
         If chkColonne2.Checked = True Then
-            g303ColonneEntretiensGlobal2 = CType("1", Integer)
+            g303ColonneEntretiensGlobal2 = 1
         Else
-            g303ColonneEntretiensGlobal2 = CType("0", Integer)
+            g303ColonneEntretiensGlobal2 = 0
         End If
         If chkColonne3.Checked = True Then
-            g304ColonneEntretiensGlobal3 = CType("1", Integer)
+            g304ColonneEntretiensGlobal3 = 1
         Else
-            g304ColonneEntretiensGlobal3 = CType("0", Integer)
+            g304ColonneEntretiensGlobal3 = 0
         End If
         If chkColonne4.Checked = True Then
-            g305ColonneEntretiensGlobal4 = CType("1", Integer)
+            g305ColonneEntretiensGlobal4 = 1
         Else
-            g305ColonneEntretiensGlobal4 = CType("0", Integer)
+            g305ColonneEntretiensGlobal4 = 0
         End If
         If chkColonne5.Checked = True Then
-            g306ColonneEntretiensGlobal5 = CType("1", Integer)
+            g306ColonneEntretiensGlobal5 = 1
         Else
-            g306ColonneEntretiensGlobal5 = CType("0", Integer)
+            g306ColonneEntretiensGlobal5 = 0
         End If
         If chkColonne6.Checked = True Then
-            g307ColonneEntretiensGlobal6 = CType("1", Integer)
+            g307ColonneEntretiensGlobal6 = 1
         Else
-            g307ColonneEntretiensGlobal6 = CType("0", Integer)
+            g307ColonneEntretiensGlobal6 = 0
         End If
         If chkColonne7.Checked = True Then
-            g308ColonneEntretiensGlobal7 = CType("1", Integer)
+            g308ColonneEntretiensGlobal7 = 1
         Else
-            g308ColonneEntretiensGlobal7 = CType("0", Integer)
+            g308ColonneEntretiensGlobal7 = 0
         End If
         If chkColonne8.Checked = True Then
-            g309ColonneEntretiensGlobal8 = CType("1", Integer)
+            g309ColonneEntretiensGlobal8 = 1
         Else
-            g309ColonneEntretiensGlobal8 = CType("0", Integer)
+            g309ColonneEntretiensGlobal8 = 0
         End If
         If chkColonne9.Checked = True Then
-            g310ColonneEntretiensGlobal9 = CType("1", Integer)
+            g310ColonneEntretiensGlobal9 = 1
         Else
-            g310ColonneEntretiensGlobal9 = CType("0", Integer)
+            g310ColonneEntretiensGlobal9 = 0
         End If
         If chkColonne10.Checked = True Then
-            g311ColonneEntretiensGlobal10 = CType("1", Integer)
+            g311ColonneEntretiensGlobal10 = 1
         Else
-            g311ColonneEntretiensGlobal10 = CType("0", Integer)
+            g311ColonneEntretiensGlobal10 = 0
         End If
         If chkColonne11.Checked = True Then
-            g312ColonneEntretiensGlobal11 = CType("1", Integer)
+            g312ColonneEntretiensGlobal11 = 1
         Else
-            g312ColonneEntretiensGlobal11 = CType("0", Integer)
+            g312ColonneEntretiensGlobal11 = 0
         End If
         If chkColonne12.Checked = True Then
-            g313ColonneEntretiensGlobal12 = CType("1", Integer)
+            g313ColonneEntretiensGlobal12 = 1
         Else
-            g313ColonneEntretiensGlobal12 = CType("0", Integer)
+            g313ColonneEntretiensGlobal12 = 0
         End If
         'Enregistrer les données dans le tableau 
         gTablFichier(301) = CType(g301ColonneEntretiensGlobal0, String)
@@ -121,67 +121,67 @@ Public Class Frm_GestionColonnesEntretiensEffectuesListeGlobale
     Private Sub Frm_Personnaliser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Only a stored value of exactly 1 ticks a box. A 0 or any other value leaves it unticked,
         ' and the next save writes it back as 0.
-        If g301ColonneEntretiensGlobal0 = CType("1", Double) Then
+        If g301ColonneEntretiensGlobal0 = 1 Then
             chkColonne0.Checked = True
         Else
             chkColonne0.Checked = False
         End If
-        If g302ColonneEntretiensGlobal1 = CType("1", Double) Then
+        If g302ColonneEntretiensGlobal1 = 1 Then
             chkColonne1.Checked = True
         Else
             chkColonne1.Checked = False
         End If
-        If g303ColonneEntretiensGlobal2 = CType("1", Double) Then
+        If g303ColonneEntretiensGlobal2 = 1 Then
             chkColonne2.Checked = True
         Else
             chkColonne2.Checked = False
         End If
-        If g304ColonneEntretiensGlobal3 = CType("1", Double) Then
+        If g304ColonneEntretiensGlobal3 = 1 Then
             chkColonne3.Checked = True
         Else
             chkColonne3.Checked = False
         End If
-        If g305ColonneEntretiensGlobal4 = CType("1", Double) Then
+        If g305ColonneEntretiensGlobal4 = 1 Then
             chkColonne4.Checked = True
         Else
             chkColonne4.Checked = False
         End If
-        If g306ColonneEntretiensGlobal5 = CType("1", Double) Then
+        If g306ColonneEntretiensGlobal5 = 1 Then
             chkColonne5.Checked = True
         Else
             chkColonne5.Checked = False
         End If
-        If g307ColonneEntretiensGlobal6 = CType("1", Double) Then
+        If g307ColonneEntretiensGlobal6 = 1 Then
             chkColonne6.Checked = True
         Else
             chkColonne6.Checked = False
         End If
-        If g308ColonneEntretiensGlobal7 = CType("1", Double) Then
+        If g308ColonneEntretiensGlobal7 = 1 Then
             chkColonne7.Checked = True
         Else
             chkColonne7.Checked = False
         End If
-        If g309ColonneEntretiensGlobal8 = CType("1", Double) Then
+        If g309ColonneEntretiensGlobal8 = 1 Then
             chkColonne8.Checked = True
         Else
             chkColonne8.Checked = False
         End If
-        If g310ColonneEntretiensGlobal9 = CType("1", Double) Then
+        If g310ColonneEntretiensGlobal9 = 1 Then
             chkColonne9.Checked = True
         Else
             chkColonne9.Checked = False
         End If
-        If g311ColonneEntretiensGlobal10 = CType("1", Double) Then
+        If g311ColonneEntretiensGlobal10 = 1 Then
             chkColonne10.Checked = True
         Else
             chkColonne10.Checked = False
         End If
-        If g312ColonneEntretiensGlobal11 = CType("1", Double) Then
+        If g312ColonneEntretiensGlobal11 = 1 Then
             chkColonne11.Checked = True
         Else
             chkColonne11.Checked = False
         End If
-        If g313ColonneEntretiensGlobal12 = CType("1", Double) Then
+        If g313ColonneEntretiensGlobal12 = 1 Then
             chkColonne12.Checked = True
         Else
             chkColonne12.Checked = False

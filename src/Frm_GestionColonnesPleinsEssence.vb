@@ -13,83 +13,83 @@ Public Class Frm_GestionColonnesPleinsEssence
     ''' </summary>
     Public Sub Enregistrer()
         If chkColonne0.Checked = True Then
-            g146ColonnePleinsEssence0 = CInt("1")
+            g146ColonnePleinsEssence0 = 1
         Else
-            g146ColonnePleinsEssence0 = CInt("0")
+            g146ColonnePleinsEssence0 = 0
         End If
 
         If chkColonne1.Checked = True Then
-            g147ColonnePleinsEssence1 = CInt("1")
+            g147ColonnePleinsEssence1 = 1
         Else
-            g147ColonnePleinsEssence1 = CInt("0")
+            g147ColonnePleinsEssence1 = 0
         End If
 
         If chkColonne2.Checked = True Then
-            g148ColonnePleinsEssence2 = CInt("1")
+            g148ColonnePleinsEssence2 = 1
         Else
-            g148ColonnePleinsEssence2 = CInt("0")
+            g148ColonnePleinsEssence2 = 0
         End If
 
         If chkColonne3.Checked = True Then
-            g149ColonnePleinsEssence3 = CInt("1")
+            g149ColonnePleinsEssence3 = 1
         Else
-            g149ColonnePleinsEssence3 = CInt("0")
+            g149ColonnePleinsEssence3 = 0
         End If
 
         If chkColonne4.Checked = True Then
-            g150ColonnePleinsEssence4 = CInt("1")
+            g150ColonnePleinsEssence4 = 1
         Else
-            g150ColonnePleinsEssence4 = CInt("0")
+            g150ColonnePleinsEssence4 = 0
         End If
 
         If chkColonne5.Checked = True Then
-            g151ColonnePleinsEssence5 = CInt("1")
+            g151ColonnePleinsEssence5 = 1
         Else
-            g151ColonnePleinsEssence5 = CInt("0")
+            g151ColonnePleinsEssence5 = 0
         End If
 
         If chkColonne6.Checked = True Then
-            g152ColonnePleinsEssence6 = CInt("1")
+            g152ColonnePleinsEssence6 = 1
         Else
-            g152ColonnePleinsEssence6 = CInt("0")
+            g152ColonnePleinsEssence6 = 0
         End If
 
         If chkColonne7.Checked = True Then
-            g153ColonnePleinsEssence7 = CInt("1")
+            g153ColonnePleinsEssence7 = 1
         Else
-            g153ColonnePleinsEssence7 = CInt("0")
+            g153ColonnePleinsEssence7 = 0
         End If
 
         If chkColonne8.Checked = True Then
-            g154ColonnePleinsEssence8 = CInt("1")
+            g154ColonnePleinsEssence8 = 1
         Else
-            g154ColonnePleinsEssence8 = CInt("0")
+            g154ColonnePleinsEssence8 = 0
         End If
 
 
         If chkColonne9.Checked = True Then
-            g155ColonnePleinsEssence9 = CInt("1")
+            g155ColonnePleinsEssence9 = 1
         Else
-            g155ColonnePleinsEssence9 = CInt("0")
+            g155ColonnePleinsEssence9 = 0
         End If
 
 
         If chkColonne10.Checked = True Then
-            g156ColonnePleinsEssence10 = CInt("1")
+            g156ColonnePleinsEssence10 = 1
         Else
-            g156ColonnePleinsEssence10 = CInt("0")
+            g156ColonnePleinsEssence10 = 0
         End If
 
         If chkColonne11.Checked = True Then
-            g157ColonnePleinsEssence11 = CInt("1")
+            g157ColonnePleinsEssence11 = 1
         Else
-            g157ColonnePleinsEssence11 = CInt("0")
+            g157ColonnePleinsEssence11 = 0
         End If
 
         If chkColonne12.Checked = True Then
-            g158ColonnePleinsEssence12 = CInt("1")
+            g158ColonnePleinsEssence12 = 1
         Else
-            g158ColonnePleinsEssence12 = CInt("0")
+            g158ColonnePleinsEssence12 = 0
         End If
 
         ' Each index equals the number in the paired global's name, for example slot 150 holds
