@@ -262,7 +262,7 @@ Partial Public Class Frm_Main
         End If
 
         ' Sequence 0 together with action 2 means a new reading is being added.
-        gNoSeqReleveOdometreEnCours = CType(0, Int64)
+        gNoSeqReleveOdometreEnCours = 0
         gActionReleveOdometreEnCours = gAjout '  1-modifier;2-ajouter
         bProvFrm_Main = True
         Frm_ReleveOdometreAjoutModif.NoVehiculeEnCours = NoSeqEnCours

@@ -183,7 +183,7 @@ Partial Public Class Frm_Main
                 ' Each service in the template becomes a row for the current vehicle. The row is
                 ' due today at the vehicle's last odometer reading and has never been performed.
                 ' The frequency and reminder settings are copied from ListeServices.
-                ExecuteQuery("INSERT INTO ServicesVehicules (svLastPerformed, svNextDueDate, svNextDueOdo, svFreqNB, svFreqType, svFreqOdo, svFreqRappelActif, svRappAvantDuFreqType, svRappAvantDuFreqNB, svRappAvantDuFreqOdo, svDescrService, svNoVehicule) SELECT NULL, " + FormatDateDBase(CDate(Today).Date, "d") + ", " + LastOdometerReading(NoSeqEnCours, 1).ToString + ", lsFreqNB, lsFreqType, lsFreqOdo, lsFreqRappelActif, lsRappAvantDuFreqType, lsRappAvantDuFreqNB, lsRappAvantDuFreqOdo, lsDescr, " + NoSeqEnCours.ToString + " FROM ListeServices WHERE lsNoSeq = " + FBReader.GetValue(0).ToString)
+                ExecuteQuery("INSERT INTO ServicesVehicules (svLastPerformed, svNextDueDate, svNextDueOdo, svFreqNB, svFreqType, svFreqOdo, svFreqRappelActif, svRappAvantDuFreqType, svRappAvantDuFreqNB, svRappAvantDuFreqOdo, svDescrService, svNoVehicule) SELECT NULL, " + FormatDateDBase(Today.Date, "d") + ", " + LastOdometerReading(NoSeqEnCours, 1).ToString + ", lsFreqNB, lsFreqType, lsFreqOdo, lsFreqRappelActif, lsRappAvantDuFreqType, lsRappAvantDuFreqNB, lsRappAvantDuFreqOdo, lsDescr, " + NoSeqEnCours.ToString + " FROM ListeServices WHERE lsNoSeq = " + FBReader.GetValue(0).ToString)
             End While
             FBReader.Close()
             mConn.Close()
@@ -331,7 +331,7 @@ Partial Public Class Frm_Main
                 If Frm_EntretienEffectue.lLectureOdometre > 0 Then
                     iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + Frm_EntretienEffectue.lLectureOdometre
                 Else
-                    iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + CType(LastOdometerReading(NoSeqEnCours, 1), Long)
+                    iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + LastOdometerReading(NoSeqEnCours, 1)
                 End If
             End If
 

@@ -15,7 +15,7 @@ Public Class Frm_OptionsSecurite
 
         If g5DureeTimerAvantVerouillageParDefaut >= 1 And g5DureeTimerAvantVerouillageParDefaut <= Cmb_Verouillage.Items.Count Then
             ' Items hold 1 to 120 at indexes 0 to 119, so a stored delay of 15 selects index 14.
-            Cmb_Verouillage.SelectedIndex = CInt(g5DureeTimerAvantVerouillageParDefaut) - 1
+            Cmb_Verouillage.SelectedIndex = g5DureeTimerAvantVerouillageParDefaut - 1
         Else
             Cmb_Verouillage.SelectedIndex = 0
         End If

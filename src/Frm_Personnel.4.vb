@@ -167,7 +167,7 @@ suite:
                 ' A date column whose text does not parse, such as the empty text of a null date,
                 ' makes CDate throw and the catch leaves the background transparent. A date equal
                 ' to today is not yet expired, because the test is strictly greater.
-                If CDate(Today) > CDate(Lbl_Feuille26.Text) Then
+                If Today > CDate(Lbl_Feuille26.Text) Then
                     Lbl_Feuille26.BackColor = System.Drawing.Color.Tomato
                 Else
                     Lbl_Feuille26.BackColor = System.Drawing.Color.Transparent
@@ -177,7 +177,7 @@ suite:
             End Try
 
             Try
-                If CDate(Today) > CDate(Lbl_Feuille24.Text) Then
+                If Today > CDate(Lbl_Feuille24.Text) Then
                     Lbl_Feuille24.BackColor = System.Drawing.Color.Tomato
                 Else
                     Lbl_Feuille24.BackColor = System.Drawing.Color.Transparent
@@ -196,7 +196,7 @@ suite:
         Call UpdateCTLUDF()
 
         'Rafraîchissement des grilles.
-        Select Case CStr(TabControl1.SelectedTab.Name)
+        Select Case TabControl1.SelectedTab.Name
 
             ' Only the grid on the selected tab is reloaded, keyed on NoSeqEnCours. That key is 0
             ' when no record is shown.
@@ -242,7 +242,7 @@ suite:
             If DataGridView1.Rows(i).Selected = True Then
                 ' Row 0 of the array holds the grid row index and row 1 holds the record key from
                 ' cell 7.
-                sTablSelectedRows(0, j) = CInt(i)  'Stock le No de rangée.
+                sTablSelectedRows(0, j) = i  'Stock le No de rangée.
                 sTablSelectedRows(1, j) = CInt(DataGridView1.Rows(i).Cells(7).Value)  'Stock le No sequentiel.
                 j = j + 1
             End If

@@ -340,14 +340,14 @@ Partial Public Class Frm_Personnel
             Me.cmbPerMoisAnnee.Items.Clear()
             For i = 1 To 12
                 ' Months are shown as "01" to "12", so index = month - 1.
-                Me.cmbPerMois.Items.Add(Format(CInt(i), "00"))
+                Me.cmbPerMois.Items.Add(Format(i, "00"))
             Next
             Me.cmbPerMois.SelectedIndex = Date.Now.Month - 1
 
             'une année a l'avance
             Me.cmbPerMoisAnnee.Items.Add(Date.Now.AddYears(1).Year.ToString)
             For i = 0 To 15
-                Me.cmbPerMoisAnnee.Items.Add(Date.Now.AddYears(CInt(i) * -1).Year.ToString)
+                Me.cmbPerMoisAnnee.Items.Add(Date.Now.AddYears(i * -1).Year.ToString)
             Next
             Me.cmbPerMoisAnnee.SelectedIndex = 1
 

@@ -421,7 +421,7 @@ Public Class Frm_PersonnelAjoutModif
         Dim sLISTE_ValuesSpeciaux As String = ""
         sListe_NOMSpeciaux = ""
 
-        ListeValues = RetListeValuesINSERT(Me, NB_ChampsEditable, CType(0, Integer), sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux)
+        ListeValues = RetListeValuesINSERT(Me, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux)
         If RetListeChamps(0, sNomChampsSpeciaux, sTypeChampsSpeciaux, "", True) <> "" Then
             sListe_NOMSpeciaux = ", " & RetListeChamps(0, sNomChampsSpeciaux, sTypeChampsSpeciaux, "", True)
         Else
@@ -446,7 +446,7 @@ Public Class Frm_PersonnelAjoutModif
     Public Function RetQueryUPDATE() As String
         Dim ListeVals As String
         Dim sQuery As String
-        ListeVals = RetListeValuesUPDATE(Me, sChampsEditable, NB_ChampsEditable, CType(0, Integer), sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux, sNomChampsSpeciaux)
+        ListeVals = RetListeValuesUPDATE(Me, sChampsEditable, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux, sNomChampsSpeciaux)
 
         ' The row updated is always the one keyed by gNoSeqEnCours, whichever key was used for
         ' loading.

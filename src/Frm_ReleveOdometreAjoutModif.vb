@@ -481,7 +481,7 @@ Public Class Frm_ReleveOdometreAjoutModif
             sChampsEditable(2) = "roDate"
             sChampsEditable(3) = "roNote"
 
-            sValAjoutParDefautChampsEditable(0) = CStr(0)
+            sValAjoutParDefautChampsEditable(0) = "0"
             If bProvFrm_Main Then
                 If bProvFrm_Alertes Then
                     sValAjoutParDefautChampsEditable(1) = CStr(LastOdometerReading(Frm_Alertes.lNoVehicule, 1))

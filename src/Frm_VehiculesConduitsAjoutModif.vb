@@ -182,7 +182,7 @@ Public Class Frm_VehiculesConduitsAjoutModif
                     For Each PicBox In BoitesImage
                         If PicBox.Name = "PictureBox" & i.ToString Then
                             Try
-                                PicBox.Image = System.Drawing.Image.FromFile(CType(FBReader.GetString(i), String))
+                                PicBox.Image = System.Drawing.Image.FromFile(FBReader.GetString(i))
                             Catch
                                 PicBox.Image = Nothing
                             End Try

@@ -216,7 +216,7 @@ Public Class Frm_WorkOrdersAjoutModif
                     For Each PicBox In BoitesImage
                         If PicBox.Name = "PictureBox" & J.ToString Then
                             Try
-                                PicBox.Image = Image.FromFile(CStr(FBReader.GetString(J)))
+                                PicBox.Image = Image.FromFile(FBReader.GetString(J))
                                 Exit For
                             Catch
                                 PicBox.Image = Nothing

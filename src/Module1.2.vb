@@ -211,7 +211,7 @@ Partial Module Module1
         Dim dRights As Integer
         Select Case strPerm
             Case "Full Control"
-                dRights = CInt(ALL_ACCESS)
+                dRights = ALL_ACCESS
             Case "Modify"
                 dRights = &H1301BF
             Case "Read & Execute"
@@ -220,12 +220,12 @@ Partial Module Module1
                 If bIsFile Then
                     Throw New Exception("Permission argument not applicable to files")
                 Else
-                    dRights = CInt(GENERIC_EXECUTE)
+                    dRights = GENERIC_EXECUTE
                 End If
             Case "Read"
-                dRights = CInt(GENERIC_READ)
+                dRights = GENERIC_READ
             Case "Write"
-                dRights = CInt(GENERIC_WRITE)
+                dRights = GENERIC_WRITE
             Case Else
                 Throw New Exception("Invalid permission argument")
         End Select

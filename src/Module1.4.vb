@@ -367,18 +367,18 @@ Partial Module Module1
 
         Dim X As Integer
         If DefinitionManuelleGroupBox = False Then
-            For Each CtlContainer As Control In CType(Feuille, Object).Controls
+            For Each CtlContainer As Control In Feuille.Controls
                 If CtlContainer.Name = "GroupBox1" Then
                     For Each Ctl As Control In CtlContainer.Controls
                         '******************************* MISE EN PLACE DU TEXTE DE RECHERCHE (POUR LECTURE DB) *************************************
                         If Ctl.Name Like "Txt_Rech*" Then
-                            For X = 0 To CType(Feuille, Object).NB_ChampsRecherche - 1
+                            For X = 0 To Feuille.NB_ChampsRecherche - 1
                                 If Ctl.Name Like "Txt_Rech" & X.ToString Then
                                     '****************************************** ARRANGE LE TEXTE ENTRÉ POUR LES CARACTÈRES APOSTROPHE ET GUILLEMETS *********************************
                                     '****************************************** LE REMPLACE "'" PAR "''" POUR ÉVITER ERREUR DB           *********************************
-                                    CType(Feuille, Object).sTxt_Rech(X) = CheckApos(Ctl.Text)
+                                    Feuille.sTxt_Rech(X) = CheckApos(Ctl.Text)
                                     '****************************************** AJOUTE LES %'s POUR RECHERCHE (LIKE) DB                  ********************************
-                                    CType(Feuille, Object).sTxt_Rech(X) = "%" & UCase(Replace(CType(Feuille, Object).sTxt_Rech(X), "*", "%"))
+                                    Feuille.sTxt_Rech(X) = "%" & UCase(Replace(Feuille.sTxt_Rech(X), "*", "%"))
                                 End If
                             Next
                         End If
@@ -389,13 +389,13 @@ Partial Module Module1
             For Each Ctl As Control In GroupBoxRech.Controls
                 '******************************* MISE EN PLACE DU TEXTE DE RECHERCHE (POUR LECTURE DB) *************************************
                 If Ctl.Name Like "Txt_Rech*" Then
-                    For X = 0 To CType(Feuille, Object).NB_ChampsRecherche - 1
+                    For X = 0 To Feuille.NB_ChampsRecherche - 1
                         If Ctl.Name Like "Txt_Rech" & X.ToString Then
                             '****************************************** ARRANGE LE TEXTE ENTRÉ POUR LES CARACTÈRES APOSTROPHE ET GUILLEMETS *********************************
                             '****************************************** LE REMPLACE "'" PAR "''" POUR ÉVITER ERREUR DB           *********************************
-                            CType(Feuille, Object).sTxt_Rech(X) = CheckApos(Ctl.Text)
+                            Feuille.sTxt_Rech(X) = CheckApos(Ctl.Text)
                             '****************************************** AJOUTE LES %'s POUR RECHERCHE (LIKE) DB                  ********************************
-                            CType(Feuille, Object).sTxt_Rech(X) = "%" & UCase(Replace(CType(Feuille, Object).sTxt_Rech(X), "*", "%"))
+                            Feuille.sTxt_Rech(X) = "%" & UCase(Replace(Feuille.sTxt_Rech(X), "*", "%"))
                         End If
                     Next
                 End If
