@@ -964,9 +964,9 @@ Public Class Frm_EntretiensEffectuesListeGlobale
         If NB_SelectedRowsEnCoursDetailEntretien > 0 Then
             s = MsgBox(ml_string(164, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
             Select Case s
-                Case MsgBoxResult.No.ToString().ToString()
+                Case MsgBoxResult.No.ToString()
                     Exit Sub
-                Case MsgBoxResult.Cancel.ToString().ToString()
+                Case MsgBoxResult.Cancel.ToString()
                     Exit Sub
             End Select
         End If

@@ -736,7 +736,7 @@ Public Class Frm_Fournisseurs
 
 
             If Lbl_Feuille5.Text <> String.Empty Then
-                sCodePostal = Lbl_Feuille5.Text.ToString()
+                sCodePostal = Lbl_Feuille5.Text
                 sb.Append(sCodePostal)
 
 

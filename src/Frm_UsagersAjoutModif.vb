@@ -523,7 +523,7 @@ Public Class Frm_UsagersAjoutModif
 
         'Vérification qu'il n'y a pas déjà un enregistrement contenant le même nom d'usager dans la table SQL Usagers
         '-----------------------------------------------------------------
-        LectureFBReader(FBReader, "SELECT COUNT(usNoSeq) AS Tot FROM " & sTableSeule & " WHERE usUsername = '" & Replace(Txt_Feuille2.Text.ToString, "'", "''") & "'", Nothing)
+        LectureFBReader(FBReader, "SELECT COUNT(usNoSeq) AS Tot FROM " & sTableSeule & " WHERE usUsername = '" & Replace(Txt_Feuille2.Text, "'", "''") & "'", Nothing)
         FBReader.Read()
         If FBReader.GetValue(0) > 0 Then
             MsgBox(ml_string(303, "Le nom d'usager inscrit existe déjà.  Corrigez s.v.p.  "), MsgBoxStyle.Exclamation, ml_string(1747, "Attention!")).ToString()
@@ -554,7 +554,7 @@ Public Class Frm_UsagersAjoutModif
         'Vérification qu'il n'y a pas déjà un enregistrement contenant le même nom d'usager dans la table SQL Usagers
         '-----------------------------------------------------------------
         If sInitUsername <> Txt_Feuille2.Text Then
-            LectureFBReader(FBReader, "SELECT COUNT(usNoSeq) AS Tot FROM " & sTableSeule & " WHERE usUsername = '" & Replace(Txt_Feuille2.Text.ToString, "'", "''") & "'", Nothing)
+            LectureFBReader(FBReader, "SELECT COUNT(usNoSeq) AS Tot FROM " & sTableSeule & " WHERE usUsername = '" & Replace(Txt_Feuille2.Text, "'", "''") & "'", Nothing)
             FBReader.Read()
             If FBReader.GetValue(0) > 0 Then
                 MsgBox(ml_string(303, "Le nom d'usager inscrit existe déjà.  Corrigez s.v.p.  "), MsgBoxStyle.Exclamation, ml_string(1747, "Attention!")).ToString()

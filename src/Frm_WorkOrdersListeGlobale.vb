@@ -1152,9 +1152,9 @@ Public Class Frm_WorkOrdersListeGlobale
         If NB_SelectedRowsEnCoursDetailWorkOrder > 0 Then
             Dim Rep As String = MsgBox(MLString.ml_string(164, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
             Select Case Rep
-                Case MsgBoxResult.No.ToString().ToString()
+                Case MsgBoxResult.No.ToString()
                     Exit Sub
-                Case MsgBoxResult.Cancel.ToString().ToString()
+                Case MsgBoxResult.Cancel.ToString()
                     Exit Sub
             End Select
         End If
