@@ -98,8 +98,7 @@ Public Class Frm_Fournisseurs
     Public Function RetClauseWHERE() As String
         ' This runs before sTxt_Rech is read on the next line; keep that order.
         RetTexteRech(Me, True, GroupBox1)
-        Dim sClauseselect As String = RetClauseWHERESelonRech(sTxt_Rech, 4, sChampsRecherche, sClauseGroupBy)
-        Return sClauseselect
+        Return RetClauseWHERESelonRech(sTxt_Rech, 4, sChampsRecherche, sClauseGroupBy)
     End Function
 
     'Vu le peu d'informations a se mettre dans le datagrid, l'adapter manuellement plutot que d'utiliser Resultat_BgWorker

@@ -201,9 +201,7 @@ Public Class Frm_ListesEntretiens
     End Function
 
     Function RetClauseWHERE() As String
-        Dim Where As String
-        Where = RetClauseWHERESelonRech(sTxt_Rech, 0, sChampsRecherche, sClauseGroupBy)
-        RetClauseWHERE = Where
+        RetClauseWHERE = RetClauseWHERESelonRech(sTxt_Rech, 0, sChampsRecherche, sClauseGroupBy)
     End Function
     Public Sub RefreshGrid(Optional ByVal bMiseEnFormeVisuelle As Boolean = False, Optional ByVal bPointeSurEnregModifie As Boolean = False, _
                            Optional ByVal bPointeSurDernierEnreg As Boolean = False, Optional ByVal bPointeSurPremierEnreg As Boolean = False, _

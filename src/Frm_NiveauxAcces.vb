@@ -449,13 +449,8 @@ Public Class Frm_NiveauxAcces
         ' Assemblage des contrôles de recherche:
         RetTexteRech(Me, True, GroupBox1)
 
-        Dim sChaineSql As String
-
         ' Appel à la fonction permettant de bâtir la clause WHERE:
-        sChaineSql = RetClauseWHERESelonRech(sTxt_Rech, NB_ChampsRecherche, sChampsRecherche, sClauseGroupBy)
-
-        ' Retour de la chaîne de requête SQL:
-        RetClauseWHERE = sChaineSql
+        RetClauseWHERE = RetClauseWHERESelonRech(sTxt_Rech, NB_ChampsRecherche, sChampsRecherche, sClauseGroupBy)
 
     End Function
 

@@ -92,8 +92,7 @@ Partial Public Class Frm_Personnel
         End If
 
         ' The extra AND clauses must follow RetClauseWHERE, and ORDER BY must stay last.
-        Dim sQuery = sChaineSelectFrom & RetClauseWHERE() & sQueryConducteurs & sQueryActifs & " ORDER BY coNom, coPrenom"
-        Return sQuery
+        Return sChaineSelectFrom & RetClauseWHERE() & sQueryConducteurs & sQueryActifs & " ORDER BY coNom, coPrenom"
     End Function
 
     Public Function RetClauseWHERE() As String

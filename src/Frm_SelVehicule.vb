@@ -220,8 +220,7 @@ Public Class Frm_SelVehicule
 
         ' Inactive vehicles are always excluded. Because the extra conditions start with AND, the
         ' text from RetClauseWHERESelonRech must end in a condition.
-        Dim sWhere As String = RetClauseWHERESelonRech(sTxt_Rech, NB_ChampsRecherche, sChampsRecherche, sClauseGroupBy) & " AND veInactif = 0 " & ssCondVisiteur
-        Return sWhere
+        Return RetClauseWHERESelonRech(sTxt_Rech, NB_ChampsRecherche, sChampsRecherche, sClauseGroupBy) & " AND veInactif = 0 " & ssCondVisiteur
     End Function
 
 

@@ -174,14 +174,10 @@ Public Class Frm_Usagers
     End Function
 
     Public Function RetClauseWHERE() As String
-        Dim sClauseWHERE As String
-
         ' Must run before the clause below is built from sTxt_Rech.
         RetTexteRech(Me, True, Me.GroupBox1)
 
-        sClauseWHERE = RetClauseWHERESelonRech(sTxt_Rech, NB_ChampsRecherche, sChampsRecherche, sClauseGroupBy)
-
-        RetClauseWHERE = sClauseWHERE
+        RetClauseWHERE = RetClauseWHERESelonRech(sTxt_Rech, NB_ChampsRecherche, sChampsRecherche, sClauseGroupBy)
     End Function
 
     Public Sub RefreshGrid(Optional ByVal bMiseEnFormeVisuelle As Boolean = False, Optional ByVal bPointeSurEnregModifie As Boolean = False, Optional ByVal bPointeSurDernierEnreg As Boolean = False, Optional ByVal bPointeSurPremierEnreg As Boolean = False, Optional ByVal NoRowAPointer As Integer = 0, Optional ByVal NoSeqAPointer As Integer = 0)
