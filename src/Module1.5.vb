@@ -102,8 +102,6 @@ Partial Module Module1
     Public Function RetListeValuesUPDATE(ByVal FeuilleAppelante As Object, ByVal sChampsEditable As Array, ByVal NB_ChampsEditable As Integer, ByVal NB_ChampsSpeciaux As Integer, ByVal sTypeChampsEditable As Array, ByVal sValEnCoursChampsEditable As Array, ByVal sValChampsSpeciaux As Array, ByVal sNomChampsSpeciaux As Array) As String
         Dim ip As Integer
         Dim sm_BDichampstmp As String = ""
-        Dim sm_LignTmp As String = ""
-        Dim sm_SQLTmp As String
 
         RemplirTabl_sValEnCoursChampsEditable(FeuilleAppelante)
 
@@ -128,7 +126,6 @@ Partial Module Module1
         End If
 
         'Gestion des champs spéciaux "sql. in..
-        sm_LignTmp = ""
 
         If NB_ChampsSpeciaux > 0 Then
 
@@ -156,17 +153,13 @@ Partial Module Module1
         End If
 
 
-        sm_SQLTmp = sm_BDichampstmp
-
-        Return sm_SQLTmp
+        Return sm_BDichampstmp
 
     End Function
 
     Public Function RetListeValuesUPDATE_GestionNULL(ByVal FeuilleAppelante As Object, ByVal sChampsEditable As Array, ByVal NB_ChampsEditable As Integer, ByVal NB_ChampsSpeciaux As Integer, ByVal sTypeChampsEditable As Array, ByVal sValEnCoursChampsEditable As Array, ByVal sValChampsSpeciaux As Array, ByVal sNomChampsSpeciaux As Array) As String
         Dim ip As Integer
         Dim sm_BDichampstmp As String = ""
-        Dim sm_LignTmp As String = ""
-        Dim sm_SQLTmp As String
 
         RemplirTabl_sValEnCoursChampsEditable(FeuilleAppelante)
 
@@ -194,7 +187,6 @@ Partial Module Module1
         End If
 
         'Gestion des champs spéciaux "sql. in..
-        sm_LignTmp = ""
 
         If NB_ChampsSpeciaux > 0 Then
 
@@ -225,9 +217,7 @@ Partial Module Module1
         End If
 
 
-        sm_SQLTmp = sm_BDichampstmp
-
-        Return sm_SQLTmp
+        Return sm_BDichampstmp
 
     End Function
 
@@ -241,7 +231,6 @@ Partial Module Module1
     Public Function RetListeValuesINSERT(ByVal FeuilleAppelante As Object, ByVal NB_ChampsEditable As Integer, ByVal NB_ChampsSpeciaux As Integer, ByVal sTypeChampsEditable As Array, ByVal sValEnCoursChampsEditable As Array, ByVal sValChampsSpeciaux As Array) As String
         Dim ip As Integer
         Dim sm_BDichampstmp As String = ""
-        Dim sm_SQLTmp As String
 
         RemplirTabl_sValEnCoursChampsEditable(FeuilleAppelante)
         sm_BDichampstmp = ""
@@ -290,16 +279,13 @@ Partial Module Module1
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
-        sm_SQLTmp = sm_BDichampstmp
-
-        Return sm_SQLTmp
+        Return sm_BDichampstmp
 
     End Function
 
     Public Function RetListeValuesINSERT_GestionNULL(ByVal FeuilleAppelante As Object, ByVal NB_ChampsEditable As Integer, ByVal NB_ChampsSpeciaux As Integer, ByVal sTypeChampsEditable As Array, ByVal sValEnCoursChampsEditable As Array, ByVal sValChampsSpeciaux As Array) As String
         Dim ip As Integer
         Dim sm_BDichampstmp As String = ""
-        Dim sm_SQLTmp As String
 
         RemplirTabl_sValEnCoursChampsEditable(FeuilleAppelante)
         sm_BDichampstmp = ""
@@ -354,9 +340,7 @@ Partial Module Module1
             sm_BDichampstmp = Mid(sm_BDichampstmp, 1, Len(sm_BDichampstmp) - 2) & " "
         End If
 
-        sm_SQLTmp = sm_BDichampstmp
-
-        Return sm_SQLTmp
+        Return sm_BDichampstmp
 
     End Function
 
