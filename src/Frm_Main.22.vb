@@ -61,7 +61,7 @@ Partial Public Class Frm_Main
         End If
 
         If DataGridView1.SelectedRows.Item(0).Cells("veInactif").Value = 1 Then
-            Dim msg As String = MsgBox(ml_string(2299, "Ce véhicule est inactif! Cette action est annulée."), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, ml_string(1747, "Attention!")).ToString
+            MsgBox(ml_string(2299, "Ce véhicule est inactif! Cette action est annulée."), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, ml_string(1747, "Attention!"))
             Exit Sub
         End If
 
@@ -74,9 +74,7 @@ Partial Public Class Frm_Main
 
         If NB_SelectedRowsEnCoursWorkOrders > 0 Then
 
-            Dim msg As MsgBoxResult = MsgBox(ml_string(2984, "Êtes-vous certain de vouloir convertir l'ordre de travail en cours en entretien? Si vous répondez oui l'ordre de travail sera supprimé et un entretien sera créé."), MsgBoxStyle.YesNo, "Vehicle Fleet Manager")
-            Dim sResult1 As String = msg.ToString
-            Select Case sResult1
+            Select Case MsgBox(ml_string(2984, "Êtes-vous certain de vouloir convertir l'ordre de travail en cours en entretien? Si vous répondez oui l'ordre de travail sera supprimé et un entretien sera créé."), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString
 
                 Case MsgBoxResult.No.ToString
                     Exit Sub
@@ -438,9 +436,7 @@ Partial Public Class Frm_Main
             RemplirTabl_sTablSelectedRowsWorkOrders()
             Dim i As Integer
             If NB_SelectedRowsEnCoursWorkOrders > 0 Then
-                Dim msg As MsgBoxResult = MsgBox(ml_string(2980, "Êtes-vous certain de vouloir afficher tous les ordres de travail sélectionnés?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager")
-                Dim sResult As String = msg.ToString
-                Select Case sResult
+                Select Case MsgBox(ml_string(2980, "Êtes-vous certain de vouloir afficher tous les ordres de travail sélectionnés?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString
                     Case MsgBoxResult.No.ToString
                         Exit Sub
                     Case MsgBoxResult.Cancel.ToString
@@ -466,9 +462,7 @@ Partial Public Class Frm_Main
             RemplirTabl_sTablSelectedRowsWorkOrders()
             Dim i As Integer
             If NB_SelectedRowsEnCoursWorkOrders > 0 Then
-                Dim msg As MsgBoxResult = MsgBox(ml_string(2979, "Êtes-vous certain de vouloir imprimer tous les ordres de travail sélectionnés?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager")
-                Dim sResult As String = msg.ToString
-                Select Case sResult
+                Select Case MsgBox(ml_string(2979, "Êtes-vous certain de vouloir imprimer tous les ordres de travail sélectionnés?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString
                     Case MsgBoxResult.No.ToString
                         Exit Sub
                     Case MsgBoxResult.Cancel.ToString

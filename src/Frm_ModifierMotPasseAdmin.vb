@@ -10,16 +10,14 @@ Public Class Frm_ModifierMotPasseAdmin
         Drd.Close()
 
         If MotPasseAdmin <> Txt_AncMotPasse.Text Then
-            Dim msg As MsgBoxResult = MsgBox(ml_string(664, "L'ancien mot de passe saisi est invalide. Veuillez vérifier et corriger s.v.p."), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")
-            Dim sResult As String = msg.ToString
+            MsgBox(ml_string(664, "L'ancien mot de passe saisi est invalide. Veuillez vérifier et corriger s.v.p."), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")
             Txt_AncMotPasse.Focus()
             Txt_AncMotPasse.SelectionStart = 0
             Txt_AncMotPasse.SelectionLength = Len(Txt_AncMotPasse.Text)
             Exit Sub
         End If
         If Txt_NouvMotPasse.Text <> Txt_Confirmation.Text Then
-            Dim msg As MsgBoxResult = MsgBox(ml_string(666, "La confirmation du mot de passe est invalide. Veuillez vérifier et corriger s.v.p."), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")
-            Dim sResult As String = msg.ToString
+            MsgBox(ml_string(666, "La confirmation du mot de passe est invalide. Veuillez vérifier et corriger s.v.p."), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")
             Txt_Confirmation.Focus()
             Txt_Confirmation.SelectionStart = 0
             Txt_Confirmation.SelectionLength = Len(Txt_Confirmation.Text)
@@ -27,8 +25,7 @@ Public Class Frm_ModifierMotPasseAdmin
         End If
 
         ExecuteQuery("UPDATE ReglesCompil SET rcMotPasseAdmin = '" & CheckApos(Txt_NouvMotPasse.Text) & "'")
-        Dim msg2 As MsgBoxResult = MsgBox(ml_string(668, "Le mot de passe administrateur a été modifié avec succès!"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Vehicle Fleet Manager")
-        Dim sResult2 As String = msg2.ToString
+        MsgBox(ml_string(668, "Le mot de passe administrateur a été modifié avec succès!"), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Vehicle Fleet Manager")
 
         Me.Close()
         Me.Dispose()
