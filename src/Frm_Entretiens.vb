@@ -279,8 +279,7 @@ Public Class Frm_Entretiens
                     For Each LBL As Label In labels           'Chercher le label correspondant au numéro du champ pour y inscrire les data
                         ' The comparison is textual, so "Lbl_Feuille03" would not match field 3.
                         If Mid(LBL.Name, 12, 2) = i.ToString Then
-                            Dim Obj As String = sTypeChampsFeuille(i)
-                            Select Case Obj
+                            Select Case sTypeChampsFeuille(i)
                                 Case "texte"
                                     LBL.Text = FBReader.GetValue(i).ToString
                                 Case "date"
