@@ -221,7 +221,7 @@ Public Class Frm_PneusListeGlobale
         Dim vSortOrder As System.Windows.Forms.SortOrder
         Dim sSortOrder As String = ""
 
-        'Sauvegarder la variable dernière colonne triée et le sens de tri. (daprès curseur n°3593)
+        'Sauvegarder la variable dernière colonne triée et le sens de tri.
         vSortedColumn = dgvPneus.SortedColumn
         ' The sort is saved as "1" (ascending) or "2" (descending). An unsorted grid leaves "", so
         ' no sort is reapplied.

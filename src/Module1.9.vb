@@ -283,7 +283,6 @@ Partial Module Module1
 
 #Region "Routines pour la gestion des feuilles en général"
 
-    'Fiche Bug I00134
     Public Sub SetFocusControle(ByRef ControleParDefault As Control, _
                                 ByVal NB_ChampsEditable As Integer, _
                                 ByVal sChampsEditable As Array, _
