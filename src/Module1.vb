@@ -1081,7 +1081,7 @@ Partial Module Module1
 
     Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
 
-    Declare Function GetAsyncKeyState Lib "User32" (ByVal uAction As Integer) As Short
+    Declare Function GetAsyncKeyState Lib "User32" (ByVal vKey As Integer) As Short
 
     ''' <summary>
     ''' ANSI version, usable only inside this module. strRetour must already hold at least
