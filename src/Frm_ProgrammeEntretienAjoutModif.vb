@@ -334,12 +334,12 @@ Public Class Frm_ProgrammeEntretienAjoutModif
   Public Function RetQueryINSERTINTO() As String
 
     Dim sListeValues As String
-    Dim sValChampQuestionnaire1 As String = ""
-    Dim sChampQuestionnaire2 As String
+    Dim sSuiteValuesINSERT As String = ""
+    Dim sListeChampsSpeciaux As String
     Dim sQuery As String
 
     'Insert
-    sChampQuestionnaire2 = ""
+    sListeChampsSpeciaux = ""
 
     sListeValues = RetListeValuesINSERT(Me, _
                                         NB_ChampsEditable, _
@@ -349,14 +349,14 @@ Public Class Frm_ProgrammeEntretienAjoutModif
                                         sValChampsSpeciaux)
 
     If RetListeChamps(NB_ChampsSpeciaux, sNomChampsSpeciaux, sTypeChampsSpeciaux, "", True) <> "" Then
-      sChampQuestionnaire2 = ", " & RetListeChamps(NB_ChampsSpeciaux, sNomChampsSpeciaux, sTypeChampsSpeciaux, "", True)
+      sListeChampsSpeciaux = ", " & RetListeChamps(NB_ChampsSpeciaux, sNomChampsSpeciaux, sTypeChampsSpeciaux, "", True)
     Else
-      sChampQuestionnaire2 = ""
+      sListeChampsSpeciaux = ""
     End If
     sQuery = _
     "INSERT INTO " & sTableSeule & _
-      " (" & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True) & sChampQuestionnaire2 & ") " & _
-      "VALUES(" & sListeValues & sValChampQuestionnaire1 & ")"
+      " (" & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True) & sListeChampsSpeciaux & ") " & _
+      "VALUES(" & sListeValues & sSuiteValuesINSERT & ")"
     ExecuteQuery(sQuery)
 
     LectureFBReader(FBReader, "SELECT MAX(" & sChampsRef & ") FROM " & sTableSeule, Nothing)
