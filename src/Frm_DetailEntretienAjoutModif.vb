@@ -335,13 +335,13 @@ Public Class Frm_DetailEntretienAjoutModif
     Public Function RetQueryINSERTINTO() As String
 
         Dim i As Integer
-        Dim QueryString, Val0 As String
+        Dim QueryString, sValeurs As String
         Dim QueryString2 As String = ""
 
         RemplirTabl_sValEnCoursChampsEditable(Me)
 
         'AJOUT D'UNE NOUVELLE ENTRÉE:
-        Val0 = ""
+        sValeurs = ""
 
         For i = 0 To NB_ChampsEditable - 1
 
@@ -352,21 +352,21 @@ Public Class Frm_DetailEntretienAjoutModif
             ElseIf RadioButton10_1.Checked = True OrElse RadioButton10_4.Checked = True OrElse i <> 1 Then
                 If sTypeChampsEditable(i) <> "image" Then
                     If i < 10 Then
-                        Val0 = Val0 & sValEnCoursChampsEditable(i) & ", "
+                        sValeurs = sValeurs & sValEnCoursChampsEditable(i) & ", "
                     ElseIf i = 10 Then
-                        Val0 = Val0 & sValEnCoursChampsEditable(i)
+                        sValeurs = sValeurs & sValEnCoursChampsEditable(i)
                     End If
                 End If
             End If
         Next i
 
-        If Mid(Val0, Len(Val0) - 1, 1) = "," Then
-            Val0 = Mid(Val0, 1, Len(Val0) - 2) & " "
+        If Mid(sValeurs, Len(sValeurs) - 1, 1) = "," Then
+            sValeurs = Mid(sValeurs, 1, Len(sValeurs) - 2) & " "
         End If
 
-        Dim Val0a As String = ""
-        If Mid(Val0, Len(Val0) - 1, 1) = "," Then
-            Val0 = Mid(Val0, 1, Len(Val0) - 2) & " "
+        Dim sSuiteValuesINSERT As String = ""
+        If Mid(sValeurs, Len(sValeurs) - 1, 1) = "," Then
+            sValeurs = Mid(sValeurs, 1, Len(sValeurs) - 2) & " "
         End If
 
         'Pour les champs spéciaux fixes:
@@ -378,20 +378,20 @@ Public Class Frm_DetailEntretienAjoutModif
 
         'DETAIL_PANNES.deLieAUnePanne = 1 Si c'est une pièce ajouté (ou matériel) pour le détail d'une panne
         If bProvModifDetailPannes = True Then
-            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnePanne, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(1, " & Frm_Main.NoSeqEnCoursPannes.ToString & ", " & Val0 & Val0a & ")"
+            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnePanne, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(1, " & Frm_Main.NoSeqEnCoursPannes.ToString & ", " & sValeurs & sSuiteValuesINSERT & ")"
 
             'DETAIL_ENTRETIEN.deLieAUnWorkOrder = 1 Si c'est une pièce ajouté (ou matériel) pour le détail d'un WorkOrder
         ElseIf bProvModifDetailWorkOrders = True Then
-            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnWorkOrder, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(1, " & Frm_Main.NoSeqEnCoursWorkOrders.ToString & ", " & Val0 & Val0a & ")"
+            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnWorkOrder, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(1, " & Frm_Main.NoSeqEnCoursWorkOrders.ToString & ", " & sValeurs & sSuiteValuesINSERT & ")"
         ElseIf bProvFrm_EntretiensEffectuesListeGlobale = True Then
-            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnePanne, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(0, " & Frm_EntretiensEffectuesListeGlobale.NoSeqEnCoursEntretien.ToString & ", " & Val0 & Val0a & ")"
+            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnePanne, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(0, " & Frm_EntretiensEffectuesListeGlobale.NoSeqEnCoursEntretien.ToString & ", " & sValeurs & sSuiteValuesINSERT & ")"
 
             'DETAIL_WORKORDER.deLieAUnWorkOrder = 1 Si c'est un WorkOrder dans la liste global des entretiens à faire (ajouté à la main)
         ElseIf bProvFrm_WorkOrdersListeGlobale = True Then
-            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnWorkOrder, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(1, " & Frm_WorkOrdersListeGlobale.NoSeqEnCoursWorkOrder.ToString & ", " & Val0 & Val0a & ")"
+            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnWorkOrder, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(1, " & Frm_WorkOrdersListeGlobale.NoSeqEnCoursWorkOrder.ToString & ", " & sValeurs & sSuiteValuesINSERT & ")"
 
         Else
-            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnePanne, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(0, " & Frm_Main.NoSeqEnCoursEntretien.ToString & ", " & Val0 & Val0a & ")"
+            QueryString = "INSERT INTO " & sTableSeule & " (deLieAUnePanne, deNoEntretien, " & Replace(RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True), "deNoPiece, deNoPiece", "deNoPiece") & QueryString2 & ") VALUES(0, " & Frm_Main.NoSeqEnCoursEntretien.ToString & ", " & sValeurs & sSuiteValuesINSERT & ")"
         End If
 
         ExecuteQuery(QueryString)
@@ -409,7 +409,7 @@ Public Class Frm_DetailEntretienAjoutModif
 
         Dim i As Integer
         Dim QueryString As String
-        Dim Val0 As String = ""
+        Dim sValeurs As String = ""
         RemplirTabl_sValEnCoursChampsEditable(Me)
 
         'MODIFIER ENTRÉE EXISTANTE:
@@ -425,19 +425,19 @@ Public Class Frm_DetailEntretienAjoutModif
 
             If sTypeChampsEditable(i) <> "image" Then
                 If i < 10 Then
-                    Val0 = Val0 & sChampsEditable(i) & " = " & sValEnCoursChampsEditable(i) & ", "
+                    sValeurs = sValeurs & sChampsEditable(i) & " = " & sValEnCoursChampsEditable(i) & ", "
                 ElseIf i = 10 Then
-                    Val0 = Val0 & sChampsEditable(i) & " = " & sValEnCoursChampsEditable(i)
+                    sValeurs = sValeurs & sChampsEditable(i) & " = " & sValEnCoursChampsEditable(i)
                 End If
             End If
 
         Next i
 
-        If Mid(Val0, Len(Val0) - 1, 1) = "," Then
-            Val0 = Mid(Val0, 1, Len(Val0) - 2) & " "
+        If Mid(sValeurs, Len(sValeurs) - 1, 1) = "," Then
+            sValeurs = Mid(sValeurs, 1, Len(sValeurs) - 2) & " "
         End If
 
-        QueryString = "UPDATE " & sTable & " SET " & Val0 & " WHERE " & sChampsRef & " = " & gNoSeqDetailEntretienEnCours.ToString
+        QueryString = "UPDATE " & sTable & " SET " & sValeurs & " WHERE " & sChampsRef & " = " & gNoSeqDetailEntretienEnCours.ToString
 
         ExecuteQuery(QueryString)
         Return QueryString

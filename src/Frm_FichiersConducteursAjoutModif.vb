@@ -471,10 +471,10 @@ Public Class Frm_FichiersConducteursAjoutModif
     ''' lands on another row.
     ''' </summary>
     Public Function RetQueryUPDATE() As String
-        Dim str1 As String
+        Dim strValues As String
         Dim strGoodWhere As String
 
-        str1 = RetListeValuesUPDATE_GestionNULL(Me, sChampsEditable, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux, sNomChampsSpeciaux)
+        strValues = RetListeValuesUPDATE_GestionNULL(Me, sChampsEditable, NB_ChampsEditable, 0, sTypeChampsEditable, sValEnCoursChampsEditable, sValChampsSpeciaux, sNomChampsSpeciaux)
 
         ' On est obligé de différencier deux cas de figure suivant que la feuille a été chargée via la feuille des conducteurs ou par la feuille des véhicules
         ' chaque feuille d'ailleurs n'utilise pas les mêmes variables globales celles du conducteurs (NoConducteurEnCours et noseq n'est pas utilisé) alors que pour les véhicule idem mais on passe par noseq
@@ -486,7 +486,7 @@ Public Class Frm_FichiersConducteursAjoutModif
 
         Dim sRqtSql As String
 
-        sRqtSql = "UPDATE " & sTable & " SET " & str1 & " WHERE " & strGoodWhere
+        sRqtSql = "UPDATE " & sTable & " SET " & strValues & " WHERE " & strGoodWhere
 
         ExecuteQuery(sRqtSql)
 

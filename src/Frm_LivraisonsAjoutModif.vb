@@ -424,8 +424,8 @@ SuiteCasesTextePourcentage:
     ''' insert for NouvNoSeq to name this row.
     ''' </summary>
     Public Function RetQueryINSERTINTO() As String
-        Dim sValChamps, sQuery, sTailleQuery, sChampsSpec As String
-        sTailleQuery = ""
+        Dim sValChamps, sQuery, sSuiteValuesINSERT, sChampsSpec As String
+        sSuiteValuesINSERT = ""
         sChampsSpec = ""
 
         sValChamps = RetListeValuesINSERT(Me, NB_ChampsEditable, NB_ChampsSpeciaux, _
@@ -443,7 +443,7 @@ SuiteCasesTextePourcentage:
 
         sQuery = "INSERT INTO " & sTableSeule & " (" & _
                 RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True) & sChampsSpec & ") VALUES(" & _
-                sValChamps & sTailleQuery & ")"
+                sValChamps & sSuiteValuesINSERT & ")"
 
         ExecuteQuery(sQuery)
 

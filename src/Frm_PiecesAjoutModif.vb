@@ -366,9 +366,9 @@ Public Class Frm_PiecesAjoutModif
 
     Public Function RetQueryINSERTINTO() As String
         Dim sCmdSQL As String, sValues As String
-        Dim sLecteurDerniereValeurEntree, sChampsAInscrire As String
+        Dim sSuiteValuesINSERT, sChampsAInscrire As String
 
-        sLecteurDerniereValeurEntree = ""
+        sSuiteValuesINSERT = ""
         sChampsAInscrire = ""
         sValues = RetListeValuesINSERT(Me, NB_ChampsEditable, NB_ChampsSpeciaux, sTypeChampsEditable, _
                                        sValEnCoursChampsEditable, sValChampsSpeciaux)
@@ -384,7 +384,7 @@ Public Class Frm_PiecesAjoutModif
         '=========================================================================
 
         sCmdSQL = "INSERT INTO " & sTableSeule & " (" & RetListeChamps(NB_ChampsEditable, sChampsEditable, sTypeChampsEditable, "", True) & _
-                  sChampsAInscrire & ") VALUES(" & sValues & sLecteurDerniereValeurEntree & _
+                  sChampsAInscrire & ") VALUES(" & sValues & sSuiteValuesINSERT & _
                   ")"
         ExecuteQuery(sCmdSQL)
 
