@@ -208,15 +208,15 @@ Public Class Frm_ListesEntretiens
                            Optional ByVal NoRowAPointer As Integer = 0, Optional ByVal NoSeqAPointer As Integer = 0)
         ' Sort state is captured before rebinding, because the new DataSource rebuilds the
         ' columns. "1" means ascending, "2" descending, and empty means unsorted.
-        Dim sSortedColumnName As String = ""
+        Dim sSensTri As String = ""
         Dim column As System.Windows.Forms.DataGridViewColumn = Me.DataGridView1.SortedColumn
         Dim so As System.Windows.Forms.SortOrder = Me.DataGridView1.SortOrder
 
         Select Case so
             Case System.Windows.Forms.SortOrder.Ascending
-                sSortedColumnName = "1"
+                sSensTri = "1"
             Case System.Windows.Forms.SortOrder.Descending
-                sSortedColumnName = "2"
+                sSensTri = "2"
         End Select
 
         Dim lNoSeqADemeurerPointe As Long
@@ -237,9 +237,9 @@ Public Class Frm_ListesEntretiens
                         Exit For
                     End If
                 Next i
-                If (sSortedColumnName = "1") Then
+                If (sSensTri = "1") Then
                     Me.DataGridView1.Sort(column, System.ComponentModel.ListSortDirection.Ascending)
-                ElseIf (sSortedColumnName = "2") Then
+                ElseIf (sSensTri = "2") Then
                     Me.DataGridView1.Sort(column, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
@@ -528,15 +528,15 @@ Public Class Frm_ListesEntretiens
     ''' </summary>
     Public Sub RefreshDatagridEntretien(ByVal NoVehicule As Integer, Optional ByVal bPointeSurEnregModifie As Boolean = False, Optional ByVal bPointeSurDernierEnreg As Boolean = False, Optional ByVal bPointeSurPremierEnreg As Boolean = False, Optional ByVal bMiseEnFormeVisuelle As Boolean = False)
 
-        Dim sSortedColumnName As String = ""
+        Dim sSensTri As String = ""
         Dim column As System.Windows.Forms.DataGridViewColumn = Me.dgvEntretien.SortedColumn
         Dim so As System.Windows.Forms.SortOrder = Me.dgvEntretien.SortOrder
 
         Select Case so
             Case System.Windows.Forms.SortOrder.Ascending
-                sSortedColumnName = "1"
+                sSensTri = "1"
             Case System.Windows.Forms.SortOrder.Descending
-                sSortedColumnName = "2"
+                sSensTri = "2"
         End Select
 
         Dim dt As New DataTable
@@ -557,9 +557,9 @@ Public Class Frm_ListesEntretiens
                         Exit For
                     End If
                 Next i
-                If (sSortedColumnName = "1") Then
+                If (sSensTri = "1") Then
                     Me.dgvEntretien.Sort(column, System.ComponentModel.ListSortDirection.Ascending)
-                ElseIf (sSortedColumnName = "2") Then
+                ElseIf (sSensTri = "2") Then
                     Me.dgvEntretien.Sort(column, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If

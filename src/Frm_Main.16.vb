@@ -208,7 +208,7 @@ Partial Public Class Frm_Main
         Dim i As Integer
 
         Dim oNewColumn As DataGridViewColumn
-        Dim sSortAll As String = ""
+        Dim sSensTri As String = ""
         Dim DirectionSortColumn As System.Windows.Forms.SortOrder
 
         ' The sorted column and its direction are captured before the new DataSource is assigned,
@@ -218,9 +218,9 @@ Partial Public Class Frm_Main
 
         If DirectionSortColumn = System.Windows.Forms.SortOrder.Ascending Then
             'Quand deja en ordre descendant, la procedure SortOrderColName a la fin de ce module inverse le ordre.  Donc, si on remet un meme champs dans SortOrderColName alors que c'est en order descendant, ca met en ordre "Ascending".
-            sSortAll = "1"
+            sSensTri = "1"
         ElseIf DirectionSortColumn = System.Windows.Forms.SortOrder.Descending Then
-            sSortAll = "2"
+            sSensTri = "2"
         End If
 
         Dim dt As New DataTable()
@@ -240,9 +240,9 @@ Partial Public Class Frm_Main
                         Exit For
                     End If
                 Next i
-                If sSortAll = "1" Then
+                If sSensTri = "1" Then
                     .Sort(oNewColumn, System.ComponentModel.ListSortDirection.Ascending)
-                ElseIf sSortAll = "2" Then
+                ElseIf sSensTri = "2" Then
                     .Sort(oNewColumn, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If

@@ -529,15 +529,15 @@ Partial Public Class Frm_Main
         Dim SortColumnPannes As DataGridViewColumn
         Dim SortOrderPannes As System.Windows.Forms.SortOrder
 
-        Dim sTabl_ss As String = ""
+        Dim sSensTri As String = ""
         ' The sort is captured before DataSource is replaced, because rebinding drops the user's
-        ' sort. An unsorted grid leaves sTabl_ss empty and no sort is reapplied.
+        ' sort. An unsorted grid leaves sSensTri empty and no sort is reapplied.
         SortColumnPannes = dgvPannes.SortedColumn
         SortOrderPannes = dgvPannes.SortOrder
         If SortOrderPannes = SortOrder.Ascending Then
-            sTabl_ss = "1"
+            sSensTri = "1"
         ElseIf SortOrderPannes = SortOrder.Descending Then
-            sTabl_ss = "2"
+            sSensTri = "2"
         End If
 
         Dim dt As New Data.DataTable
@@ -568,9 +568,9 @@ Partial Public Class Frm_Main
                     End If
                 Next i
 
-                If sTabl_ss = "1" Then
+                If sSensTri = "1" Then
                     .Sort(SortColumnPannes, System.ComponentModel.ListSortDirection.Ascending)
-                ElseIf sTabl_ss = "2" Then
+                ElseIf sSensTri = "2" Then
                     .Sort(SortColumnPannes, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If

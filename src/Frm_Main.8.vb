@@ -16,7 +16,7 @@ Partial Public Class Frm_Main
     Public Sub RefreshDatagridProgrammeEntretien(ByVal NoVehicule As Integer, Optional ByVal bPointeSurEnregModifie As Boolean = False, Optional ByVal bPointeSurDernierEnreg As Boolean = False, Optional ByVal bPointeSurPremierEnreg As Boolean = False, Optional ByVal bMiseEnFormeVisuelle As Boolean = False, Optional ByVal NoRowAPointer As Integer = 0, Optional ByVal NoSeqAPointer As Integer = 0)
 
         Dim NoSeqColName As String = "svNoSeq"
-        Dim CurrentColumnSortName As String = ""
+        Dim sSensTri As String = ""
 
         ' Captured before rebinding, since the sort state refers to the columns of the previous
         ' binding.
@@ -26,9 +26,9 @@ Partial Public Class Frm_Main
         ' The direction is kept as "1" ascending or "2" descending. An unsorted grid leaves it
         ' empty and no sort is reapplied.
         If lastSortOrder = System.Windows.Forms.SortOrder.Ascending Then
-            CurrentColumnSortName = "1"
+            sSensTri = "1"
         ElseIf lastSortOrder = System.Windows.Forms.SortOrder.Descending Then
-            CurrentColumnSortName = "2"
+            sSensTri = "2"
         End If
 
         Dim dataTable As New DataTable
@@ -61,9 +61,9 @@ Partial Public Class Frm_Main
                     End If
                 Next
 
-                If CurrentColumnSortName = "1" Then
+                If sSensTri = "1" Then
                     .Sort(LastSortedColumn, System.ComponentModel.ListSortDirection.Ascending)
-                ElseIf CurrentColumnSortName = "2" Then
+                ElseIf sSensTri = "2" Then
                     .Sort(LastSortedColumn, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
@@ -479,15 +479,15 @@ Partial Public Class Frm_Main
                                     Optional ByVal NoSeqAPointer As Integer = 0)
 
 
-        Dim CurrentColumnSortName As String = ""
+        Dim sSensTri As String = ""
 
         Dim LastSortedColumn As DataGridViewColumn = dgvPieces.SortedColumn
         Dim lastSortOrder As SortOrder = dgvPieces.SortOrder
 
         If lastSortOrder = System.Windows.Forms.SortOrder.Ascending Then
-            CurrentColumnSortName = "1"
+            sSensTri = "1"
         ElseIf lastSortOrder = System.Windows.Forms.SortOrder.Descending Then
-            CurrentColumnSortName = "2"
+            sSensTri = "2"
         End If
 
         Dim dataTable As New DataTable
@@ -535,9 +535,9 @@ Partial Public Class Frm_Main
                     End If
                 Next
 
-                If CurrentColumnSortName = "1" Then
+                If sSensTri = "1" Then
                     .Sort(LastSortedColumn, System.ComponentModel.ListSortDirection.Ascending)
-                ElseIf CurrentColumnSortName = "2" Then
+                ElseIf sSensTri = "2" Then
                     .Sort(LastSortedColumn, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If

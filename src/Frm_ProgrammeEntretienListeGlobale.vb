@@ -222,15 +222,15 @@ Public Class Frm_ProgrammeEntretienListeGlobale
     Public Sub RefreshDatagridProgrammeEntretien(Optional ByVal bPointeSurEnregModifie As Boolean = False, Optional ByVal bPointeSurDernierEnreg As Boolean = False, Optional ByVal bPointeSurPremierEnreg As Boolean = False, Optional ByVal bMiseEnFormeVisuelle As Boolean = False, Optional ByVal NoRowAPointer As Integer = 0, Optional ByVal NoSeqAPointer As Integer = 0)
 
         Dim i As Integer
-        Dim iSortColonne As String = ""
+        Dim sSensTri As String = ""
         Dim sSortColonne As System.Windows.Forms.DataGridViewColumn
         sSortColonne = Me.dgvProgrammeEntretien.SortedColumn
         Dim sSortSens As System.Windows.Forms.SortOrder
         sSortSens = Me.dgvProgrammeEntretien.SortOrder
         If sSortSens = System.Windows.Forms.SortOrder.Ascending Then
-            iSortColonne = "1"
+            sSensTri = "1"
         ElseIf sSortSens = System.Windows.Forms.SortOrder.Descending Then
-            iSortColonne = "2"
+            sSensTri = "2"
         End If
         Dim ds As New DataTable
         Dim lstValeurs As New List(Of Object)
@@ -245,9 +245,9 @@ Public Class Frm_ProgrammeEntretienListeGlobale
                         Exit For
                     End If
                 Next i
-                If iSortColonne = "1" Then
+                If sSensTri = "1" Then
                     .Sort(sSortColonne, System.ComponentModel.ListSortDirection.Ascending)
-                ElseIf iSortColonne = "2" Then
+                ElseIf sSensTri = "2" Then
                     .Sort(sSortColonne, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If

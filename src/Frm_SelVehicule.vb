@@ -239,7 +239,7 @@ Public Class Frm_SelVehicule
 
         Dim bidon As Integer
         Dim dt As DataTable, SortColumn As DataGridViewColumn, SortDirection As SortOrder
-        Dim sUneRangee As String = ""
+        Dim sSensTri As String = ""
 
         ' The sort is read before DataSource is replaced. After rebinding, the column is looked up
         ' again by name in the new column set so the same sort can be reapplied. Direction is kept
@@ -249,9 +249,9 @@ Public Class Frm_SelVehicule
 
         ' Sauvegarde du sens du tri
         If SortDirection = SortOrder.Ascending Then
-            sUneRangee = "1"   ' C'est la méthode que j'ai trouvé pour enregistrer avec la méthode de SaveGridProperties
+            sSensTri = "1"   ' C'est la méthode que j'ai trouvé pour enregistrer avec la méthode de SaveGridProperties
         ElseIf SortDirection = SortOrder.Descending Then
-            sUneRangee = "2"
+            sSensTri = "2"
         End If
 
         ' Sauvegarde du No Seq avant le Refresh grid
@@ -276,9 +276,9 @@ Public Class Frm_SelVehicule
                     Exit For
                 End If
             Next
-            If sUneRangee = "1" Then
+            If sSensTri = "1" Then
                 gridView.Sort(SortColumn, ListSortDirection.Ascending)
-            ElseIf sUneRangee = "2" Then
+            ElseIf sSensTri = "2" Then
                 gridView.Sort(SortColumn, ListSortDirection.Descending)
             End If
         End If
