@@ -129,12 +129,12 @@ Public Class Frm_Entretiens
     End Function
 
     Public Sub RefreshGrid(Optional ByVal bMiseEnFormeVisuelle As Boolean = False, Optional ByVal bPointeSurEnregModifie As Boolean = False, Optional ByVal bPointeSurDernierEnreg As Boolean = False, Optional ByVal bPointeSurPremierEnreg As Boolean = False, Optional ByVal NoRowAPointer As Integer = 0, Optional ByVal NoSeqAPointer As Integer = 0)
-        Dim hdrCell As DataGridViewColumn
+        Dim colTriee As DataGridViewColumn
         Dim i As Integer
         Dim NoSeqRowSelected As Long
         Dim SortDirStr As String = ""          'Direction selon laquelle est triée le DataGridView
         Dim SortDir As SortOrder        'Direction selon laquelle est triée le DataGridView
-        hdrCell = DataGridView1.SortedColumn
+        colTriee = DataGridView1.SortedColumn
         SortDir = DataGridView1.SortOrder
         If SortDir = SortOrder.Ascending Then
             SortDirStr = "1"
@@ -148,17 +148,17 @@ Public Class Frm_Entretiens
             .DataSource = Dtab
             ' The data source was replaced, so the sort column is looked up by name in the new
             ' columns before the previous direction is applied again.
-            If hdrCell Is Nothing = False Then
+            If colTriee Is Nothing = False Then
                 For i = 0 To .ColumnCount - 1
-                    If .Columns(i).Name = hdrCell.Name Then
-                        hdrCell = .Columns(i)
+                    If .Columns(i).Name = colTriee.Name Then
+                        colTriee = .Columns(i)
                         Exit For
                     End If
                 Next
                 If SortDirStr = "1" Then
-                    .Sort(hdrCell, System.ComponentModel.ListSortDirection.Ascending)
+                    .Sort(colTriee, System.ComponentModel.ListSortDirection.Ascending)
                 ElseIf SortDirStr = "2" Then
-                    .Sort(hdrCell, System.ComponentModel.ListSortDirection.Descending)
+                    .Sort(colTriee, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
             If MiseEnFormeAAppliquer(DataGridView1, bMiseEnFormeVisuelle) Then

@@ -21,7 +21,7 @@ Partial Public Class Frm_Personnel
                           Optional ByVal NoRowAPointer As Integer = 0, _
                           Optional ByVal NoSeqAPointer As Integer = 0)
 
-        Dim liaisonColumn As DataGridViewColumn
+        Dim colTriee As DataGridViewColumn
         Dim itemIndex As Integer
 
 
@@ -29,7 +29,7 @@ Partial Public Class Frm_Personnel
         ' The sort column and direction are read before the grid is rebound, because setting
         ' DataSource resets the sort. AscDesc stays "" when the grid is unsorted, and then no sort
         ' is reapplied.
-        liaisonColumn = DataGridView1.SortedColumn
+        colTriee = DataGridView1.SortedColumn
         If DataGridView1.SortOrder = SortOrder.Ascending Then
             AscDesc = "1"
         ElseIf DataGridView1.SortOrder = SortOrder.Descending Then
@@ -44,13 +44,13 @@ Partial Public Class Frm_Personnel
         With DataGridView1
             .DataSource = dt_Personnel
 
-            If Not liaisonColumn Is Nothing Then
+            If Not colTriee Is Nothing Then
                 ' Find the new column in the DataGridView.
                 For itemIndex = 0 To .ColumnCount - 1
                     ' The saved column belongs to the previous binding, so the column with the
                     ' same name is looked up in the new one before sorting.
-                    If .Columns.Item(itemIndex).Name = liaisonColumn.Name Then
-                        liaisonColumn = .Columns.Item(itemIndex)
+                    If .Columns.Item(itemIndex).Name = colTriee.Name Then
+                        colTriee = .Columns.Item(itemIndex)
                         Exit For
 
                     End If
@@ -58,9 +58,9 @@ Partial Public Class Frm_Personnel
 
                 ' Sort the same column again, keeping the SortOrder.
                 If AscDesc = "1" Then
-                    .Sort(liaisonColumn, System.ComponentModel.ListSortDirection.Ascending)
+                    .Sort(colTriee, System.ComponentModel.ListSortDirection.Ascending)
                 ElseIf AscDesc = "2" Then
-                    .Sort(liaisonColumn, System.ComponentModel.ListSortDirection.Descending)
+                    .Sort(colTriee, System.ComponentModel.ListSortDirection.Descending)
                 End If
             End If
 
