@@ -349,8 +349,7 @@ Partial Public Class Frm_Personnel
         If NB_SelectedRowsEnCoursAccidents > 0 Then
             ' The confirmation is shown only when at least one row is selected. With no selection
             ' the delete loop runs zero times and the grid is simply reloaded.
-            Dim VarType As String = MsgBox(MLString.ml_string(164, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
-            Select Case VarType
+            Select Case MsgBox(MLString.ml_string(164, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString()
                 Case MsgBoxResult.No.ToString 'Non
                     Exit Sub
                 Case MsgBoxResult.Cancel.ToString 'Cancel

@@ -555,9 +555,7 @@ Public Class Frm_Usagers
     End Sub
 
     Private Sub btnSupprimer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSupprimer.Click
-        Dim vTmp As String
-        Dim col As Integer
-        Dim sQuery As String
+        Dim i As Integer
 
         If gPasSuppressionEtEditionPourCeNA = True Then
             MsgBox(ml_string(2702, "Votre niveau d'accès ne permet pas la suppression."), MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")
@@ -567,9 +565,7 @@ Public Class Frm_Usagers
         RemplirTabl_sTablSelectedRows()
 
         If NB_SelectedRowsEnCours > 0 Then
-            vTmp = MsgBox(ml_string(164, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString
-
-            Select Case vTmp
+            Select Case MsgBox(ml_string(164, "Êtes-vous certain de vouloir supprimer l'(les) enregistrement(s) en cours?"), MsgBoxStyle.YesNo, "Vehicle Fleet Manager").ToString
                 Case MsgBoxResult.No.ToString
                     Exit Sub
                 Case MsgBoxResult.Cancel.ToString
@@ -577,11 +573,9 @@ Public Class Frm_Usagers
             End Select
         End If
 
-        For col = 0 To NB_SelectedRowsEnCours - 1
+        For i = 0 To NB_SelectedRowsEnCours - 1
             ' Rows are deleted by key, not by grid position, so the current sort does not matter.
-            sQuery = "DELETE FROM " & sTableSeule & " WHERE " & sChampsRef & " = " & sTablSelectedRows(1, col)
-
-            ExecuteQuery(sQuery)
+            ExecuteQuery("DELETE FROM " & sTableSeule & " WHERE " & sChampsRef & " = " & sTablSelectedRows(1, i))
         Next
 
         ' RowCount is still the count from before the deletion. The next record slides into the
