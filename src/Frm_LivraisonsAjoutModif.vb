@@ -159,7 +159,7 @@ Public Class Frm_LivraisonsAjoutModif
     Public Sub LoadDataFeuille()
 
         Dim NoColChamp As Integer
-        Dim LetrCase As Integer
+        Dim iItem As Integer
         Dim bCeChampEstLeChampEnCours As Boolean
         Dim NoRadioButtonSel As Integer
 
@@ -282,15 +282,15 @@ SuiteFillComboBox:
                     For Each ComboBox In ComboBoxes
                         If ComboBox.Name = "ComboBox" + NoColChamp.ToString Then
 
-                            For LetrCase = 0 To ComboBox.Items.Count - 1
+                            For iItem = 0 To ComboBox.Items.Count - 1
                                 Trace.WriteLine(FBReader.GetValue(NoColChamp))
                                 ' If no item carries the stored key, the selection stays at index
                                 ' 0, the "N/D" entry set when the combo was filled.
-                                If CInt(FBReader.GetValue(NoColChamp)) = CInt(CType(ComboBox.Items.Item(LetrCase), ValueDescriptionPair).Value) Then
-                                    ComboBox.SelectedIndex = LetrCase
+                                If CInt(FBReader.GetValue(NoColChamp)) = CInt(CType(ComboBox.Items.Item(iItem), ValueDescriptionPair).Value) Then
+                                    ComboBox.SelectedIndex = iItem
                                     Exit For
                                 End If
-                            Next LetrCase
+                            Next iItem
                         End If
                     Next
                 End If
@@ -397,12 +397,12 @@ SuiteCasesTextePourcentage:
                 ' This sits inside the per-field loop, so it runs once per field and gives the
                 ' same selection each pass; with no matching vehicle the combo keeps the entry
                 ' chosen before.
-                For LetrCase = 0 To ComboBox0.Items.Count - 1
+                For iItem = 0 To ComboBox0.Items.Count - 1
                     'On vérifie si le vehicule sélectionné est chargeable
-                    If NoVehiculeEnCours = CLng(CType(ComboBox0.Items.Item(LetrCase), ValueDescriptionPair).Value) Then
-                        ComboBox0.SelectedIndex = LetrCase
+                    If NoVehiculeEnCours = CLng(CType(ComboBox0.Items.Item(iItem), ValueDescriptionPair).Value) Then
+                        ComboBox0.SelectedIndex = iItem
                     End If
-                Next LetrCase
+                Next iItem
 
                 ' This runs after the defaults of every field in the same pass, so it overwrites
                 ' the "0" that Txt_Feuille11 receives at index 11 with the capacity of vehicle
