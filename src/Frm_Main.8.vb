@@ -208,12 +208,12 @@ Partial Public Class Frm_Main
         ReDim sTablSelectedRowsProgrammeEntretien(1, NB_SelectedRowsEnCoursProgrammeEntretien - 1)
 
         Dim ii As Integer = 0
-        Dim SelectedRowCount As Integer
+        Dim iRow As Integer
 
-        For SelectedRowCount = 0 To dgvProgrammeEntretien.RowCount - 1
-            If dgvProgrammeEntretien.Rows(SelectedRowCount).Selected = True Then
-                sTablSelectedRowsProgrammeEntretien(0, ii) = SelectedRowCount
-                sTablSelectedRowsProgrammeEntretien(1, ii) = dgvProgrammeEntretien.Rows(SelectedRowCount).Cells("svNoSeq").Value
+        For iRow = 0 To dgvProgrammeEntretien.RowCount - 1
+            If dgvProgrammeEntretien.Rows(iRow).Selected = True Then
+                sTablSelectedRowsProgrammeEntretien(0, ii) = iRow
+                sTablSelectedRowsProgrammeEntretien(1, ii) = dgvProgrammeEntretien.Rows(iRow).Cells("svNoSeq").Value
                 ii = ii + 1
             End If
         Next
@@ -715,15 +715,15 @@ Partial Public Class Frm_Main
         ReDim sTablSelectedRowsPieces(1, NB_SelectedRowsEnCoursPieces - 1)
 
         Dim ii As Integer = 0
-        Dim SelectedRowCount As Integer
+        Dim iRow As Integer
 
-        For SelectedRowCount = 0 To dgvPieces.RowCount - 1
-            If dgvPieces.Rows(SelectedRowCount).Selected = True Then
-                sTablSelectedRowsPieces(0, ii) = SelectedRowCount
-                If dgvPieces.Rows(SelectedRowCount).Cells("NoSeq").Value Is DBNull.Value Then
+        For iRow = 0 To dgvPieces.RowCount - 1
+            If dgvPieces.Rows(iRow).Selected = True Then
+                sTablSelectedRowsPieces(0, ii) = iRow
+                If dgvPieces.Rows(iRow).Cells("NoSeq").Value Is DBNull.Value Then
                     sTablSelectedRowsPieces(1, ii) = 0
                 Else
-                    sTablSelectedRowsPieces(1, ii) = dgvPieces.Rows(SelectedRowCount).Cells("NoSeq").Value
+                    sTablSelectedRowsPieces(1, ii) = dgvPieces.Rows(iRow).Cells("NoSeq").Value
                 End If
 
                 ii = ii + 1

@@ -306,7 +306,7 @@ Public Class Frm_UsagersAjoutModif
 
     Sub LoadDataFeuille()
     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-        Dim RefreshAll As Integer
+        Dim iItem As Integer
         Dim bChampAModifier As Boolean
         Dim j As Integer
         Dim No_RadioButton As Integer
@@ -418,9 +418,9 @@ Public Class Frm_UsagersAjoutModif
                 If sTypeControleChampsEditable(j) = "combobox" Then
                     For Each ComboBox In ComboBoxes
                         If ComboBox.Name = "ComboBox" & j.ToString Then
-                            For RefreshAll = 0 To ComboBox.Items.Count - 1
-                                If CInt(FBReader.GetValue(j)) = CInt(CType(ComboBox.Items(RefreshAll), ValueDescriptionPair).Value) Then
-                                    ComboBox.SelectedIndex = RefreshAll
+                            For iItem = 0 To ComboBox.Items.Count - 1
+                                If CInt(FBReader.GetValue(j)) = CInt(CType(ComboBox.Items(iItem), ValueDescriptionPair).Value) Then
+                                    ComboBox.SelectedIndex = iItem
                                     Exit For
                                 End If
                             Next
