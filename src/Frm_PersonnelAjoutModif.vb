@@ -1082,9 +1082,7 @@ Public Class Frm_PersonnelAjoutModif
     '#########################################################################################################################################################
     Private Sub btnSelImage28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelImage28.Click
         Dim Cheminfich As String = ""
-        Dim Nomfich As String = ""
 
-        Nomfich = Me.Txt_Feuille19.Text
         ' FileName is cleared before showing the dialog, so an empty FileName afterwards means it
         ' was cancelled, not a previous pick.
         Me.OpenFileDialog1.FileName = ""

@@ -572,8 +572,6 @@ Partial Public Class Frm_VehiculesAjoutModif
 
     Private Sub btnSelImage19_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnSelImage19.Click
         Dim sNewPath As String = ""
-        Dim sPrevPath As String = ""
-        sPrevPath = Txt_Feuille19.Text
         OpenFileDialog1.FileName = ""
 
         OpenFileDialog1.ShowDialog()
