@@ -46,7 +46,7 @@ Public Class ListesTests
     End Function
 
     ' The picker hands back the stNoSeq of the chosen template through its default instance
-    ' (Frm_Main.19.vb reads it after ShowDialog), and 0 after Annuler.
+    ' (Frm_Main.LocationsEtEntretiens.vb reads it after ShowDialog), and 0 after Annuler.
     <Fact>
     Public Sub LeChoixDUneListeDEntretiensEstRendu()
         NouvelleBase()
