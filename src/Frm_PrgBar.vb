@@ -1,5 +1,5 @@
 ''' <summary>
-''' Progress window of long jobs (the daily alerts update, Module1.8.vb): the caller sets
+''' Progress window of long jobs (the daily alerts update, Module1.Alertes.vb): the caller sets
 ''' lblMessage, shows it, steps ProgressBar1 and closes it.
 ''' </summary>
 Public Class Frm_PrgBar

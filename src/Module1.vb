@@ -1048,7 +1048,7 @@ Partial Module Module1
     Public gModeInsertionTempsFT As Integer
 
     ''' <summary>
-    ''' Each connection is Nothing until ConnexionDBase (Module1.9.vb) creates and opens it, with
+    ''' Each connection is Nothing until ConnexionDBase (Module1.ConnexionOdometreFeuilles.vb) creates and opens it, with
     ''' the FbConnRes* fields below; FermetureDBase closes and disposes them.
     ''' </summary>
     Public FbConn As OleDbConnection
