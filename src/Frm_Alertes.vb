@@ -579,13 +579,8 @@ Public Class Frm_Alertes
     End Sub
 
     Private Sub Frm_Alertes_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Me.WindowState = FormWindowState.Normal Then
-            g131LargFenetreAlertes = Me.Width
-            g132HautFenetreAlertes = Me.Height
-        Else
-            g131LargFenetreAlertes = Me.RestoreBounds.Width
-            g132HautFenetreAlertes = Me.RestoreBounds.Height
-        End If
+        g131LargFenetreAlertes = TailleNormale(Me).Width
+        g132HautFenetreAlertes = TailleNormale(Me).Height
 
         If Me.WindowState = FormWindowState.Maximized Then
             g133EtatFenetreAlertes = 1

@@ -393,13 +393,8 @@ Public Class Frm_AutresFraisListeGlobale
     End Sub
 
     Private Sub Frm_ProgrammeAutresFrais_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Me.WindowState = FormWindowState.Normal Then
-            g438LargFenetreAutresFraisGlobal = Me.Width
-            g439HautFenetreAutresFraisGlobal = Me.Height
-        Else
-            g438LargFenetreAutresFraisGlobal = Me.RestoreBounds.Width
-            g439HautFenetreAutresFraisGlobal = Me.RestoreBounds.Height
-        End If
+        g438LargFenetreAutresFraisGlobal = TailleNormale(Me).Width
+        g439HautFenetreAutresFraisGlobal = TailleNormale(Me).Height
         ' A maximized window is stored as 1 and any other state as 0. Width and height are saved
         ' in either case.
         If Me.WindowState = FormWindowState.Maximized Then g440EtatFenetreAutresFraisGlobal = 1 Else : g440EtatFenetreAutresFraisGlobal = 0

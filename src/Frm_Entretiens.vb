@@ -50,13 +50,8 @@ Public Class Frm_Entretiens
     Private Sub Frm_Entretiens_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Slots 58, 59 and 134 of gTablFichier hold this window's size and state. The whole
         ' configuration file is rewritten on every close.
-        If Me.WindowState = FormWindowState.Normal Then
-            g58LargFenetreEntretiens = Me.Width
-            g59HautFenetreEntretiens = Me.Height
-        Else
-            g58LargFenetreEntretiens = Me.RestoreBounds.Width
-            g59HautFenetreEntretiens = Me.RestoreBounds.Height
-        End If
+        g58LargFenetreEntretiens = TailleNormale(Me).Width
+        g59HautFenetreEntretiens = TailleNormale(Me).Height
         If Me.WindowState = FormWindowState.Maximized Then
             g134EtatFenetreEntretiens = 1
         Else

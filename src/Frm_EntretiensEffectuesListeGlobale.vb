@@ -762,13 +762,8 @@ Public Class Frm_EntretiensEffectuesListeGlobale
     ''' </summary>
     Private Sub Frm_ProgrammeEntretien_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        If Me.WindowState = FormWindowState.Normal Then
-            g327LargFenetreEntretiensGlobal = Me.Width
-            g328HautFenetreEntretiensGlobal = Me.Height
-        Else
-            g327LargFenetreEntretiensGlobal = Me.RestoreBounds.Width
-            g328HautFenetreEntretiensGlobal = Me.RestoreBounds.Height
-        End If
+        g327LargFenetreEntretiensGlobal = TailleNormale(Me).Width
+        g328HautFenetreEntretiensGlobal = TailleNormale(Me).Height
         If Me.WindowState = FormWindowState.Maximized Then
             g329EtatFenetreEntretiensGlobal = 1
         Else

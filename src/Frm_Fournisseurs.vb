@@ -11,13 +11,8 @@ Public Class Frm_Fournisseurs
 
     Private Sub Frm_Fournisseurs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' A maximized or minimized window keeps its normal size.
-        If Me.WindowState = FormWindowState.Normal Then
-            g53LargFenetreFournisseur = Me.Width 'On enregistre nos valeurs dans le fichier de configuration
-            g54HautFenetreFournisseur = Me.Height 'On enregistre nos valeurs dans le fichier de configuration
-        Else
-            g53LargFenetreFournisseur = Me.RestoreBounds.Width
-            g54HautFenetreFournisseur = Me.RestoreBounds.Height
-        End If
+        g53LargFenetreFournisseur = TailleNormale(Me).Width 'On enregistre nos valeurs dans le fichier de configuration
+        g54HautFenetreFournisseur = TailleNormale(Me).Height 'On enregistre nos valeurs dans le fichier de configuration
         If Me.WindowState = FormWindowState.Maximized Then
             g135EtatFenetreFournisseurs = 1
         Else

@@ -17,13 +17,8 @@ Partial Public Class Frm_Personnel
         ElseIf RadBtnPerTous.Checked = True Then : g457RappPerSelPersonnel = 4
         End If
         ' A maximized or minimized window keeps its normal size.
-        If WindowState = FormWindowState.Normal Then
-            g43LargFenetrePersonnel = Width
-            g44HautFenetrePersonnel = Height
-        Else
-            g43LargFenetrePersonnel = RestoreBounds.Width
-            g44HautFenetrePersonnel = RestoreBounds.Height
-        End If
+        g43LargFenetrePersonnel = TailleNormale(Me).Width
+        g44HautFenetrePersonnel = TailleNormale(Me).Height
         ' Only Maximized maps to 1, so a minimized window is stored as 0.
         If WindowState = FormWindowState.Maximized Then : g136EtatFenetrePersonnel = 1 : Else : g136EtatFenetrePersonnel = 0 : End If
         ' Each setting goes into the gTablFichier slot with its own number, for example g43 into

@@ -62,13 +62,8 @@ Public Class Frm_Pieces
     Private FbComm As New OleDbCommand()
 
     Private Sub Frm_Entretiens_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If Me.WindowState = FormWindowState.Normal Then
-            g95LargFenetrePieces = Me.Width
-            g96HautFenetrePieces = Me.Height
-        Else
-            g95LargFenetrePieces = Me.RestoreBounds.Width
-            g96HautFenetrePieces = Me.RestoreBounds.Height
-        End If
+        g95LargFenetrePieces = TailleNormale(Me).Width
+        g96HautFenetrePieces = TailleNormale(Me).Height
         ' Indices 95 and 96 hold the window width and height. The config file is written on every
         ' close and read back into the window size on load.
         gTablFichier(95) = g95LargFenetrePieces.ToString

@@ -624,13 +624,8 @@ Public Class Frm_PleinsEssenceListeGlobale
 
     Private Sub Frm_ProgrammePleinsEssence_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If Me.WindowState = FormWindowState.Normal Then
-            g376LargFenetrePleinsEssenceGlobal = Me.Width
-            g377HautFenetrePleinsEssenceGlobal = Me.Height
-        Else
-            g376LargFenetrePleinsEssenceGlobal = Me.RestoreBounds.Width
-            g377HautFenetrePleinsEssenceGlobal = Me.RestoreBounds.Height
-        End If
+        g376LargFenetrePleinsEssenceGlobal = TailleNormale(Me).Width
+        g377HautFenetrePleinsEssenceGlobal = TailleNormale(Me).Height
 
 
 

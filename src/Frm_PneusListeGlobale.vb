@@ -504,13 +504,8 @@ Public Class Frm_PneusListeGlobale
         'Mémorise les dimensions en cours de la fenêtre
         ' A maximized or minimized window keeps its normal size. Width, height and state go to
         ' config slots 409, 410 and 411.
-        If Me.WindowState = FormWindowState.Normal Then
-            g409LargFenetrePneusGlobal = Me.Width
-            g410HautFenetrePneusGlobal = Me.Height
-        Else
-            g409LargFenetrePneusGlobal = Me.RestoreBounds.Width
-            g410HautFenetrePneusGlobal = Me.RestoreBounds.Height
-        End If
+        g409LargFenetrePneusGlobal = TailleNormale(Me).Width
+        g410HautFenetrePneusGlobal = TailleNormale(Me).Height
 
         If Me.WindowState = FormWindowState.Maximized Then
             g411EtatFenetrePneusGlobal = 1

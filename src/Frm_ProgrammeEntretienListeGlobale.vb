@@ -363,13 +363,8 @@ Public Class Frm_ProgrammeEntretienListeGlobale
     End Sub
 
     Private Sub Frm_ProgrammeEntretienListeGlobale_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If Me.WindowState = FormWindowState.Normal Then
-            g441LargFenetreProgrammeEntretienGlobal = Me.Width
-            g442HautFenetreProgrammeEntretienGlobal = Me.Height
-        Else
-            g441LargFenetreProgrammeEntretienGlobal = Me.RestoreBounds.Width
-            g442HautFenetreProgrammeEntretienGlobal = Me.RestoreBounds.Height
-        End If
+        g441LargFenetreProgrammeEntretienGlobal = TailleNormale(Me).Width
+        g442HautFenetreProgrammeEntretienGlobal = TailleNormale(Me).Height
         If Me.WindowState = FormWindowState.Maximized Then g443EtatFenetreProgrammeEntretienGlobal = 1 Else g443EtatFenetreProgrammeEntretienGlobal = 0
         gTablFichier(441) = g441LargFenetreProgrammeEntretienGlobal
         gTablFichier(442) = g442HautFenetreProgrammeEntretienGlobal

@@ -128,13 +128,8 @@ Partial Public Class Frm_Rapports
 
         ' A maximized or minimized window keeps its normal size; the state flag records the
         ' maximized case separately.
-        If Me.WindowState = FormWindowState.Normal Then
-            g454LargFenetreRapports = Me.Width
-            g455HautFenetreRapports = Me.Height
-        Else
-            g454LargFenetreRapports = Me.RestoreBounds.Width
-            g455HautFenetreRapports = Me.RestoreBounds.Height
-        End If
+        g454LargFenetreRapports = TailleNormale(Me).Width
+        g455HautFenetreRapports = TailleNormale(Me).Height
         If Me.WindowState = FormWindowState.Maximized Then g456EtatFenetreRapports = 1 Else g456EtatFenetreRapports = 0
 
         gTablFichier(456) = g456EtatFenetreRapports.ToString

@@ -494,13 +494,8 @@ Public Class Frm_RevenusListeGlobale
 
     Private Sub Frm_ProgrammeRevenus_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If Me.WindowState = FormWindowState.Normal Then
-            g510LargFenetreRevenusGlobal = Me.Width
-            g511HautFenetreRevenusGlobal = Me.Height
-        Else
-            g510LargFenetreRevenusGlobal = Me.RestoreBounds.Width
-            g511HautFenetreRevenusGlobal = Me.RestoreBounds.Height
-        End If
+        g510LargFenetreRevenusGlobal = TailleNormale(Me).Width
+        g511HautFenetreRevenusGlobal = TailleNormale(Me).Height
         If Me.WindowState = FormWindowState.Maximized Then
             g512EtatFenetreRevenusGlobal = 1
         Else

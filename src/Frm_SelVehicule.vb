@@ -116,13 +116,8 @@ Public Class Frm_SelVehicule
     Private Sub Frm_Fournisseurs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' Largeur & Hauteur
-        If Me.WindowState = FormWindowState.Normal Then
-            g172LargFenetreSelVehicule = Me.Width
-            g173HautFenetreSelVehicule = Me.Height
-        Else
-            g172LargFenetreSelVehicule = Me.RestoreBounds.Width
-            g173HautFenetreSelVehicule = Me.RestoreBounds.Height
-        End If
+        g172LargFenetreSelVehicule = TailleNormale(Me).Width
+        g173HautFenetreSelVehicule = TailleNormale(Me).Height
 
         ' Largeur RCH Vehicule
         gTablFichier(172) = g172LargFenetreSelVehicule.ToString

@@ -890,13 +890,8 @@ Public Class Frm_WorkOrdersListeGlobale
     ''' into slots 597 to 599 and 612 to 615, which VisibleChanged reads back.
     ''' </summary>
     Private Sub Frm_ProgrammeWorkOrder_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        If Me.WindowState = FormWindowState.Normal Then
-            g597LargFenetreWorkOrdersGlobal = Me.Width
-            g598HautFenetreWorkOrdersGlobal = Me.Height
-        Else
-            g597LargFenetreWorkOrdersGlobal = Me.RestoreBounds.Width
-            g598HautFenetreWorkOrdersGlobal = Me.RestoreBounds.Height
-        End If
+        g597LargFenetreWorkOrdersGlobal = TailleNormale(Me).Width
+        g598HautFenetreWorkOrdersGlobal = TailleNormale(Me).Height
         If Me.WindowState = FormWindowState.Maximized Then
             g599EtatFenetreWorkOrdersGlobal = 1
         Else

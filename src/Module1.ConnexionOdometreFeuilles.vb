@@ -455,6 +455,13 @@ Partial Module Module1
         Next
     End Sub
 
+    'Taille de la fenêtre dans son état normal, même agrandie ou réduite (RestoreBounds n'est valide
+    'que hors de l'état normal) : c'est elle qu'on enregistre à la fermeture
+    Public Function TailleNormale(ByVal Fenetre As Form) As Size
+        If Fenetre.WindowState = FormWindowState.Normal Then Return Fenetre.Size
+        Return Fenetre.RestoreBounds.Size
+    End Function
+
     'Sans shell32 (Mono), le fichier est confié à xdg-open, qui l'ouvre avec le programme associé à son
     'type; sans xdg-open, l'échec est ignoré, comme l'est le code d'erreur de ShellExecute
     Public Sub OuvrirAvecXdgOpen(ByVal sCheminFichier As String)
