@@ -244,11 +244,7 @@ Public Class Frm_Alertes
                     ElseIf CInt(FBReader.GetValue(1)) = 4 Then
                         dEprv2ProchEntretienPrevue = DateAdd(DateInterval.Year, FBReader.GetValue(0), Frm_EntretienEffectue.DateEntretien)
                     End If
-                    If Frm_EntretienEffectue.lLectureOdometre > 0 Then
-                        lEprv2ProchKilometrageAFaire = CLng(FBReader.GetValue(2)) + Frm_EntretienEffectue.lLectureOdometre
-                    Else
-                        lEprv2ProchKilometrageAFaire = CLng(FBReader.GetValue(2)) + LastOdometerReading(lNoVehicule, 1)
-                    End If
+                    lEprv2ProchKilometrageAFaire = CLng(FBReader.GetValue(2)) + If(Frm_EntretienEffectue.lLectureOdometre > 0, Frm_EntretienEffectue.lLectureOdometre, LastOdometerReading(lNoVehicule, 1))
                     strEprv2ProchaineDescription = FBReader.GetString(3)
                     lNoVehicule = FBReader.GetValue(6)
                     FBReader.Close()

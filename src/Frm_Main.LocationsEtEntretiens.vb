@@ -328,11 +328,7 @@ Partial Public Class Frm_Main
                 ' The next due odometer is the reading entered in the dialog plus the odometer
                 ' frequency. For example, 120000 + 5000 = 125000. A reading of 0 uses the
                 ' vehicle's last odometer reading instead.
-                If Frm_EntretienEffectue.lLectureOdometre > 0 Then
-                    iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + Frm_EntretienEffectue.lLectureOdometre
-                Else
-                    iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + LastOdometerReading(NoSeqEnCours, 1)
-                End If
+                iODOEcheanceEventuelle = CType(FBReader.GetValue(2), Long) + If(Frm_EntretienEffectue.lLectureOdometre > 0, Frm_EntretienEffectue.lLectureOdometre, LastOdometerReading(NoSeqEnCours, 1))
             End If
 
             sDescService = FBReader.GetString(3)

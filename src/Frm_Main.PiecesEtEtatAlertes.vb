@@ -301,11 +301,7 @@ Partial Public Class Frm_Main
                     ' The next due odometer is the new reading plus svFreqODO. A reading of 120000
                     ' with a frequency of 5000 gives 125000. A reading of 0 uses the vehicle's last
                     ' odometer reading instead.
-                    If Frm_EntretienEffectue.lLectureOdometre > 0 Then
-                        lNextDueOdo = CLng(SR_Entretien.GetValue(2)) + Frm_EntretienEffectue.lLectureOdometre
-                    Else
-                        lNextDueOdo = CLng(SR_Entretien.GetValue(2)) + LastOdometerReading(lNoVehicule, 1)
-                    End If
+                    lNextDueOdo = CLng(SR_Entretien.GetValue(2)) + If(Frm_EntretienEffectue.lLectureOdometre > 0, Frm_EntretienEffectue.lLectureOdometre, LastOdometerReading(lNoVehicule, 1))
                     sDescriptionService = SR_Entretien.GetString(3)
                     ' The vehicle number comes from the service row and replaces NoSeqEnCours for
                     ' the insert and odometer steps.
