@@ -582,9 +582,6 @@ Public Class Frm_Entretiens
                 If sTypeChampsGrid(i) Like "nombre*" Then LargeurColGrid(i) = 80
                 If sTypeChampsGrid(i) = "chemin_image" Then LargeurColGrid(i) = 200
             Next
-            LargeurColGrid(0) = 300
-            LargeurColGrid(1) = 196           'Largeur de depart des colonnes du DataGrid
-            LargeurColGrid(2) = 302
             LargeurColGrid(0) = g55LargColonneEntretiens0
             LargeurColGrid(1) = g56LargColonneEntretiens1
             LargeurColGrid(2) = g57LargColonneEntretiens2
