@@ -569,7 +569,7 @@ Public Class Frm_AutresFraisListeGlobale
         Dim NoSeqVehiculeAvant As Long = 0
         Dim lNbNoVehicule As Long = 0
 
-        Dim sTablNoVehicule(500, 1) As String '1er indice : 0 à Nb de véhicule dans la sélection. 2me indice : (0) No Véhicule et (1) No Seq de l'autre frais
+        Dim sTablNoVehicule(,) As String '1er indice : 0 à Nb de véhicule dans la sélection. 2me indice : (0) No Véhicule et (1) No Seq de l'autre frais
         If gPasSuppressionEtEditionPourCeNA = True Then
             MsgBox(ml_string(2702, "Votre niveau d'accès ne permet pas la suppression."), MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")
             Exit Sub

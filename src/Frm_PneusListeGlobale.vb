@@ -720,7 +720,7 @@ Public Class Frm_PneusListeGlobale
         Dim NoVehiculeTemp As Long = 0
         Dim iIndexDansT As Long = 0
         ' Holds pairs of vehicle number and purchase NoSeq.
-        Dim T(500, 1) As String
+        Dim T(,) As String
 
         'Seulement si le niveau d'accès le permet
         If gPasSuppressionEtEditionPourCeNA = True Then

@@ -672,7 +672,7 @@ Public Class Frm_RevenusListeGlobale
         Dim NoVehicule As Long = 0
         Dim NoVehiculeEnCours As Long = 0
         Dim j As Long = 0
-        Dim sTablNoVehiculeNoSeqRevenus(500, 1) As String
+        Dim sTablNoVehiculeNoSeqRevenus(,) As String
 
         If gPasSuppressionEtEditionPourCeNA Then
             MsgBox(MLString.ml_string(2702, "Votre niveau d'accès ne permet pas la suppression."), MsgBoxStyle.Exclamation, "Vehicle Fleet Manager")

@@ -1183,7 +1183,7 @@ Public Class Frm_WorkOrdersListeGlobale
         Dim Rep As String
         Dim NoVehicule As Integer = 0 'Tous les véhicules dont les Odomètres seront recalculés
         Dim NoWorkOrder As Integer = 0
-        Dim tblWO(500, 1) As String
+        Dim tblWO(,) As String
         Dim ligneWO As Integer = 0
 
         If gPasSuppressionEtEditionPourCeNA Then
