@@ -164,7 +164,6 @@ Public Class Frm_ImportRO
             End If
         End While
 
-        DR.Close()
         MsgBox("Importation terminée!", MsgBoxStyle.Information, "")
         Finally
             If DR IsNot Nothing Then DR.Close()
