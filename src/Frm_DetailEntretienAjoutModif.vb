@@ -1081,8 +1081,6 @@ Public Class Frm_DetailEntretienAjoutModif
                 LectureFBReader(Dr_coût, "SELECT piCout FROM Pieces WHERE piNoSeq = " & CType(ComboBox0.Items(ComboBox0.SelectedIndex), ValueDescriptionPair).Value.ToString, mConn2)
                 Dr_coût.Read()
                 Txt_Feuille4.Text = Format(Dr_coût.GetValue(0), "currency")
-                Dr_coût.Close()
-                mConn2.Close()
             Catch ex As Exception
                 Txt_Feuille4.Text = Format(0, "currency")
             Finally
@@ -1096,8 +1094,6 @@ Public Class Frm_DetailEntretienAjoutModif
                 LectureFBReader(Dr_coût, "SELECT piCout FROM Pieces WHERE piNoSeq = " & CType(ComboBox1.Items(ComboBox1.SelectedIndex), ValueDescriptionPair).Value.ToString, mConn2)
                 Dr_coût.Read()
                 Txt_Feuille4.Text = Format(Dr_coût.GetValue(0), "currency")
-                Dr_coût.Close()
-                mConn2.Close()
             Catch ex As Exception
                 Txt_Feuille4.Text = Format(0, "currency")
             Finally
@@ -1112,8 +1108,6 @@ Public Class Frm_DetailEntretienAjoutModif
                 LectureFBReader(Dr_coût, "SELECT COSALCOUTANT FROM Conducteurs WHERE coNoSeq = " & CType(ComboBox2.Items(ComboBox2.SelectedIndex), ValueDescriptionPair).Value.ToString, mConn2)
                 Dr_coût.Read()
                 Txt_Feuille4.Text = Format(Dr_coût.GetValue(0), "currency")
-                Dr_coût.Close()
-                mConn2.Close()
             Catch ex As Exception
                 Txt_Feuille4.Text = Format(0, "currency")
             Finally
