@@ -130,28 +130,25 @@ Public Class ImportTests
         ExecuteQuery("INSERT INTO Vehicules (veNumero2) VALUES ('V-100')")
         ExecuteQuery("INSERT INTO Vehicules (veNumero2) VALUES ('V-200')")
 
-        Using frm As New Frm_ImportRO, repondeur As New RepondeurMessages(DialogResult.No, Classeur("releves.xls"))
-            frm.Show()
-            frm.btnSelImage2.PerformClick()
-            frm.DateTimePicker1.Value = New Date(2025, 3, 10)
-            frm.Button2.PerformClick()
-            Assert.Equal({"Importation terminée!"}, repondeur.Messages)
-        End Using
-
+        ImporterReleves("releves.xls", New Date(2025, 3, 10))
         Assert.Equal(10500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-10' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-100')", "String", False)))
         Assert.Equal(20500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-10' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
 
         ' A workbook whose second vehicle has an empty reading cell: it is stored as 0 and the
         ' import goes on to its end.
-        Using frm As New Frm_ImportRO, repondeur As New RepondeurMessages(DialogResult.No, Classeur("releves-vide.xlsx"))
+        ImporterReleves("releves-vide.xlsx", New Date(2025, 3, 11))
+        Assert.Equal(0, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-11' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
+    End Sub
+
+    ' Runs the odometer import of one workbook, stamped with dReleve; it ends with its one message.
+    Private Shared Sub ImporterReleves(ByVal sClasseur As String, ByVal dReleve As Date)
+        Using frm As New Frm_ImportRO, repondeur As New RepondeurMessages(DialogResult.No, Classeur(sClasseur))
             frm.Show()
             frm.btnSelImage2.PerformClick()
-            frm.DateTimePicker1.Value = New Date(2025, 3, 11)
+            frm.DateTimePicker1.Value = dReleve
             frm.Button2.PerformClick()
             Assert.Equal({"Importation terminée!"}, repondeur.Messages)
         End Using
-
-        Assert.Equal(0, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-11' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
     End Sub
 
     ' Sets the Excel column picked for each target field, row by row of the form's grid.
