@@ -106,9 +106,13 @@ Partial Public Class Frm_Main
                            End If
 
                         Case "heure"
-                           Lbl_TmpFeuille.Text = Format(FBReader.GetDateTime(cpt), "t")
+                           Lbl_TmpFeuille.Text = If(FBReader(cpt) Is DBNull.Value, "", Format(FBReader.GetDateTime(cpt), "t"))
                         Case "heure:ss"
-                           Lbl_TmpFeuille.Text = Format(FBReader.GetDateTime(cpt), "T")
+                           Lbl_TmpFeuille.Text = If(FBReader(cpt) Is DBNull.Value, "", Format(FBReader.GetDateTime(cpt), "T"))
+                        Case "date/heure"
+                           Lbl_TmpFeuille.Text = If(FBReader(cpt) Is DBNull.Value, "", Format(FBReader.GetDateTime(cpt), "g"))
+                        Case "date/heure:ss"
+                           Lbl_TmpFeuille.Text = If(FBReader(cpt) Is DBNull.Value, "", Format(FBReader.GetDateTime(cpt), "G"))
                         Case "chemin_image"
                            Lbl_TmpFeuille.Text = FBReader.GetValue(cpt).ToString
                         Case "bool"
