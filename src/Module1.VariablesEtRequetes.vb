@@ -298,7 +298,7 @@ Partial Module Module1
 
             If retVal = 0 Then
                 For i = 0 To totalEntries - 1
-                    pResumeHandle = New IntPtr(pBuf.ToInt32 + (i * svInfoSize))
+                    pResumeHandle = New IntPtr(pBuf.ToInt64 + (i * svInfoSize))
                     svInfo100 = CType(Marshal.PtrToStructure(pResumeHandle, _
                                 GetType(Module1._SERVER_INFO_100)), _
                                 Module1._SERVER_INFO_100)
