@@ -455,7 +455,7 @@ Public Class Frm_SelVehicule
 
 
                                 Case "date"
-                                    lab.Text = Format(FBReader.GetDateTime(Boucle), "d")
+                                    lab.Text = If(FBReader(Boucle) Is DBNull.Value, "", Format(FBReader.GetDateTime(Boucle), "d"))
 
 
                                 Case "heure"
