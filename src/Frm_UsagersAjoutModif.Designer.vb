@@ -104,6 +104,7 @@ Partial Class Frm_UsagersAjoutModif
         '
         resources.ApplyResources(Me.Txt_Feuille3, "Txt_Feuille3")
         Me.Txt_Feuille3.Name = "Txt_Feuille3"
+        Me.Txt_Feuille3.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         '
         'LblAff_Feuille3
         '

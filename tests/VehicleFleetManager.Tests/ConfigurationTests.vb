@@ -210,8 +210,9 @@ Public Class ConfigurationTests
         End Try
     End Sub
 
-    ' A read-only access level and a user holding it are made through their forms; after the
-    ' user's login (RetrieveAccessData) the levels are read-only and the supplier list is greyed.
+    ' A read-only access level and a user holding it are made through their forms (the password
+    ' box masks what is typed); after the user's login (RetrieveAccessData) with the password typed
+    ' there, the levels are read-only and the supplier list is greyed.
     <Fact>
     Public Sub UnUsagerEnLectureSeuleVoitSesEcransGrises()
         PreparerPoste()
@@ -228,17 +229,20 @@ Public Class ConfigurationTests
             Formes.Frm_NiveauxAcces.btnAjouter.PerformClick()
             Dim sNiveau As String = RetUneValeurDBase("naNoSeq", "NiveauxAcces", "WHERE naDescription = 'Consultation'", "INT", False)
 
+            Dim cMasque As Char
             Formes.Frm_Usagers.Show()
             Apres(300, Sub()
                            Dim frmUS As Frm_UsagersAjoutModif = Formes.Frm_UsagersAjoutModif
                            frmUS.Txt_Feuille0.Text = "Marie" : frmUS.Txt_Feuille1.Text = "Lavoie"
                            frmUS.Txt_Feuille2.Text = "mlavoie" : frmUS.Txt_Feuille3.Text = "secret"
+                           cMasque = frmUS.Txt_Feuille3.PasswordChar
                            frmUS.ComboBox4.SelectedItem = frmUS.ComboBox4.Items.Cast(Of ValueDescriptionPair)().First(Function(v) v.Value.ToString = sNiveau)
                            frmUS.btnEnregistrer.PerformClick()
                        End Sub)
             Formes.Frm_Usagers.btnAjouter.PerformClick()
 
             Assert.True(RetrieveAccessData("mlavoie", "secret"))
+            Assert.Equal("*"c, cMasque)
             Assert.Equal(2, gNA_CONFIG_Fournisseurs)
             Assert.Equal(2, gNA_VE_General)
             Formes.Frm_Fournisseurs.Show()
