@@ -17,8 +17,9 @@ Public Class Frm_ImportRO
     ''' </summary>
     Dim oSheets As New List(Of Object)
     ''' <summary>
-    ''' Lists the workbook's worksheets and named ranges into oSheets. If the file cannot be opened,
-    ''' it shows a message and returns with oSheets and bChargementFichierEnCours unchanged.
+    ''' Lists the workbook's worksheets into oSheets, sorted by name (named ranges are left out). If
+    ''' the file cannot be opened, it shows a message and returns with oSheets and
+    ''' bChargementFichierEnCours unchanged.
     ''' </summary>
     Sub ChargerFichier()
         bChargementFichierEnCours = True
@@ -52,9 +53,10 @@ Public Class Frm_ImportRO
 
         '########################################################
         oSheets.Clear()
-        ' Sheets keep the order of the schema table, and entry 0 is the one imported.
+        ' Only worksheets ("Name$" or 'My name$') are kept; they keep the order of the schema table,
+        ' which is by name and not the workbook's, and entry 0 is the one imported.
         For i As Integer = 0 To oDataTable.Rows.Count - 1
-            oSheets.Add(oDataTable.Rows(i).Item("TABLE_NAME"))
+            If oDataTable.Rows(i).Item("TABLE_NAME").ToString.TrimEnd("'"c).EndsWith("$") Then oSheets.Add(oDataTable.Rows(i).Item("TABLE_NAME"))
         Next
 
         oCOLConexcel.Close() 'fermer la connection
