@@ -87,9 +87,9 @@ Public Class Frm_ImportRO
         Dim DR As OleDbDataReader = Nothing
         Dim DR2 As OleDbDataReader = Nothing
         Dim DR3 As OleDbDataReader = Nothing
-        ' The implicit Date to String conversion uses the current culture. The result goes into
+        ' The database's day.month.year form, whatever the current culture. The result goes into
         ' the SQL as a quoted literal.
-        Dim dateReleve As String = DateTimePicker1.Value
+        Dim dateReleve As String = Format(DateTimePicker1.Value, "dd.MM.yyyy")
         ' Counts spreadsheet rows, so the first data row is row 2.
         Dim iCompteur As Integer = 2 'La ligne d'entête est ignorée
         Dim idx As Integer = 0
