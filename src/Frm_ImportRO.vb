@@ -4,8 +4,8 @@ Imports Microsoft.Win32.Registry
 
 
 ''' <summary>
-''' Imports odometer readings from the first worksheet of the chosen Excel file into ReleveOdometre,
-''' all stamped with the date picked on the form.
+''' Imports odometer readings from the chosen Excel file's worksheet whose name sorts first into
+''' ReleveOdometre, all stamped with the date picked on the form.
 ''' </summary>
 Public Class Frm_ImportRO
 
