@@ -140,13 +140,7 @@ Public Class ImportTests
         Assert.Equal(0, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-11' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-200')", "String", False)))
 
         ' Picked under the French culture with a day above 12: the readings keep that date.
-        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
-        Try
-            ImporterReleves("releves.xls", New Date(2025, 3, 17))
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = Culture
-        End Try
+        EnFrancais(Sub() ImporterReleves("releves.xls", New Date(2025, 3, 17)))
         Assert.Equal(10500, CInt(RetUneValeurDBase("roOdometre", "ReleveOdometre", "WHERE roDate = '2025-03-17' AND roNoVehicule = (SELECT veNoSeq FROM Vehicules WHERE veNumero2 = 'V-100')", "String", False)))
     End Sub
 

@@ -210,19 +210,15 @@ Public Class MaintenanceTests
         Assert.Equal(1, CInt(RetUneValeurDBase("COUNT(*)", "DetailEntretiens", "WHERE deLieAUnePanne = 1 AND deNoEntretien = " & NoPanne.ToString & " AND deNoPiece = " & NoPiece.ToString, "INT", False)))
 
         ' A French user deletes the line of 2 and a line of half a part: both go back to stock.
-        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
-        Try
-            LignePiece(NoPiece, "0,5")
-            F.Frm_Main.AjouterDetailPannes()
-            Verifier()
-            F.Frm_Main.dgvDetailPannes.SelectAll()
-            Using New RepondeurMessages(DialogResult.Yes)
-                Cliquer("btnSupprimerDetailPannes_Click")
-            End Using
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = Culture
-        End Try
+        EnFrancais(Sub()
+                       LignePiece(NoPiece, "0,5")
+                       F.Frm_Main.AjouterDetailPannes()
+                       Verifier()
+                       F.Frm_Main.dgvDetailPannes.SelectAll()
+                       Using New RepondeurMessages(DialogResult.Yes)
+                           Cliquer("btnSupprimerDetailPannes_Click")
+                       End Using
+                   End Sub)
         Assert.Equal(10D, CDec(RetUneValeurDBase("piQteEnMain", "Pieces", "WHERE piNoSeq = " & NoPiece.ToString, "DOUBLE", False)))
     End Sub
 

@@ -64,4 +64,17 @@ Public Module TestDatabase
         AddHandler Fenetre.VisibleChanged, h
     End Sub
 
+    ''' <summary>
+    ''' Runs Faire as a French user would: under the fr-FR culture, put back afterwards.
+    ''' </summary>
+    Public Sub EnFrancais(ByVal Faire As System.Action)
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            Faire.Invoke()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
 End Module
